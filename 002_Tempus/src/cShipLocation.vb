@@ -1,0 +1,3 @@
+Public Class cShipLocation
+    Inherits hCustomerShipping
+End Class

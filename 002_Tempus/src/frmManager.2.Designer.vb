@@ -1,0 +1,52 @@
+Partial Class frmManager
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents FichierToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents QuitterToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
+    Friend WithEvents tstStatus As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents EmployésToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TempsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ProjetsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RessourcesHumainesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AjouterUnEmployéToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DésactiverUnEmployéToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ImprimerMatriculeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents GestionDesBanquesDheuresToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RapportsDeTempsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RapportsDétaillésToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents RapportParProjetsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NouveauProjetToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DésactiverUnProjetToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TempsDeProjetsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SystèmeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ConfigurationToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FichierDaideToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ÀProposDePunchClockTimeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents layBase As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents tstContainer As System.Windows.Forms.ToolStripContainer
+    Friend WithEvents GestionDesEmployésToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents layToolbox As System.Windows.Forms.FlowLayoutPanel
+    Friend WithEvents btnTitleEmployee As System.Windows.Forms.Button
+    Friend WithEvents pnlToolBoxEmployees As System.Windows.Forms.Panel
+    Friend WithEvents btnTitleProject As System.Windows.Forms.Button
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ActifsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents InactifsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TousToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents AfficherLesMatriculesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AfficherLeNomToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents pnlToolBoxProjects As System.Windows.Forms.Panel
+    Friend WithEvents AnalyserPlusieursProjetsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tstProgress As System.Windows.Forms.ToolStripProgressBar
+    Friend WithEvents ClientsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GestionDesClientsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnTitleCustomers As System.Windows.Forms.Button
+End Class

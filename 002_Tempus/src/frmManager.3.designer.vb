@@ -1,0 +1,50 @@
+Partial Class frmManager
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents pnlToolboxCustomers As System.Windows.Forms.Panel
+    Friend WithEvents CorrectionsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents GestionDesHorairesToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GestionDesHorairesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ConversionToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents AuditsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator9 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents GestionDesPériodesDeTravailToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GérerLesEmployésToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator10 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents DéconnexionToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator11 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsRegistrationInfo As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ObtenirUnNouveauCertificatToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents InformationSurMonCertificatToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AfficherHMIMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator12 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents AuditsDesProjetsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SupportTechniqueToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BonsDeTravailToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ImprimerLeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator13 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ImprimerLeBTCompletExploséToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ClonerUnProjetToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuProdFlow As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DdToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AffichageDesProjetsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsProjectActive As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsProjectInactive As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsProjectAll As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator15 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsShowProjectNumber As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsShowProjectTitle As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator14 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ImprimerLhoraireGlobalToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ImprimerLhoraireGlobalDeLaSemaineProchaineToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents lblLayToolboxTip As System.Windows.Forms.Label
+    Friend WithEvents ContextMenuEmployee As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ContextMenuProject As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ImprimerLeRapportDeTempsDeLaSemaineDernièreToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GérerLesHorairesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,50 @@
+Partial Class frmManager
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents GérerLesBanqueDheuresToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AuditsToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents InscrireDuTempsManuelToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CorrectionsToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextMenuCustomers As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents GérerToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ImprimerUneÉtiquetteDenvoiToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RapportDactivitésFacturationToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SemaineEnCoursToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SemaineDernièreToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MoisEnCoursToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MoisDernierToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OuvrirToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AnalyserToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ImprimerLeBTSimpleToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ClonerDupliquerToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AuditToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ÉtatDavancementToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DésactiverToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ComplétéToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LivréToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator16 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents AnnéeEnCoursToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AnnéeDernièreToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ProjetsTousToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator18 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator17 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator19 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tmrRefresh As System.Windows.Forms.Timer
+    Friend WithEvents mnuFindRFID As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator20 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents GérerToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator21 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents AvancementGlobalDesProjetsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator22 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuPrint As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator23 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tabInstances As System.Windows.Forms.TabControl
+    Friend WithEvents imgCloseProperties As System.Windows.Forms.PictureBox
+    Friend WithEvents lblElementsTitle As System.Windows.Forms.Label
+    Friend WithEvents picCloseTab As System.Windows.Forms.PictureBox
+    Friend WithEvents mnuPunchOut As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tssPunchOut As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ContextMenuUser As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents tstUIShowEmployees As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tstUIShowProjects As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,523 @@
+Imports Elrovo.DLL
+Imports System.Data
+Imports System.Drawing
+
+Partial Public Class usrSettings
+  Inherits System.Windows.Forms.UserControl
+
+  Public WithEvents chkINfromSch As CheckBox
+  Public WithEvents chkOUTfromSch As CheckBox
+  Public WithEvents chkOverflowAutoOut As CheckBox
+
+#Region "Properties"
+
+  Property IsLockedForTerminal() As Boolean
+    Get
+      Return mLocked
+    End Get
+    Set(ByVal value As Boolean)
+      mLocked = value
+    End Set
+  End Property
+
+  Property RefForm() As Form
+    Get
+      Return mRefForm
+    End Get
+    Set(ByVal value As Form)
+      mRefForm = value
+    End Set
+  End Property
+
+  Property User() As cUser
+    Get
+      Return mUserConnected
+    End Get
+    Set(ByVal value As cUser)
+      ' With no user given, a new admin user is assumed, so every tab stays enabled.
+      If value Is Nothing Then
+        value = New cUser
+        value.Admin = True
+      End If
+      mUserConnected = value
+
+      tabBusiness.Enabled = mUserConnected.Admin
+      tabAdminSettings.Enabled = mUserConnected.Admin
+      tabDynamics.Enabled = mUserConnected.Admin
+      tabTerminals.Enabled = mUserConnected.Admin
+      tabUsers.Enabled = mUserConnected.Admin
+    End Set
+  End Property
+#End Region
+
+#Region "Private Methods"
+  Private Sub Selectedimage(ByVal img As System.Drawing.Image) Handles lPictureBrowser.ImageSelected
+    If img IsNot Nothing Then
+      ' The selected image is copied into a new Bitmap, and the picture box is resized to its
+      ' exact size.
+      Dim bitmapImage As New Bitmap(img, img.Width, img.Height)
+      Try
+        If IsNothing(bitmapImage) Then
+          'Error...
+        Else
+          ' Same size as the picture box
+          picLogo.Width = bitmapImage.Width
+          picLogo.Height = bitmapImage.Height
+          picLogo.Image = bitmapImage
+          bitmapImage = Nothing
+        End If
+      Catch ex As Exception
+        MsgBox(ex.Message)
+      End Try
+    End If
+    ' Hiding the modal browser form ends the ShowDialog call in Button4_Click.
+    mFrmPicBrowser.Visible = False
+  End Sub
+  Private Sub TestConnexion(ByVal ServerType As cSQL.ServerType, ByVal Server As String, ByVal Catalog As String, ByVal Username As String, ByVal Password As String)
+    'SQL Server
+    Dim lSQL As New cSQL(ServerType)
+    'Check whether the test table already exists
+    Try
+      lSQL.ConnectToServer(Server, Catalog, Nothing, Username, Password)
+      'Drop
+      lSQL.DropTable("sqlTest")
+    Catch ex As Exception
+      'No table
+    End Try
+
+    'reconnect
+    Try
+      'Create a test table
+      Dim fieldsValues As New List(Of FieldValue)
+      'Single ID field
+      Dim fld As New FieldValue
+      fld.Field = "ID" : fld.ValueTYPEoF = 0
+      fieldsValues.Add(fld)
+
+      ' Creating and then dropping a table checks both the connection and the right to change the
+      ' schema.
+      lSQL.ConnectToServer(Server, Catalog, Nothing, Username, Password)
+      lSQL.CreateTable("sqlTest", fieldsValues, 255)
+      lSQL.DropTable("sqlTest")
+      MsgBox("La connexion a réussi.", MsgBoxStyle.Information, "Test")
+
+    Catch ex As Exception
+      MsgBox("Impossible de se connecter à la base de données." & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, "Test")
+    End Try
+  End Sub
+  Private Sub TogglePanels()
+    pnlOLE.Visible = optDbOLE.Checked
+    pnlSQL.Visible = optDbSQLServer.Checked
+    pnlSQLCE.Visible = optDbSQLCE.Checked
+  End Sub
+  Private Sub ShowProjectIcons()
+    ' Starts at -1 so the first icon gets index 0, matching its position in the image list.
+    Dim i As Integer = -1
+    Dim ptype As New cProjectType
+    mImageList = ptype.GetImageList
+
+    lstIcons.SmallImageList = mImageList
+    lstIcons.LargeImageList = mImageList
+
+    lstIcons.Items.Clear()
+    For Each lImg In mImageList.Images
+      i += 1
+      lstIcons.Items.Add("Icône " & i.ToString, i)
+    Next
+  End Sub
+
+  Private Sub SaveBasicSettings(Optional ByVal DoNotLoadSettings As Boolean = False)
+    'Save basic settings
+    Dim securyty As New cSecurity
+    'SQL
+    mLocalSettings.SQLDatabaseSource = txtSQLServer.Text
+    mLocalSettings.SQLCatalog = txtSQLCatalog.Text
+    mLocalSettings.SQLUsername = txtSQLusername.Text
+    mLocalSettings.SQLPassword = securyty.EncryptString(mPasswordSQL)
+    'CE
+    mLocalSettings.SQLCEFilename = txtSQLCEfilename.Text
+    mLocalSettings.SQLCEPassword = securyty.EncryptString(mPasswordCE)
+    'OLE
+    mLocalSettings.OLEFilename = txtOLEdatabase.Text
+    mLocalSettings.OLEUsername = txtOLEusername.Text
+    mLocalSettings.OLEPassword = securyty.EncryptString(txtOLEpassword.Text)
+
+    ' If no server type is checked, a message is shown but the settings are still saved with the
+    ' previous type.
+    If optDbSQLServer.Checked = True Then
+      mLocalSettings.DatabaseServerType = cSQL.ServerType.SQLServer
+    ElseIf optDbSQLCE.Checked = True Then
+      mLocalSettings.DatabaseServerType = cSQL.ServerType.SQLCe
+    ElseIf optDbOLE.Checked = True Then
+      mLocalSettings.DatabaseServerType = cSQL.ServerType.OLE
+    Else
+      MsgBox("Vous devez sélectionner un type de serveur", MsgBoxStyle.Information, "Paramètres")
+    End If
+
+    mLocalSettings.SaveSettings()
+    ' UpdateSettings is raised whether or not the settings are reloaded.
+    If DoNotLoadSettings = False Then
+      'Reload all setting
+      LoadSettings()
+    End If
+    'RaiseEvent
+    RaiseEvent UpdateSettings()
+  End Sub
+  Private Sub LoadBasicSettings()
+    Try
+      Dim security As New cSecurity
+      mLocalSettings.LoadSettings()
+
+      txtSQLServer.Text = mLocalSettings.SQLDatabaseSource
+      txtSQLCatalog.Text = mLocalSettings.SQLCatalog
+      txtSQLusername.Text = mLocalSettings.SQLUsername
+
+      mPasswordSQL = security.DecryptString(mLocalSettings.SQLPassword)
+      ' The boxes only show a placeholder text. The decrypted SQL and CE passwords live in
+      ' mPasswordSQL and mPasswordCE, which the save and test paths use instead of the box text.
+      ' The OLE password is the only one taken from its text box.
+      txtSQLPassword.Text = "EncryptedPassword"
+      txtSQLCEfilename.Text = mLocalSettings.SQLCEFilename
+      txtSQLCEpassword.Text = "EncryptedPassword"
+      mPasswordCE = security.DecryptString(mLocalSettings.SQLCEPassword)
+
+      txtOLEdatabase.Text = mLocalSettings.OLEFilename
+      txtOLEusername.Text = mLocalSettings.OLEUsername
+      txtOLEpassword.Text = security.DecryptString(mLocalSettings.OLEPassword)
+
+      ' All options and panels are cleared first so that the Select below leaves exactly one
+      ' checked. An unknown stored type falls back to SQL Server.
+      optDbSQLServer.Checked = False
+      optDbSQLCE.Checked = False
+      optDbOLE.Checked = False
+      pnlSQL.Visible = False
+      pnlSQLCE.Visible = False
+      pnlOLE.Visible = False
+
+      Select Case mLocalSettings.DatabaseServerType
+        Case cSQL.ServerType.SQLServer
+          optDbSQLServer.Checked = True
+        Case cSQL.ServerType.SQLCe
+          optDbSQLCE.Checked = True
+        Case cSQL.ServerType.OLE
+          optDbOLE.Checked = True
+        Case Else
+          optDbSQLServer.Checked = True
+      End Select
+
+    Catch ex As Exception
+      ' Rethrown so that LoadSettings can show the error and disable the Save button.
+      Throw
+    End Try
+  End Sub
+
+#End Region
+
+#Region "Main settings"
+  Private Sub usrSettings_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    LoadSettings()
+  End Sub
+  Private Sub LoadSettings()
+    ' The title font is applied to controls two levels deep. A control that rejects it is skipped.
+    For Each lC As Control In Me.Controls
+      Try
+        lC.Font = Me.lblSettingsTitle.Font
+        For Each lC2 As Control In lC.Controls
+          Try
+            lC2.Font = Me.lblSettingsTitle.Font
+          Catch ex As Exception
+          End Try
+        Next
+      Catch ex As Exception
+      End Try
+    Next
+
+    ' On a terminal only the local settings tab is meant to remain.
+    If mLocked = True Then
+      For Each tab As TabPage In Me.tabSettings.TabPages
+        If tab IsNot tabLocalSettings Then
+          tab.Enabled = False
+          Me.tabSettings.TabPages.Remove(tab)
+        End If
+      Next
+    End If
+
+    'Load Basic Settings
+    Try
+      LoadBasicSettings()
+      btnSaveSettings.Enabled = True
+    Catch ex As Exception
+      MsgBox("Error loading settings.ini file." & vbCrLf & vbCrLf & "Error: " & ex.Message)
+      btnSaveSettings.Enabled = False
+      Exit Sub
+    End Try
+
+    ' With no database source configured, nothing that reads the database is loaded.
+    If mLocalSettings.SQLCEFilename = "" And mLocalSettings.OLEFilename = "" And mLocalSettings.SQLDatabaseSource = "" Then
+      'No file specified
+    Else
+      Dim lSettings As New cSettings()
+
+      Try
+        lSettings.LoadSettings(Me)
+        LoadProjectTypes()
+        picLogo.Image = lSettings.GetLogo
+        LoadWorkPeriod()
+        LoadDeptList()
+        LoadUsers()
+        LoadTerminals()
+        ShowProjectIcons()
+      Catch ex As Exception
+        MsgBox("Impossible de charger les paramètres. Erreur: " & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
+        btnSaveSettings.Enabled = True
+      End Try
+    End If
+  End Sub
+
+#End Region
+
+#Region "Buttons"
+  Private Sub picTitle_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles picTitle.Paint
+    Dim lTools As New cTools
+
+    If mLocked = False Then
+      lTools.DrawText(e, "Paramètres & Configuration", 1, 1, "Arial", 20, Brushes.White, FontStyle.Bold Or FontStyle.Italic) ' Add the text to the label.
+    Else
+      lTools.DrawText(e, "Paramètres de la station d'accueil", 1, 1, "Arial", 20, Brushes.White, FontStyle.Bold Or FontStyle.Italic) ' Add the text to the label.
+    End If
+  End Sub
+
+  Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Dim dlgSQLCE As New OpenFileDialog
+
+    dlgSQLCE.Filter = "Fichier de base données SQLCE (*.sdf)|*.sdf"
+    dlgSQLCE.ShowDialog()
+    txtSQLCEfilename.Text = dlgSQLCE.FileName
+  End Sub
+  Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+    Dim dlgSQLCE As New OpenFileDialog
+
+    dlgSQLCE.Filter = "Base de données Microsoft Access (*.mdb)|*.mdb"
+    dlgSQLCE.ShowDialog()
+    txtOLEdatabase.Text = dlgSQLCE.FileName
+  End Sub
+  Private Sub btnSQLTest_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSQLTest.Click
+    TestConnexion(cSQL.ServerType.SQLServer, txtSQLServer.Text, txtSQLCatalog.Text, txtSQLusername.Text, mPasswordSQL)
+  End Sub
+
+  Private Sub btnSQLCEtest_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSQLCEtest.Click
+    TestConnexion(cSQL.ServerType.SQLCe, txtSQLCEfilename.Text, "", "", mPasswordCE)
+  End Sub
+
+  Private Sub btnOLEtest_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOLEtest.Click
+    TestConnexion(cSQL.ServerType.OLE, txtOLEdatabase.Text, "", txtOLEusername.Text, txtOLEpassword.Text)
+  End Sub
+
+  Private Sub btnSaveSettings_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveBasicSettings.Click
+    SaveBasicSettings()
+  End Sub
+
+  Private Sub btnCancelBasicSettings_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancelBasicSettings.Click
+    LoadBasicSettings()
+  End Sub
+
+#End Region
+
+#Region "Dept list"
+  Private Sub btnDeptAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDeptAdd.Click
+    Dim NewDept As String = InputBox("Veuillez entrer un nom de département", "Département", "")
+    If NewDept = "" Then Exit Sub
+
+    ' A name that already exists is ignored without a message.
+    For Each lItem In mListDept
+      If lItem.Name = NewDept Then
+        'Already exists
+        Exit Sub
+      End If
+    Next
+
+    Dim lNewDept As New cDept
+    lNewDept.ID = -1
+    lNewDept.Name = NewDept
+    lNewDept.SaveDept()
+
+    'Update the list
+    LoadDeptList()
+  End Sub
+
+  Private Sub btnDeptDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDeptDelete.Click
+    If lstDepartementsList.SelectedItems.Count = 0 Then Exit Sub
+
+    ' The selected item's position in the list box is used as the index into mListDept, so both
+    ' lists must be in the same order.
+    mDept.Delete(mListDept(Me.lstDepartementsList.Items.IndexOf(lstDepartementsList.SelectedItem)).ID)
+
+    'Update the list
+    LoadDeptList()
+  End Sub
+#End Region
+
+#Region "Settings - Picture Box"
+  Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSelectLogo.Click
+    mFrmPicBrowser.Width = 668
+    mFrmPicBrowser.Height = 378
+    mFrmPicBrowser.Controls.Add(lPictureBrowser)
+    lPictureBrowser.SizeX = 180
+    lPictureBrowser.SizeY = 90
+    lPictureBrowser.Left = 0
+    lPictureBrowser.Top = 0
+    lPictureBrowser.Width = 660
+    lPictureBrowser.Height = 370
+    lPictureBrowser.Dock = DockStyle.Fill
+    lPictureBrowser.Visible = True
+    mFrmPicBrowser.Text = "Logo"
+    mFrmPicBrowser.StartPosition = FormStartPosition.CenterScreen
+    mFrmPicBrowser.ShowDialog()
+    mFrmPicBrowser.Visible = False
+  End Sub
+#End Region
+
+#Region "Save & Cancel settings"
+  Private Sub btnSaveSettings_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveSettings.Click
+    ' On a terminal only the local connection settings are saved.
+    If Not mLocked Then 'Only admin
+      Dim lSettings As New cSettings
+
+      Dim lFieldValues As New List(Of FieldValue)
+      Try
+        lSettings.SaveSettings(Me)
+      Catch ex As Exception
+        MsgBox("Impossible d'enregistrer les paramètres. Erreur: " & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
+      End Try
+
+      'logo
+      Dim LogoFV As New FieldValue
+      LogoFV.Field = "Logo"
+      LogoFV.ValueTYPEoF = 6
+      ' With no logo chosen, the built-in logo is shown and saved.
+      If picLogo.Image Is Nothing Then
+        picLogo.Image = My.Resources.ResShared.imgLogoM
+      End If
+      LogoFV.Value = New Bitmap(picLogo.Image, picLogo.Image.Width, picLogo.Image.Height)
+
+      'Update settings (picture logo board)
+      Dim lSQL As New cSQL(cSQL.ServerType.SQLServer)
+      ' The logo is written to the Settings row with ID 1, through the connection described in the
+      ' settings file.
+      lSQL.AutoConnect(cSQL.SettingsSelector.FromSettingsFile, "")
+
+      Dim lFVkey As New FieldValue
+      lFVkey.Field = "ID"
+      lFVkey.Value = 1
+
+      If IsNothing(LogoFV.Value) Then
+        'Error
+      Else
+        lFieldValues.Add(LogoFV)
+        lSQL.Update("Settings", lFieldValues, lFVkey)
+      End If
+
+      ' Work periods are saved even if lSettings.SaveSettings failed above.
+      SaveWorkPeriods()
+
+    Else
+      SaveBasicSettings()
+    End If
+  End Sub
+  Private Sub SaveWorkPeriods()
+    For Each lRow As DataGridViewRow In dtgWorkPeriod.Rows
+      ' A row is handled if it has a name or carries a stored ID in its Tag. A row whose name was
+      ' cleared but which has an ID reaches lwp.Delete() below. A new row with no name is skipped.
+      If lRow.Cells(0).Value <> "" Or lRow.Tag > 0 Then
+        Dim lwp As New cWorkPeriod
+        lwp.ID = lRow.Tag
+        lwp.Name = lRow.Cells(0).Value
+        If lRow.Cells(0).Value = "" Then
+          lwp.TimeStart = New Date(1900, 1, 1, 0, 0, 0)
+          lwp.TimeEnd = New Date(1900, 1, 1, 0, 0, 0)
+        Else
+          Dim lCombo As DataGridViewComboBoxCell = CType(lRow.Cells(1), DataGridViewComboBoxCell)
+          Dim lHeaderCombo As DataGridViewComboBoxColumn = CType(dtgWorkPeriod.Columns(1), DataGridViewComboBoxColumn)
+          ' The day is stored as the position of the chosen item in the column's item list, and
+          ' LoadWorkPeriod maps it back with lHeaderCombo.Items(lWP.Day). Reordering those items
+          ' shifts every stored day.
+          lwp.Day = lHeaderCombo.Items.IndexOf(lCombo.Value)
+
+          Dim lT As Date
+          ' Dots, "h" and dashes become colons so that "8h30", "8.30" and "8-30" all parse as
+          ' 8:30. Only the time of day is kept, on the fixed date 1900-01-01. A value
+          ' DateTime.Parse cannot read throws, and nothing in this method catches it.
+          lT = DateTime.Parse(Replace(Replace(Replace(CType(lRow.Cells(2).Value, String), ".", ":"), "h", ":"), "-", ":"))
+          lwp.TimeStart = New Date(1900, 1, 1, lT.Hour, lT.Minute, lT.Second)
+
+          lT = DateTime.Parse(Replace(Replace(Replace(CType(lRow.Cells(3).Value, String), ".", ":"), "h", ":"), "-", ":"))
+          lwp.TimeEnd = New Date(1900, 1, 1, lT.Hour, lT.Minute, lT.Second)
+        End If
+
+        If lwp.Name = "" Then
+          lwp.Delete()
+        Else
+          lwp.Save()
+        End If
+
+      End If
+    Next
+
+  End Sub
+  Private Sub LoadWorkPeriod()
+    dtgWorkPeriod.Rows.Clear()
+    Dim lListWP As New List(Of cWorkPeriod)
+    Dim lWP As New cWorkPeriod
+
+    lListWP = lWP.LoadList()
+    For Each lWP In lListWP
+      dtgWorkPeriod.Rows.Add()
+      Dim lCombo As DataGridViewComboBoxCell = CType(dtgWorkPeriod.Rows(dtgWorkPeriod.Rows.Count - 1).Cells(1), DataGridViewComboBoxCell)
+      Dim lHeaderCombo As DataGridViewComboBoxColumn = CType(dtgWorkPeriod.Columns(1), DataGridViewComboBoxColumn)
+
+      dtgWorkPeriod.Rows(dtgWorkPeriod.Rows.Count - 1).Cells(0).Value = lWP.Name
+      dtgWorkPeriod.Rows(dtgWorkPeriod.Rows.Count - 1).Cells(1).Value = lHeaderCombo.Items(lWP.Day)
+      ' Gives "8:05" (hour not padded, minutes padded to two digits), a form the parsing in
+      ' SaveWorkPeriods reads back.
+      dtgWorkPeriod.Rows(dtgWorkPeriod.Rows.Count - 1).Cells(2).Value = lWP.TimeStart.Hour & ":" & lWP.TimeStart.Minute.ToString.PadLeft(2, "0"c)
+      dtgWorkPeriod.Rows(dtgWorkPeriod.Rows.Count - 1).Cells(3).Value = lWP.TimeEnd.Hour & ":" & lWP.TimeEnd.Minute.ToString.PadLeft(2, "0"c)
+      ' The Tag carries the record ID so that SaveWorkPeriods can tell stored periods from new
+      ' rows.
+      dtgWorkPeriod.Rows(dtgWorkPeriod.Rows.Count - 1).Tag = lWP.ID
+    Next
+
+  End Sub
+  Private Sub btnCancelSettings_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancelSettings.Click
+    ' The same empty-source test keeps the panel open until a database is configured.
+    If mLocalSettings.SQLCEFilename = "" And mLocalSettings.OLEFilename = "" And mLocalSettings.SQLDatabaseSource = "" Then
+      lblMessage.Visible = True
+      'Don't allow then
+    Else
+      lblMessage.Visible = False
+      ' The host form is closed and listeners are notified before this control disposes itself.
+      If mRefForm IsNot Nothing Then mRefForm.Close()
+      'Raise Event
+      RaiseEvent UpdateSettings()
+      'Dispose!
+      Me.Dispose()
+    End If
+  End Sub
+#End Region
+
+#Region "Divisions"
+#End Region
+#Region "Levels"
+  Private Sub btnAddLevel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddLevel.Click
+    fraLevels.Visible = True
+    mInsertNew = True
+    ' A new level takes the index just past the last one in the list.
+    mCurrentLevel = lstLevels.Items.Count
+    txtLevelName.Text = ""
+    txtLevelNamePlurial.Text = ""
+    dtgDefaultLevels.Rows.Clear()
+  End Sub
+  Private Sub btnGridCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGridCancel.Click
+    fraLevels.Visible = False
+  End Sub
+#End Region
+End Class
