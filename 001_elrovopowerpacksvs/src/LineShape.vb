@@ -174,6 +174,9 @@ Public Class LineShape
         DownLeft
         DownRightDown
         DownLeftDown
+        ' The designers' plain straight lines, drawn as None is.
+        Straight = None
+        Squared = None
     End Enum
 
 #End Region

@@ -23,6 +23,16 @@ Public Class cFlowElement
         Label
         MetalDesk
     End Enum
+    ' The names usrProductionFlow uses for the same values; a floor path is its island.
+    Public Enum FlowElement
+        Type_Terminal = Element_Type.Terminal
+        Type_Section = Element_Type.Section
+        Type_Wall = Element_Type.Wall
+        Type_Desk = Element_Type.Desk
+        Type_Island = Element_Type.FloorPath
+        Type_Label = Element_Type.Label
+        Type_MetalDesk = Element_Type.MetalDesk
+    End Enum
 #End Region
 #Region "Properties"
     Public Property ID() As Integer

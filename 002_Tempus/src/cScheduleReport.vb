@@ -124,7 +124,7 @@ Public Class cScheduleReport
                 mCell.BackGroundColor = Drawing.Color.WhiteSmoke
                 mCell.BorderColor = Drawing.Color.Black
                 mCell.BorderSize = 1
-                mCell.BorderStyle = Elrovo.DLL.cHtmlElement.BorderStyle.Solid
+                mCell.Style = Elrovo.DLL.cHtmlElement.BorderStyle.Solid
                 mCell.CellWidth = mdayHeader
                 ' WeekdayName is called without a first-day argument, so header names follow
                 ' the system's first day of week, not the Sunday used for dates.
@@ -168,7 +168,7 @@ Public Class cScheduleReport
                 mCell.BackGroundColor = Drawing.Color.WhiteSmoke
                 mCell.BorderColor = Drawing.Color.Black
                 mCell.BorderSize = 1
-                mCell.BorderStyle = Elrovo.DLL.cHtmlElement.BorderStyle.Solid
+                mCell.Style = Elrovo.DLL.cHtmlElement.BorderStyle.Solid
                 mCell.CellWidth = mdayHeader
                 mCell.AddElement(New Elrovo.DLL.cHtmlText(WeekdayName(x).ToUpper, New Drawing.Font("Arial", 14, Drawing.FontStyle.Bold, Drawing.GraphicsUnit.Point), Elrovo.DLL.cHtmlElement.ObjAlignement.Center))
                 mRowDays.AddColumn(mCell)
@@ -200,7 +200,7 @@ Public Class cScheduleReport
                     mCell.BackGroundColor = Drawing.Color.White
                     mCell.BorderColor = Drawing.Color.Black
                     mCell.BorderSize = 1
-                    mCell.BorderStyle = Elrovo.DLL.cHtmlElement.BorderStyle.Solid
+                    mCell.Style = Elrovo.DLL.cHtmlElement.BorderStyle.Solid
                     mCell.vAlign = Elrovo.DLL.cHtmlElement.ObjVerticalAlignement.Top
 
                     ' Only the month is compared. Within 35 days no month repeats, so leading

@@ -23,7 +23,7 @@ Public Class cTools
     ''' Any exception during the lookup or the getter, including a Nothing object, returns
     ''' defaultValue, as does a missing property.
     ''' </summary>
-    Public Function GetValueOfProperty(ByVal obj As Object, ByVal propertyName As String, ByVal defaultValue As Object) As Object
+    Public Function GetValueOfProperty(ByVal obj As Object, ByVal propertyName As String, Optional ByVal defaultValue As Object = Nothing) As Object
         Try
             Dim propertyInfo As Reflection.PropertyInfo = obj.GetType().GetProperty(propertyName)
             If propertyInfo IsNot Nothing Then
@@ -81,7 +81,7 @@ Public Class cTools
     End Sub
 
     Public Function ResizeImage(ByVal OriginalImage As Bitmap, ByVal NewWidth As Integer, ByVal NewHeight As Integer, _
-            ByVal Antialias As Boolean) As Bitmap
+            Optional ByVal Antialias As Boolean = True) As Bitmap
         'If the new height or width <= 0 jsut presume the keeping the aspect ratio.
         If NewHeight <= 0 Then
             ' For example, a 400x200 image with width 100 gives height 100 * 200 / 400 = 50.

@@ -7,7 +7,7 @@ Partial Public Class frmManager
     ''' Le Flaw layout contrôle les spécifité du GUI
     ''' </summary>
     ''' <remarks></remarks>
-    Private Sub LoadProjectList() Handles mProject.DoRefresh
+    Private Sub LoadProjectList() Handles mProject.DoRefresh, btnTitleProject.Click
 
         Dim lProject As List(Of cProject)
         Dim lSingleProject As cProject
@@ -179,7 +179,7 @@ Partial Public Class frmManager
     ''' Le Flow Layout contrôle les spécifité du GUI
     ''' </summary>
     ''' <remarks></remarks>
-    Private Sub LoadEmployeesList()
+    Private Sub LoadEmployeesList() Handles btnTitleEmployee.Click
         Dim lNewEmployee As Button
         Dim lImageButton As Object
         Dim lListEmployees As List(Of cEmployee)
@@ -341,7 +341,7 @@ Partial Public Class frmManager
     ''' <remarks>J'ai mis un peu de GUI dans cette fonction
     ''' Il devrait avoir une fonction à part pour la création d'un bouton customer
     ''' </remarks>
-    Private Sub LoadCustomerList()
+    Private Sub LoadCustomerList() Handles btnTitleCustomers.Click
         Dim newCustomer As Button
         Dim lImageButton As Object
         Dim lListCustomers As New List(Of hCustomers)
@@ -608,6 +608,43 @@ Partial Public Class frmManager
         SetToolButtonFocus(sender)
         ' Focus moves to the employee title button after every selection.
         btnTitleEmployee.Focus()
+    End Sub
+
+    ' Toolbox buttons: a click selects, a right button press prepares the context menu.
+    Private Sub lNewProject_Click(ByVal sender As Object, ByVal e As EventArgs)
+        SelectProjectButton(sender, e)
+    End Sub
+
+    Private Sub lProject_Click(ByVal sender As Object, ByVal e As EventArgs)
+        SelectProjectButton(sender, e)
+    End Sub
+
+    Private Sub lProject_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs)
+        If e.Button = Windows.Forms.MouseButtons.Right Then SetContextMenuProject(sender, e)
+    End Sub
+
+    Private Sub lNewEmployee_Click(ByVal sender As Object, ByVal e As EventArgs)
+        SelectEmployee(sender, e)
+    End Sub
+
+    Private Sub lEmployee_Click(ByVal sender As Object, ByVal e As EventArgs)
+        SelectEmployee(sender, e)
+    End Sub
+
+    Private Sub lEmployee_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs)
+        If e.Button = Windows.Forms.MouseButtons.Right Then SetContextMenuEmployee(sender, e)
+    End Sub
+
+    Private Sub lNewCustomer_Click(ByVal sender As Object, ByVal e As EventArgs)
+        SelectCustomerButton(sender, e)
+    End Sub
+
+    Private Sub lCustomer_Click(ByVal sender As Object, ByVal e As EventArgs)
+        SelectCustomerButton(sender, e)
+    End Sub
+
+    Private Sub lCustomer_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs)
+        If e.Button = Windows.Forms.MouseButtons.Right Then SetContextMenuCustomer(sender, e)
     End Sub
 
     ''' <summary>

@@ -32,7 +32,7 @@ Public Class usrDeskClient
 
 
     Private Sub picTitle_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles picTitle.Paint
-        Dim st As New [Shared].cTools
+        Dim st As New cTools
         st.DrawText(e, mCertificate.ClientNameTitle + " Tempus - Client", 1, 5, "Arial", 22, Brushes.White, FontStyle.Bold Or FontStyle.Italic)
         mForm.Text = mCertificate.ClientNameTitle + " Tempus - Desktop Client"
     End Sub

@@ -609,4 +609,14 @@ Public Class usrSchedule
         dtgInOut.Rows.Clear()
     End Sub
 
+
+    Private Sub ShowSchedule()
+    End Sub
+
+    Private Sub numYear_ValueChanged(ByVal sender As Object, ByVal e As EventArgs)
+    End Sub
+
+    Private Sub cmbMonth_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs)
+    End Sub
+
 End Class 'usrSchedule

@@ -520,4 +520,17 @@ Partial Public Class usrSettings
     fraLevels.Visible = False
   End Sub
 #End Region
+
+    Private Sub LoadProjectTypes()
+    End Sub
+
+    Private Sub LoadDeptList()
+    End Sub
+
+    Private Sub LoadUsers()
+    End Sub
+
+    Private Sub LoadTerminals()
+    End Sub
+
 End Class

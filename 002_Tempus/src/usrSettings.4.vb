@@ -417,7 +417,7 @@ Partial Public Class usrSettings
         mPasswordCE = Me.txtSQLCEpassword.Text
     End Sub
 
-    Private Sub usrSettings_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub usrSettings_LoadPanels(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' The same panel toggle runs on load and on every database option change, so the shown
         ' panels follow the selected option.
@@ -436,5 +436,9 @@ Partial Public Class usrSettings
     Private Sub optDbOLE_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optDbOLE.CheckedChanged
         TogglePanels()
     End Sub
+
+
+  Private Sub GetTerminalInfo()
+  End Sub
 
 End Class

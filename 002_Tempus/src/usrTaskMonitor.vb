@@ -1273,4 +1273,8 @@ Public Class usrTaskMonitor
 
 #End Region
 
+
+    Private Sub LoadProject()
+    End Sub
+
 End Class

@@ -441,4 +441,8 @@ Partial Public Class usrTerminal
 
     End Sub
 
+
+    Private Sub SyncSettings()
+    End Sub
+
 End Class

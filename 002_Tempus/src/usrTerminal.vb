@@ -53,9 +53,10 @@ Partial Public Class usrTerminal
     ''' </summary>
     Private WithEvents mCtlSettings As usrSettings = New usrSettings
     ''' <summary>
-    ''' Declared Private, so only code in this class can raise it or attach handlers to it.
+    ''' Public, so that frmTerminal can handle it.
     ''' </summary>
-    Private Event SetSize As SetSizeEventHandler
+    Public Event SetSize As SetSizeEventHandler
+    Public Delegate Sub SetSizeEventHandler(ByVal Width As Integer, ByVal Height As Integer)
     Private mInError As Boolean = False
     Private mWasInError As Boolean = False
 

@@ -660,4 +660,8 @@ Public Class usrTimeAnalyse
             MsgBox(c)
         End If
     End Sub
+
+    Public Sub LoadData(ByVal FilterPaidYN As cPunch.ShowPaidStatus, ByVal FilterBilledYN As cPunch.ShowBilledStatus, ByVal ProjectList As List(Of cProject), ByVal CustomerIDList As List(Of Integer))
+    End Sub
+
 End Class

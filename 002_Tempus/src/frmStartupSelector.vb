@@ -1,0 +1,3 @@
+Public Class frmStartupSelector
+    Inherits Form
+End Class
