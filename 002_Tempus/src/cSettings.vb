@@ -1,28 +1,264 @@
 Imports Elrovo.DLL
 
+''' <summary>
+''' The company and business settings. They are kept in row 1 of the Settings table that frmAttach
+''' creates: the properties serialized in the Settings column, the logo in Logo and the time of the
+''' last save in DateSet (the terminals reload when it changes).
+''' </summary>
 Public Class cSettings
+    Private mCompanyName As String
+    Private mAddress As String
+    Private mTown As String
+    Private mState As String
+    Private mZip As String
+    Private mCountry As String
+    Private mPhone As String
+    Private mFax As String
+    Private mWebsite As String
+    Private mCodeClient As String
+    Private mCodeSecurity As String
+    Private mOvertimeWeekHour As Integer
+    Private mINfromSch As Boolean
+    Private mOUTfromSch As Boolean
+    Private mOverflowAutoOut As Boolean
+    Private mRemLate As Integer
+    Private mDateSet As Date
+
+    Public Property CompanyName() As String
+        Get
+            Return mCompanyName
+        End Get
+        Set(ByVal value As String)
+            mCompanyName = value
+        End Set
+    End Property
+    Public Property Address() As String
+        Get
+            Return mAddress
+        End Get
+        Set(ByVal value As String)
+            mAddress = value
+        End Set
+    End Property
+    Public Property Town() As String
+        Get
+            Return mTown
+        End Get
+        Set(ByVal value As String)
+            mTown = value
+        End Set
+    End Property
+    Public Property State() As String
+        Get
+            Return mState
+        End Get
+        Set(ByVal value As String)
+            mState = value
+        End Set
+    End Property
+    Public Property Zip() As String
+        Get
+            Return mZip
+        End Get
+        Set(ByVal value As String)
+            mZip = value
+        End Set
+    End Property
+    Public Property Country() As String
+        Get
+            Return mCountry
+        End Get
+        Set(ByVal value As String)
+            mCountry = value
+        End Set
+    End Property
+    Public Property Phone() As String
+        Get
+            Return mPhone
+        End Get
+        Set(ByVal value As String)
+            mPhone = value
+        End Set
+    End Property
+    Public Property Fax() As String
+        Get
+            Return mFax
+        End Get
+        Set(ByVal value As String)
+            mFax = value
+        End Set
+    End Property
+    Public Property Website() As String
+        Get
+            Return mWebsite
+        End Get
+        Set(ByVal value As String)
+            mWebsite = value
+        End Set
+    End Property
+    Public Property CodeClient() As String
+        Get
+            Return mCodeClient
+        End Get
+        Set(ByVal value As String)
+            mCodeClient = value
+        End Set
+    End Property
+    Public Property CodeSecurity() As String
+        Get
+            Return mCodeSecurity
+        End Get
+        Set(ByVal value As String)
+            mCodeSecurity = value
+        End Set
+    End Property
+    Public Property OvertimeWeekHour() As Integer
+        Get
+            Return mOvertimeWeekHour
+        End Get
+        Set(ByVal value As Integer)
+            mOvertimeWeekHour = value
+        End Set
+    End Property
+    Public Property INfromSch() As Boolean
+        Get
+            Return mINfromSch
+        End Get
+        Set(ByVal value As Boolean)
+            mINfromSch = value
+        End Set
+    End Property
+    Public Property OUTfromSch() As Boolean
+        Get
+            Return mOUTfromSch
+        End Get
+        Set(ByVal value As Boolean)
+            mOUTfromSch = value
+        End Set
+    End Property
+    Public Property OverflowAutoOut() As Boolean
+        Get
+            Return mOverflowAutoOut
+        End Get
+        Set(ByVal value As Boolean)
+            mOverflowAutoOut = value
+        End Set
+    End Property
+    Public Property RemLate() As Integer
+        Get
+            Return mRemLate
+        End Get
+        Set(ByVal value As Integer)
+            mRemLate = value
+        End Set
+    End Property
+    Public Property DateSet() As Date
+        Get
+            Return mDateSet
+        End Get
+        Set(ByVal value As Date)
+            mDateSet = value
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' Reads the settings from the Settings table and, when the settings screen is given, shows
+    ''' them in its controls.
+    ''' </summary>
     Public Sub LoadSettings(Optional ByVal SettingsControl As usrSettings = Nothing)
+        Dim lSQL As New cSQL(cSQL.ServerType.SQLServer)
+        Dim lFields As New List(Of String)
+        Dim lRow As cDataRow
+        Dim lXml As New cXml
+        Dim lStored As Object = New cSettings
+
+        lFields.Add("Settings")
+        lFields.Add("DateSet")
+        lSQL.AutoConnect()
+        lRow = lSQL.SelectData("Settings", lFields, "WHERE ID=1").GetRow(0)
+
+        ' frmAttach inserts row 1 with an empty Settings text, which leaves the defaults.
+        If lRow.GetData("Settings").Value & "" <> "" Then
+            lXml.Deserialize(lRow.GetData("Settings").Value, lStored)
+            For Each pInfo As Reflection.PropertyInfo In GetType(cSettings).GetProperties()
+                pInfo.SetValue(Me, pInfo.GetValue(lStored, Nothing), Nothing)
+            Next
+        End If
+        If IsDate(lRow.GetData("DateSet").Value) Then mDateSet = lRow.GetData("DateSet").Value
+
+        If SettingsControl IsNot Nothing Then
+            With SettingsControl
+                .txtCompanyName.Text = mCompanyName
+                .txtAddress.Text = mAddress
+                .txtTown.Text = mTown
+                .txtState.Text = mState
+                .txtZip.Text = mZip
+                .txtCountry.Text = mCountry
+                .txtPhone.Text = mPhone
+                .txtFax.Text = mFax
+                .txtWebSite.Text = mWebsite
+                .txtCodeClient.Text = mCodeClient
+                .txtSecurityCode.Text = mCodeSecurity
+                .txtOvertimeWeekHour.Text = mOvertimeWeekHour
+                .chkINfromSch.Checked = mINfromSch
+                .chkOUTfromSch.Checked = mOUTfromSch
+                .chkOverflowAutoOut.Checked = mOverflowAutoOut
+                .txtRemLate.Text = mRemLate
+            End With
+        End If
     End Sub
+
+    ''' <summary>
+    ''' Takes the settings from the settings screen and writes them to row 1 of the Settings table
+    ''' with a new DateSet. The logo is written by the screen itself.
+    ''' </summary>
     Public Sub SaveSettings(ByVal SettingsControl As usrSettings)
+        Dim lSQL As New cSQL(cSQL.ServerType.SQLServer)
+        Dim lFields As New List(Of FieldValue)
+        Dim lXml As New cXml
+
+        With SettingsControl
+            mCompanyName = .txtCompanyName.Text
+            mAddress = .txtAddress.Text
+            mTown = .txtTown.Text
+            mState = .txtState.Text
+            mZip = .txtZip.Text
+            mCountry = .txtCountry.Text
+            mPhone = .txtPhone.Text
+            mFax = .txtFax.Text
+            mWebsite = .txtWebSite.Text
+            mCodeClient = .txtCodeClient.Text
+            mCodeSecurity = .txtSecurityCode.Text
+            ' Val reads an empty or non-numeric box as 0.
+            mOvertimeWeekHour = Val(.txtOvertimeWeekHour.Text)
+            mINfromSch = .chkINfromSch.Checked
+            mOUTfromSch = .chkOUTfromSch.Checked
+            mOverflowAutoOut = .chkOverflowAutoOut.Checked
+            mRemLate = Val(.txtRemLate.Text)
+        End With
+        mDateSet = Now
+
+        lFields.Add(New FieldValue("Settings", FieldValue.FieldTYPEOF.StringType, lXml.Serialize(Me), 4000))
+        lFields.Add(New FieldValue("DateSet", FieldValue.FieldTYPEOF.DateType, mDateSet))
+        lSQL.AutoConnect()
+        lSQL.Update("Settings", lFields, New FieldValue("ID", FieldValue.FieldTYPEOF.IntegerType, 1))
     End Sub
+
+    ''' <summary>
+    ''' The logo saved in row 1 of the Settings table, or the built-in logo while none is saved.
+    ''' </summary>
     Public Function GetLogo() As Image
-        Return Nothing
+        Dim lSQL As New cSQL(cSQL.ServerType.SQLServer)
+        Dim lFields As New List(Of String)
+        Dim lLogo As Object
+
+        lFields.Add("Logo")
+        lSQL.AutoConnect()
+        lLogo = lSQL.SelectData("Settings", lFields, "WHERE ID=1").GetRow(0).GetData("Logo").Value
+        If TypeOf lLogo Is Image Then
+            Return lLogo
+        Else
+            Return My.Resources.ResShared.imgLogoM
+        End If
     End Function
-    Public Property Address As String
-    Public Property CodeClient As String
-    Public Property CodeSecurity As String
-    Public Property CompanyName As String
-    Public Property Country As String
-    Public Property DateSet As Date
-    Public Property Fax As String
-    Public Property INfromSch As Boolean
-    Public Property OUTfromSch As Boolean
-    Public Property OverflowAutoOut As Boolean
-    Public Property OvertimeWeekHour As Integer
-    Public Property Phone As String
-    Public Property RemLate As Integer
-    Public Property State As String
-    Public Property Town As String
-    Public Property Website As String
-    Public Property Zip As String
 End Class

@@ -252,7 +252,7 @@ Partial Public Class usrProject
         Next
     End Sub
 
-    Private Sub btnSaveProject_Click(ByVal sender As System.Windows.Forms.Button, ByVal e As System.EventArgs)
+    Private Sub btnSaveProject_Click(ByVal sender As System.Windows.Forms.Button, ByVal e As System.EventArgs) Handles btnSaveProject.Click
         SaveCurrentChildProject()
 
         SelectProject(mProject.ID, sender)

@@ -355,6 +355,13 @@ Partial Public Class usrSettings
     'Update the list
     LoadDeptList()
   End Sub
+  Private Sub LoadDeptList()
+    mListDept = mDept.GetList
+    lstDepartementsList.Items.Clear()
+    For Each lDept As cDept In mListDept
+      lstDepartementsList.Items.Add(lDept.Name)
+    Next
+  End Sub
 #End Region
 
 #Region "Settings - Picture Box"
@@ -487,6 +494,27 @@ Partial Public Class usrSettings
     Next
 
   End Sub
+  Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
+    dtgWorkPeriod.Rows.Add()
+    ' A tag of -1 marks a row that has no stored ID yet. The day starts on the first item, since
+    ' SaveWorkPeriods stores the item's index.
+    dtgWorkPeriod.Rows(dtgWorkPeriod.Rows.Count - 1).Tag = -1
+    dtgWorkPeriod.Rows(dtgWorkPeriod.Rows.Count - 1).Cells(1).Value = colDay.Items(0)
+  End Sub
+  Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
+    If dtgWorkPeriod.SelectedCells.Count = 0 Then Exit Sub
+
+    ' Only the name is blanked: the next save deletes the rows that have an ID and no name.
+    For iCell = 0 To dtgWorkPeriod.SelectedCells.Count - 1
+      dtgWorkPeriod.Rows(dtgWorkPeriod.SelectedCells(iCell).RowIndex).Cells(0).Value = ""
+    Next
+  End Sub
+  Private Sub dtgWorkPeriod_RowEnter(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles dtgWorkPeriod.RowEnter
+    btnDelete.Enabled = True
+  End Sub
+  Private Sub dtgWorkPeriod_CellContentClick(ByVal sender As System.Object, ByVal e As DataGridViewCellEventArgs) Handles dtgWorkPeriod.CellContentClick
+
+  End Sub
   Private Sub btnCancelSettings_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancelSettings.Click
     ' The same empty-source test keeps the panel open until a database is configured.
     If mLocalSettings.SQLCEFilename = "" And mLocalSettings.OLEFilename = "" And mLocalSettings.SQLDatabaseSource = "" Then
@@ -519,18 +547,161 @@ Partial Public Class usrSettings
   Private Sub btnGridCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGridCancel.Click
     fraLevels.Visible = False
   End Sub
+  Private Sub LoadProjectTypes()
+    mListLevels = mProjectType.GetList
+    ' The combo items are in the same order as mListLevels.
+    cboTypeProject.Items.Clear()
+    For Each lType As cProjectType In mListLevels
+      cboTypeProject.Items.Add(lType.Name)
+    Next
+    lstLevels.Items.Clear()
+    fraContentLevel.Enabled = False
+    fraLevels.Visible = False
+  End Sub
+  Private Sub ReloadLevels()
+    ' Reselecting the type refills lstLevels through cboTypeProject_SelectedIndexChanged.
+    Dim lIndex As Integer = cboTypeProject.SelectedIndex
+    LoadProjectTypes()
+    cboTypeProject.SelectedIndex = lIndex
+  End Sub
+  Private Sub cboTypeProject_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboTypeProject.SelectedIndexChanged
+    If cboTypeProject.SelectedIndex < 0 Then Exit Sub
+
+    mCurrentLevelID = mListLevels(cboTypeProject.SelectedIndex).LevelID
+    txtProjectTypeName.Text = mListLevels(cboTypeProject.SelectedIndex).Name
+    txtJobPrefix.Text = mListLevels(cboTypeProject.SelectedIndex).Prefix
+    ' One entry per level, in Level order, so an entry's index is its Level.
+    lstLevels.Items.Clear()
+    For Each lLevel As cProjectType In mProjectType.GetLevels(mCurrentLevelID)
+      lstLevels.Items.Add(lLevel.Name)
+    Next
+    fraContentLevel.Enabled = True
+    fraLevels.Visible = False
+  End Sub
+  Private Sub lstLevels_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstLevels.SelectedIndexChanged
+    mCurrentLevel = lstLevels.SelectedIndex
+  End Sub
+  Private Sub btnProjectNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnProjectNew.Click
+    cboTypeProject.SelectedIndex = -1
+    txtProjectTypeName.Text = ""
+    lstLevels.Items.Clear()
+    fraContentLevel.Enabled = False
+    fraLevels.Visible = False
+    txtProjectTypeName.Focus()
+  End Sub
+  Private Sub btnProjectCreate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnProjectCreate.Click
+    If txtProjectTypeName.Text = "" Then Exit Sub
+
+    ' A type is the Level 0 row of a new hierarchy; its empty DefaultLevel is the row that
+    ' SavePrefix and GetNextJobNumber use.
+    Dim lType As New cProjectType
+    lType.ID = -1
+    lType.LevelID = mProjectType.GetLastLevelID + 1
+    lType.Level = 0
+    lType.Name = txtProjectTypeName.Text
+    lType.DefaultLevel = ""
+    lType.Prefix = ""
+    mProjectType.SaveProjectType(lType)
+
+    ' GetList lists the types by LevelID, so the new one is the last.
+    LoadProjectTypes()
+    cboTypeProject.SelectedIndex = cboTypeProject.Items.Count - 1
+  End Sub
+  Private Sub btnProjectDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnProjectDelete.Click
+    If cboTypeProject.SelectedIndex < 0 Then Exit Sub
+
+    If MsgBox("Voulez-vous supprimer le type de projet '" & cboTypeProject.Text & "' et tous ses niveaux?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "Suppression") = MsgBoxResult.Yes Then
+      For Each lLevel As cProjectType In mProjectType.GetLevels(mCurrentLevelID)
+        mProjectType.DeleteLevel(mCurrentLevelID, lLevel.Level)
+      Next
+      LoadProjectTypes()
+      txtProjectTypeName.Text = ""
+    End If
+  End Sub
+  Private Sub btnAlterLevel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAlterLevel.Click
+    If lstLevels.SelectedIndex < 0 Then Exit Sub
+
+    fraLevels.Visible = True
+    mCurrentLevel = lstLevels.SelectedIndex
+    txtLevelName.Text = lstLevels.SelectedItem
+    dtgDefaultLevels.Rows.Clear()
+    ' The level's own row has an empty DefaultLevel and is kept in mProjectType for the save (a
+    ' level without one is saved as new); the other rows are its default sub-levels, one grid row
+    ' each with its ID in the Tag.
+    mInsertNew = True
+    For Each lType As cProjectType In mProjectType.GetDefaultLevels(mCurrentLevelID, mCurrentLevel)
+      If lType.DefaultLevel = "" Then
+        mInsertNew = False
+        mProjectType = lType
+        txtLevelNamePlurial.Text = lType.NamePlurial
+        If lType.IconIndex < lstIcons.Items.Count Then lstIcons.Items(lType.IconIndex).Selected = True
+      Else
+        dtgDefaultLevels.Rows.Add(lType.DefaultLevel, lType.PcTime, lType.ProductionOrder, lType.Auto)
+        dtgDefaultLevels.Rows(dtgDefaultLevels.Rows.Count - 1).Tag = lType.ID
+      End If
+    Next
+  End Sub
+  Private Sub btnDeleteLevel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDeleteLevel.Click
+    If lstLevels.SelectedIndex < 0 Then Exit Sub
+
+    If MsgBox("Voulez-vous supprimer le niveau '" & lstLevels.SelectedItem & "' et ses éléments par défaut?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "Suppression") = MsgBoxResult.Yes Then
+      mProjectType.DeleteLevel(mCurrentLevelID, mCurrentLevel)
+      ReloadLevels()
+    End If
+  End Sub
+  Private Sub btnAddNewSubLevel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddNewSubLevel.Click
+    dtgDefaultLevels.Rows.Add()
+    ' A tag of -1 marks a row that has no stored ID yet.
+    dtgDefaultLevels.Rows(dtgDefaultLevels.Rows.Count - 1).Tag = -1
+  End Sub
+  Private Sub btnDeleteSublevel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDeleteSublevel.Click
+    If dtgDefaultLevels.CurrentRow Is Nothing Then Exit Sub
+
+    If dtgDefaultLevels.CurrentRow.Tag > 0 Then
+      Dim lDefault As New cProjectType
+      lDefault.ID = dtgDefaultLevels.CurrentRow.Tag
+      lDefault.LevelID = mCurrentLevelID
+      lDefault.Level = mCurrentLevel
+      mProjectType.DeleteDefaultLevel(lDefault)
+    End If
+    dtgDefaultLevels.Rows.Remove(dtgDefaultLevels.CurrentRow)
+  End Sub
+  Private Sub btnGridSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGridSave.Click
+    ' A new level gets ID -1 so that SaveProjectType inserts it; an altered one keeps the row
+    ' that btnAlterLevel_Click read.
+    If mInsertNew Then
+      mProjectType = New cProjectType
+      mProjectType.ID = -1
+      mProjectType.LevelID = mCurrentLevelID
+      mProjectType.Level = mCurrentLevel
+      mProjectType.DefaultLevel = ""
+    End If
+    mProjectType.Name = txtLevelName.Text
+    mProjectType.NamePlurial = txtLevelNamePlurial.Text
+    If lstIcons.SelectedIndices.Count > 0 Then mProjectType.IconIndex = lstIcons.SelectedIndices(0)
+    mProjectType.SaveProjectType(mProjectType)
+
+    ' Each default row takes the level's icon and plural, as SaveDefaultLevel stores them from
+    ' the child.
+    For Each lRow As DataGridViewRow In dtgDefaultLevels.Rows
+      Dim lDefault As New cProjectType
+      lDefault.ID = lRow.Tag
+      lDefault.Name = lRow.Cells(0).Value
+      lDefault.PcTime = Val(lRow.Cells(1).Value & "")
+      lDefault.ProductionOrder = Val(lRow.Cells(2).Value & "")
+      lDefault.Auto = CBool(lRow.Cells(3).Value)
+      lDefault.IconIndex = mProjectType.IconIndex
+      lDefault.NamePlurial = mProjectType.NamePlurial
+      mProjectType.SaveDefaultLevel(mCurrentLevelID, mCurrentLevel, mProjectType, lDefault)
+    Next
+
+    fraLevels.Visible = False
+    ReloadLevels()
+  End Sub
+  Private Sub dtgDefaultLevels_CellContentClick(ByVal sender As System.Object, ByVal e As DataGridViewCellEventArgs) Handles dtgDefaultLevels.CellContentClick
+    ' A tick in the "Auto." column is committed at once, so that a save right after keeps it.
+    dtgDefaultLevels.CommitEdit(DataGridViewDataErrorContexts.Commit)
+  End Sub
 #End Region
-
-    Private Sub LoadProjectTypes()
-    End Sub
-
-    Private Sub LoadDeptList()
-    End Sub
-
-    Private Sub LoadUsers()
-    End Sub
-
-    Private Sub LoadTerminals()
-    End Sub
 
 End Class

@@ -101,6 +101,170 @@ Partial Public Class usrSettings
 
     End Sub
 
+    Private Sub btnChangeDateTime_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnChangeDateTime.Click
+        ' The terminal takes the manager's time, sent in the sortable format that parses in any
+        ' culture.
+        SendTerminalCommand(cRPCcommand.RpcCommand.ChangeDateTime, Now.ToString("s"))
+    End Sub
+
+    Private Sub btnRestart_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRestart.Click
+        If MsgBox("Voulez-vous redémarrer l'application du terminal?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "Redémarrage") = MsgBoxResult.Yes Then
+            SendTerminalCommand(cRPCcommand.RpcCommand.RestartApplication, "")
+        End If
+    End Sub
+
+    Private Sub btnUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUpdate.Click
+        SendTerminalCommand(cRPCcommand.RpcCommand.Update, "")
+    End Sub
+
+    ''' <summary>
+    ''' Sends one command to the selected terminal as btnLock_Click does, shows the result in
+    ''' lblCommand and reads the terminal's state again.
+    ''' </summary>
+    Private Sub SendTerminalCommand(ByVal Command As cRPCcommand.RpcCommand, ByVal Value As String)
+
+        If mTerminal Is Nothing Then Exit Sub
+
+        Try
+            Dim myRpcClient As cRpcClient = New cRpcClient
+            Dim myXml As New cXml
+
+            Dim myCommand = New cRPCcommand
+            Dim myResponse = New cRPCcommand
+
+            myCommand.Command = Command
+            myCommand.Value = Value
+
+            myRpcClient.Init(mTerminal.IP, 8000)
+            myXml.Deserialize(myRpcClient.SendMessage(myXml.Serialize(myCommand), True), myResponse)
+
+            If myResponse.Success Then
+                Me.lblCommand.Text = "Terminé"
+            Else
+                Me.lblCommand.Text = "REFUSÉ / ÉCHEC"
+            End If
+
+        Catch ex As Exception
+            MsgBox(ex.Message, vbExclamation, mTerminal.IP)
+        End Try
+
+        Call GetTerminalInfo()
+
+    End Sub
+
+    ''' <summary>
+    ''' Asks the selected terminal for its lock state, clock, MAC address and version and shows
+    ''' the answers. As in btnQueryAll_Click, only terminals are contacted.
+    ''' </summary>
+    Private Sub GetTerminalInfo()
+
+        If mTerminal Is Nothing Then Exit Sub
+
+        lblTerminalState.Text = "-"
+        lblTerminalTime.Text = "-"
+        lblTerminalMAC.Text = "-"
+        lblSoftVersion.Text = "-"
+        If Not mTerminal.IsTerminal Then Exit Sub
+
+        Try
+            Dim myRpcClient As New cRpcClient
+            Dim myXml As New cXml
+            Dim myCommand As New cRPCcommand
+            Dim myResponse As New cRPCcommand
+
+            lblTerminalState.Text = "En attente du terminal.."
+            Application.DoEvents()
+
+            myRpcClient.Init(mTerminal.IP, 8000)
+
+            myCommand.Command = cRPCcommand.RpcCommand.GetLockState
+            myXml.Deserialize(myRpcClient.SendMessage(myXml.Serialize(myCommand), True), myResponse)
+            ' btnLock_Click sends Unlock or Lock from this state.
+            mTerminalLocked = myResponse.IsLocked
+            If Not myResponse.Success Then
+                lblTerminalState.Text = "REFUSÉ / ÉCHEC"
+            ElseIf mTerminalLocked Then
+                lblTerminalState.Text = "Verrouillé"
+                btnLock.Text = "Déverrouiller"
+            Else
+                lblTerminalState.Text = "En service"
+                btnLock.Text = "Verrouiller"
+            End If
+
+            myCommand.Command = cRPCcommand.RpcCommand.GetDateTime
+            myXml.Deserialize(myRpcClient.SendMessage(myXml.Serialize(myCommand), True), myResponse)
+            lblTerminalTime.Text = myResponse.Value
+
+            myCommand.Command = cRPCcommand.RpcCommand.GetMacAddress
+            myXml.Deserialize(myRpcClient.SendMessage(myXml.Serialize(myCommand), True), myResponse)
+            lblTerminalMAC.Text = myResponse.Value
+
+            myCommand.Command = cRPCcommand.RpcCommand.GetVersion
+            myXml.Deserialize(myRpcClient.SendMessage(myXml.Serialize(myCommand), True), myResponse)
+            lblSoftVersion.Text = myResponse.Value
+
+        Catch ex As Exception
+            lblTerminalState.Text = "Hors ligne"
+        End Try
+
+    End Sub
+
+    Private Sub LoadTerminals()
+
+        Dim myTerminal As New cTerminal
+
+        ' The grid rows are in the same order as mListTerminals.
+        mListTerminals = myTerminal.GetList(False)
+        dtgTerminals.Rows.Clear()
+
+        For Each myTerminal In mListTerminals
+            dtgTerminals.Rows.Add(myTerminal.Name, myTerminal.IP, IIf(myTerminal.IsTerminal, "Terminal", "Poste client"), myTerminal.Details, Not myTerminal.IsInactive)
+        Next
+
+    End Sub
+
+    Private Sub dtgTerminals_CellClick(ByVal sender As System.Object, ByVal e As DataGridViewCellEventArgs) Handles dtgTerminals.CellClick
+
+        ' A click on the column headers has row -1.
+        If e.RowIndex < 0 Then Exit Sub
+
+        mTerminal = mListTerminals(e.RowIndex)
+        lblTerminalName.Text = mTerminal.Name
+        lblTerminalIP.Text = mTerminal.IP
+        txtTermDetails.Text = mTerminal.Details
+        grpTerminalInfo.Enabled = True
+
+        Call GetTerminalInfo()
+
+    End Sub
+
+    Private Sub dtgTerminals_CellContentClick(ByVal sender As System.Object, ByVal e As DataGridViewCellEventArgs) Handles dtgTerminals.CellContentClick
+        ' The grid is read-only and CellClick, raised for the same click, selects the terminal.
+    End Sub
+
+    Private Sub btnTerminalDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTerminalDelete.Click
+
+        If mTerminal Is Nothing Then Exit Sub
+
+        If MsgBox("Voulez-vous supprimer le terminal '" & mTerminal.Name & "' de la liste?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "Suppression") = MsgBoxResult.Yes Then
+            mTerminal.Delete()
+            mTerminal = Nothing
+            grpTerminalInfo.Enabled = False
+            LoadTerminals()
+        End If
+
+    End Sub
+
+    Private Sub btnTermSaveDetails_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTermSaveDetails.Click
+
+        If mTerminal Is Nothing Then Exit Sub
+
+        mTerminal.Details = txtTermDetails.Text
+        mTerminal.Save()
+        LoadTerminals()
+
+    End Sub
+
 #End Region
 
 #Region "Job/ task prefix settings"
@@ -108,6 +272,16 @@ Partial Public Class usrSettings
     Private Sub btnSaveJobPrefix_Click(ByVal sender As System.Object, ByVal e As EventArgs) Handles btnSaveJobPrefix.Click
         ' The text is saved exactly as typed, empty included, against the current level.
         mProjectType.SavePrefix(mCurrentLevelID, txtJobPrefix.Text)
+    End Sub
+
+#End Region
+
+#Region "Licence"
+
+    Private Sub btnCheckCodeClient_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCheckCodeClient.Click
+        ' CheckCodeClient shows the answer itself.
+        Dim myRegistration As New cRegistration
+        myRegistration.CheckCodeClient(txtCodeClient.Text, txtSecurityCode.Text)
     End Sub
 
 #End Region
@@ -349,6 +523,116 @@ Partial Public Class usrSettings
 
 #End Region
 
+#Region "Users"
+
+    Private Sub LoadUsers()
+
+        ' The list items are in the same order as mListUser.
+        mListUser = mUser.GetList
+        lstUsers.Items.Clear()
+        For Each myUser As cUser In mListUser
+            lstUsers.Items.Add(myUser.UserName)
+        Next
+
+    End Sub
+
+    Private Sub lstUsers_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstUsers.Click
+
+        If lstUsers.SelectedIndex < 0 Then Exit Sub
+
+        ' GetList holds only the ID, name, password and Admin, so the user is read in full.
+        mUser = New cUser
+        mUser.LoadData(mListUser(lstUsers.SelectedIndex).ID)
+
+        txtUserName.Text = mUser.UserName
+        txtPassword.Text = mUser.Password
+        txtFirstName.Text = mUser.FirstName
+        txtLastName.Text = mUser.LastName
+        optAdministrator.Checked = mUser.Admin
+        optRh.Checked = Not mUser.Admin
+        chkEmployee.Checked = mUser.AddEmployee
+        chkTreatment.Checked = mUser.Treatment
+        chkAlter.Checked = mUser.AlterYN
+        chkSystem.Checked = mUser.System
+        chkTimeBank.Checked = mUser.TimeBank
+        grpUser.Enabled = True
+
+    End Sub
+
+    Private Sub BtnAddUser_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAddUser.Click
+
+        Dim myTools As New cTools
+
+        ' ID -1 makes SaveData insert the user.
+        mUser = New cUser
+        mUser.ID = -1
+        lstUsers.SelectedIndex = -1
+
+        myTools.ClearControlContent(grpUser)
+        myTools.ClearControlContent(grpAut)
+        optRh.Checked = True
+        grpUser.Enabled = True
+        txtUserName.Focus()
+
+    End Sub
+
+    Private Sub btnSaveUser_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveUser.Click
+
+        mUser.UserName = txtUserName.Text
+        mUser.Password = txtPassword.Text
+        mUser.FirstName = txtFirstName.Text
+        mUser.LastName = txtLastName.Text
+        mUser.Admin = optAdministrator.Checked
+        mUser.AddEmployee = chkEmployee.Checked
+        mUser.Treatment = chkTreatment.Checked
+        mUser.AlterYN = chkAlter.Checked
+        mUser.System = chkSystem.Checked
+        mUser.TimeBank = chkTimeBank.Checked
+
+        ' SaveData returns the new ID of an inserted user, so a second save updates it.
+        mUser.ID = mUser.SaveData()
+
+        LoadUsers()
+        lstUsers.SelectedIndex = mListUser.FindIndex(Function(myUser) myUser.ID = mUser.ID)
+
+    End Sub
+
+    Private Sub btnDeleteUser_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDeleteUser.Click
+
+        If MsgBox("Voulez-vous supprimer l'usager '" & mUser.UserName & "'?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "Suppression") = MsgBoxResult.Yes Then
+
+            ' cUser refuses to delete the last administrator while other users remain.
+            Try
+                mUser.Delete()
+            Catch ex As Exception
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Suppression")
+                Exit Sub
+            End Try
+
+            LoadUsers()
+            grpUser.Enabled = False
+
+        End If
+
+    End Sub
+
+    Private Sub lnkShowPassword_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkShowPassword.LinkClicked
+
+        ' The designer sets a bullet; no character shows the password.
+        If txtPassword.PasswordChar = ChrW(0) Then
+            txtPassword.PasswordChar = ChrW(8226)
+            lnkShowPassword.Text = "Afficher le mot de passe"
+        Else
+            txtPassword.PasswordChar = ChrW(0)
+            lnkShowPassword.Text = "Masquer le mot de passe"
+        End If
+
+    End Sub
+
+    Private Sub chkEmployee_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkEmployee.CheckedChanged
+        mUser.AddEmployee = chkEmployee.Checked
+    End Sub
+
     Private Sub optRh_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optRh.CheckedChanged
 
         ' Late binding through Object sets Enabled, so each checkbox in grpAut is usable only
@@ -362,6 +646,8 @@ Partial Public Class usrSettings
         Next
 
     End Sub
+
+#End Region
 
     Public Delegate Sub UpdateSettingsEventHandler()
 
@@ -436,9 +722,5 @@ Partial Public Class usrSettings
     Private Sub optDbOLE_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optDbOLE.CheckedChanged
         TogglePanels()
     End Sub
-
-
-  Private Sub GetTerminalInfo()
-  End Sub
 
 End Class
