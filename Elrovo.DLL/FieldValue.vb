@@ -4,6 +4,7 @@
 Public Class FieldValue
 
     ' The numbers matter: the program assigns 0 (integer), 1 (auto-increment key) and 6 (image).
+    ' 2 is a string of a given length, 3 a text of any length (what a String property becomes).
     Public Enum FieldTYPEOF
         [INT] = 0
         INT1 = 0
@@ -26,8 +27,8 @@ Public Class FieldValue
         [String] = 2
         StringField = 2
         StringType = 2
-        txt = 2
-        Text = 2
+        txt = 3
+        Text = 3
         Character = 2
         FLD_DATETIME = 4
         dtime = 4

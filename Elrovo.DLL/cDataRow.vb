@@ -14,8 +14,11 @@ Public Class cDataRow
         End Set
     End Property
 
+    ''' <summary>
+    ''' The column of that name, whatever its case; Nothing when the row has none.
+    ''' </summary>
     Public Function GetData(ByVal FieldName As String) As FieldValue
-        Throw New NotImplementedException
+        Return mDataRow.Find(Function(f) String.Compare(f.Field, FieldName, True) = 0)
     End Function
 
 End Class

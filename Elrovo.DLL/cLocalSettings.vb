@@ -30,13 +30,59 @@ Public Class cLocalSettings
         mSettingsFolder = SettingsFolder
     End Sub
 
+    ''' <summary>
+    ''' Reads the Name=Value lines of settings.ini into the properties of those names. Without the
+    ''' file every property stays empty.
+    ''' </summary>
     Public Sub LoadSettings()
-        Throw New NotImplementedException
+        If Not IO.File.Exists(SettingsFile) Then Exit Sub
+
+        For Each lLine As String In IO.File.ReadAllLines(SettingsFile)
+            Dim lPosition As Integer = lLine.IndexOf("="c)
+            If lPosition > 0 Then
+                Dim oProperty As Reflection.PropertyInfo = Me.GetType.GetProperty(lLine.Substring(0, lPosition).Trim)
+                Dim lValue As String = lLine.Substring(lPosition + 1).Trim
+                If oProperty IsNot Nothing Then
+                    If oProperty.PropertyType.IsEnum Then
+                        oProperty.SetValue(Me, [Enum].Parse(oProperty.PropertyType, lValue), Nothing)
+                    Else
+                        oProperty.SetValue(Me, lValue, Nothing)
+                    End If
+                End If
+            End If
+        Next
     End Sub
 
+    ''' <summary>
+    ''' Writes every property as a Name=Value line (the enumerations as numbers).
+    ''' </summary>
     Public Sub SaveSettings()
-        Throw New NotImplementedException
+        Dim lLines As New List(Of String)
+
+        For Each oProperty As Reflection.PropertyInfo In Me.GetType.GetProperties
+            If oProperty.PropertyType.IsEnum Then
+                lLines.Add(oProperty.Name & "=" & CInt(oProperty.GetValue(Me, Nothing)).ToString)
+            Else
+                lLines.Add(oProperty.Name & "=" & oProperty.GetValue(Me, Nothing))
+            End If
+        Next
+        IO.File.WriteAllLines(SettingsFile, lLines.ToArray)
     End Sub
+
+    ''' <summary>
+    ''' The callers pass the program's folder built from its CodeBase: "C:\...\" on Windows,
+    ''' "file:/.../bin/...\" under Mono. Without a folder, the folder of this library,
+    ''' which lies beside the program.
+    ''' </summary>
+    Private Function SettingsFile() As String
+        Dim lFolder As String = mSettingsFolder
+
+        If lFolder = "" Then lFolder = IO.Path.GetDirectoryName(GetType(cLocalSettings).Assembly.Location)
+        If lFolder.StartsWith("file:") Then lFolder = lFolder.Substring(5)
+        If IO.Path.DirectorySeparatorChar = "/"c Then lFolder = Replace(lFolder, "\", "/")
+
+        Return IO.Path.Combine(lFolder, "settings.ini")
+    End Function
 
     Public Property DatabaseServerType() As cSQL.ServerType
         Get

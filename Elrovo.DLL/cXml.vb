@@ -4,15 +4,32 @@
 Public Class cXml
 
     Public Function Serialize(ByVal Obj As Object) As String
-        Throw New NotImplementedException
+        Using oWriter As New IO.StringWriter
+            Dim oSerializer As New Xml.Serialization.XmlSerializer(Obj.GetType)
+            oSerializer.Serialize(oWriter, Obj)
+            Return oWriter.ToString
+        End Using
     End Function
 
+    ''' <summary>
+    ''' Obj is replaced by the object the text describes, of the same type as Obj.
+    ''' </summary>
     Public Sub Deserialize(ByVal XmlText As String, ByRef Obj As Object)
-        Throw New NotImplementedException
+        Using oReader As New IO.StringReader(XmlText)
+            Dim oSerializer As New Xml.Serialization.XmlSerializer(Obj.GetType)
+            Obj = oSerializer.Deserialize(oReader)
+        End Using
     End Sub
 
+    ''' <summary>
+    ''' A failed write throws only when ThrowOnError is True.
+    ''' </summary>
     Public Sub SerializeToFile(ByVal Obj As Object, ByVal FileName As String, ByVal ThrowOnError As Boolean)
-        Throw New NotImplementedException
+        Try
+            IO.File.WriteAllText(FileName, Serialize(Obj))
+        Catch ex As Exception
+            If ThrowOnError Then Throw
+        End Try
     End Sub
 
 End Class
