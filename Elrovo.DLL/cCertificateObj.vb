@@ -15,7 +15,8 @@ Public Class cCertificateObj
     Protected mRevocated As Boolean
     Protected mMessage As String
     Protected mAudit As Boolean
-    Public mClientNameTitle As String
+    ' Public for cCertificate's copy from another instance; XML carries it as ClientNameTitle only.
+    <Xml.Serialization.XmlIgnore()> Public mClientNameTitle As String
     Protected mDateDownloaded As Date
 
     Public Property MaxEmployees() As Integer
