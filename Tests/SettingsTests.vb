@@ -15,8 +15,8 @@ Public Class SettingsTests
         If Not mTablesMade Then
             ' frmAttach's own "Exécuter"; once the tables exist it ends without its message.
             Dim lAttach As New frmAttach
-            Invoke(lAttach, "ListScenario")
-            AnswerMessageBoxes(Sub() Invoke(lAttach, "btnRun_Click", Nothing, EventArgs.Empty))
+            Raise(lAttach, "OnLoad", EventArgs.Empty)
+            AnswerMessageBoxes(Sub() Click(lAttach, "btnRun"))
             mTablesMade = True
         End If
     End Sub
@@ -26,12 +26,12 @@ Public Class SettingsTests
         Dim lScreen As usrSettings = OpenScreen()
         Dim lName As String = "u" & Guid.NewGuid.ToString("N").Substring(0, 8)
 
-        Invoke(lScreen, "BtnAddUser_Click", Nothing, EventArgs.Empty)
+        Click(lScreen, "BtnAddUser")
         Find(Of TextBox)(lScreen, "txtUserName").Text = lName
         Find(Of TextBox)(lScreen, "txtPassword").Text = "secret"
         Find(Of TextBox)(lScreen, "txtFirstName").Text = "Marie"
         Find(Of CheckBox)(lScreen, "chkTreatment").Checked = True
-        Invoke(lScreen, "btnSaveUser_Click", Nothing, EventArgs.Empty)
+        Click(lScreen, "btnSaveUser")
 
         Dim lUsers As ListBox = Find(Of ListBox)(lScreen, "lstUsers")
         Assert.Equal(lName, lUsers.SelectedItem)
@@ -40,12 +40,12 @@ Public Class SettingsTests
         lScreen = OpenScreen()
         lUsers = Find(Of ListBox)(lScreen, "lstUsers")
         lUsers.SelectedIndex = lUsers.Items.IndexOf(lName)
-        Invoke(lScreen, "lstUsers_Click", Nothing, EventArgs.Empty)
+        Click(lScreen, "lstUsers")
         Assert.Equal("Marie", Find(Of TextBox)(lScreen, "txtFirstName").Text)
         Assert.True(Find(Of CheckBox)(lScreen, "chkTreatment").Checked)
         Assert.True(Find(Of RadioButton)(lScreen, "optRh").Checked)
 
-        AnswerMessageBoxes(Sub() Invoke(lScreen, "btnDeleteUser_Click", Nothing, EventArgs.Empty))
+        AnswerMessageBoxes(Sub() Click(lScreen, "btnDeleteUser"))
         Assert.DoesNotContain(lName, lUsers.Items.Cast(Of String))
         Assert.DoesNotContain(New cUser().GetList(), Function(u) u.UserName = lName)
     End Sub
@@ -61,8 +61,8 @@ Public Class SettingsTests
 
         Dim lUsers As ListBox = Find(Of ListBox)(lScreen, "lstUsers")
         lUsers.SelectedIndex = lUsers.Items.IndexOf("chef")
-        Invoke(lScreen, "lstUsers_Click", Nothing, EventArgs.Empty)
-        Dim lShown As List(Of String) = AnswerMessageBoxes(Sub() Invoke(lScreen, "btnDeleteUser_Click", Nothing, EventArgs.Empty))
+        Click(lScreen, "lstUsers")
+        Dim lShown As List(Of String) = AnswerMessageBoxes(Sub() Click(lScreen, "btnDeleteUser"))
 
         Assert.Contains(lShown, Function(t) t.Contains("seul compte administrateur"))
         Assert.Contains("chef", lUsers.Items.Cast(Of String))
@@ -75,7 +75,7 @@ Public Class SettingsTests
         Dim lName As String = "p" & Guid.NewGuid.ToString("N").Substring(0, 8)
         Dim lGrid As DataGridView = Find(Of DataGridView)(lScreen, "dtgWorkPeriod")
 
-        Invoke(lScreen, "btnAdd_Click", Nothing, EventArgs.Empty)
+        Click(lScreen, "btnAdd")
         Dim lRow As DataGridViewRow = lGrid.Rows(lGrid.Rows.Count - 1)
         lRow.Cells(0).Value = lName
         lRow.Cells(1).Value = "Lundi"
@@ -92,7 +92,7 @@ Public Class SettingsTests
         lScreen = OpenScreen()
         lGrid = Find(Of DataGridView)(lScreen, "dtgWorkPeriod")
         lGrid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(0).Value) = lName).Cells(0).Selected = True
-        Invoke(lScreen, "btnDelete_Click", Nothing, EventArgs.Empty)
+        Click(lScreen, "btnDelete")
         SaveScreen(lScreen)
         Assert.DoesNotContain(New cWorkPeriod().LoadList(), Function(w) w.Name = lName)
     End Sub
@@ -104,9 +104,9 @@ Public Class SettingsTests
         Dim lTypes As ComboBox = Find(Of ComboBox)(lScreen, "cboTypeProject")
         Dim lLevels As ListBox = Find(Of ListBox)(lScreen, "lstLevels")
 
-        Invoke(lScreen, "btnProjectNew_Click", Nothing, EventArgs.Empty)
+        Click(lScreen, "btnProjectNew")
         Find(Of TextBox)(lScreen, "txtProjectTypeName").Text = lName
-        Invoke(lScreen, "btnProjectCreate_Click", Nothing, EventArgs.Empty)
+        Click(lScreen, "btnProjectCreate")
         Assert.Equal(lName, lTypes.Text)
         Dim lLevelID As Integer = New cProjectType().GetList().Single(Function(t) t.Name = lName).LevelID
 
@@ -119,12 +119,12 @@ Public Class SettingsTests
 
         ' The level editor reads the defaults back.
         lLevels.SelectedIndex = 1
-        Invoke(lScreen, "btnAlterLevel_Click", Nothing, EventArgs.Empty)
+        Click(lScreen, "btnAlterLevel")
         Assert.Equal({"Plan", "Montage"}, Find(Of DataGridView)(lScreen, "dtgDefaultLevels").Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value)))
-        Invoke(lScreen, "btnGridCancel_Click", Nothing, EventArgs.Empty)
+        Click(lScreen, "btnGridCancel")
 
         lLevels.SelectedIndex = 2
-        AnswerMessageBoxes(Sub() Invoke(lScreen, "btnDeleteLevel_Click", Nothing, EventArgs.Empty))
+        AnswerMessageBoxes(Sub() Click(lScreen, "btnDeleteLevel"))
         Assert.Equal({lName, "Phase"}, lLevels.Items.Cast(Of String))
         Assert.Empty(New cProjectType().GetDefaultLevels(lLevelID, 2))
     End Sub
@@ -137,17 +137,17 @@ Public Class SettingsTests
         Dim lGrid As DataGridView = Find(Of DataGridView)(lScreen, "dtgTerminals")
         Dim lIndex As Integer = lGrid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(0).Value) = lName).Index
 
-        Invoke(lScreen, "dtgTerminals_CellClick", Nothing, New DataGridViewCellEventArgs(0, lIndex))
+        Raise(lGrid, "OnCellClick", New DataGridViewCellEventArgs(0, lIndex))
         Assert.Equal(lName, Find(Of Label)(lScreen, "lblTerminalName").Text)
         Find(Of TextBox)(lScreen, "txtTermDetails").Text = "Entrée nord"
-        Invoke(lScreen, "btnTermSaveDetails_Click", Nothing, EventArgs.Empty)
+        Click(lScreen, "btnTermSaveDetails")
 
         Dim lTerminal As New cTerminal
         lTerminal.Load(lName)
         Assert.Equal("Entrée nord", lTerminal.Details)
         Assert.Equal("Entrée nord", lGrid.Rows(lIndex).Cells(3).Value)
 
-        AnswerMessageBoxes(Sub() Invoke(lScreen, "btnTerminalDelete_Click", Nothing, EventArgs.Empty))
+        AnswerMessageBoxes(Sub() Click(lScreen, "btnTerminalDelete"))
         Assert.DoesNotContain(lGrid.Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells(0).Value) = lName)
     End Sub
 
@@ -191,42 +191,47 @@ Public Class SettingsTests
     ''' </summary>
     Private Function OpenScreen() As usrSettings
         Dim lScreen As New usrSettings
-        Assert.Empty(AnswerMessageBoxes(Sub() Invoke(lScreen, "LoadSettings")))
+        Assert.Empty(AnswerMessageBoxes(Sub() Raise(lScreen, "OnLoad", EventArgs.Empty)))
         Return lScreen
     End Function
 
     ''' <summary>The screen's "Enregistrer"; a message box shown fails the test.</summary>
     Private Sub SaveScreen(ByVal Screen As usrSettings)
-        Assert.Empty(AnswerMessageBoxes(Sub() Invoke(Screen, "btnSaveSettings_Click_1", Nothing, EventArgs.Empty)))
+        Assert.Empty(AnswerMessageBoxes(Sub() Click(Screen, "btnSaveSettings")))
     End Sub
 
     Private Sub AddUser(ByVal Screen As usrSettings, ByVal Name As String, ByVal Admin As Boolean)
-        Invoke(Screen, "BtnAddUser_Click", Nothing, EventArgs.Empty)
+        Click(Screen, "BtnAddUser")
         Find(Of TextBox)(Screen, "txtUserName").Text = Name
         Find(Of RadioButton)(Screen, "optAdministrator").Checked = Admin
-        Invoke(Screen, "btnSaveUser_Click", Nothing, EventArgs.Empty)
+        Click(Screen, "btnSaveUser")
     End Sub
 
     ''' <summary>"Ajouter un Niveau" with its default sub-levels (40 % of the time for the first).</summary>
     Private Sub AddLevel(ByVal Screen As usrSettings, ByVal Name As String, ByVal ParamArray Defaults() As String)
         Dim lGrid As DataGridView = Find(Of DataGridView)(Screen, "dtgDefaultLevels")
-        Invoke(Screen, "btnAddLevel_Click", Nothing, EventArgs.Empty)
+        Click(Screen, "btnAddLevel")
         Find(Of TextBox)(Screen, "txtLevelName").Text = Name
         For i As Integer = 0 To Defaults.Length - 1
-            Invoke(Screen, "btnAddNewSubLevel_Click", Nothing, EventArgs.Empty)
+            Click(Screen, "btnAddNewSubLevel")
             lGrid.Rows(i).Cells(0).Value = Defaults(i)
             lGrid.Rows(i).Cells(1).Value = IIf(i = 0, "40", "60")
             lGrid.Rows(i).Cells(2).Value = i + 1
         Next
-        Invoke(Screen, "btnGridSave_Click", Nothing, EventArgs.Empty)
+        Click(Screen, "btnGridSave")
     End Sub
 
     Private Shared Function Find(Of T As Control)(ByVal Screen As Control, ByVal Name As String) As T
         Return CType(Screen.Controls.Find(Name, True)(0), T)
     End Function
 
-    Private Shared Sub Invoke(ByVal Target As Object, ByVal Name As String, ByVal ParamArray Args() As Object)
-        Target.GetType().GetMethod(Name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(Target, Args)
+    ''' <summary>Raises the named control's Click event, as a click does.</summary>
+    Private Shared Sub Click(ByVal Screen As Control, ByVal Name As String)
+        Raise(Screen.Controls.Find(Name, True)(0), "OnClick", EventArgs.Empty)
+    End Sub
+
+    Private Shared Sub Raise(ByVal Target As Control, ByVal OnEvent As String, ByVal Args As EventArgs)
+        Target.GetType().GetMethod(OnEvent, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Target, {Args})
     End Sub
 
     ''' <summary>
