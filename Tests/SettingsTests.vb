@@ -183,6 +183,36 @@ Public Class SettingsTests
         Assert.True(lSettings.DateSet >= lBefore)
     End Sub
 
+    <Fact>
+    Public Sub ProjectEditorSavesANewElementWithItsSaveButton()
+        Dim lType As New cProjectType
+        lType.ID = -1
+        lType.LevelID = lType.GetLastLevelID + 1
+        lType.Name = "Projet"
+        lType.DefaultLevel = ""
+        lType.SaveProjectType(lType)
+        lType.Level = 1
+        lType.Name = "Lot"
+        lType.SaveProjectType(lType)
+
+        Dim lEditor As New usrProject
+        Raise(lEditor, "OnLoad", EventArgs.Empty)
+        Dim lTypes As ComboBox = Find(Of ComboBox)(lEditor, "cboTypeProject")
+        lTypes.SelectedIndex = lTypes.Items.Count - 1
+        Click(lEditor, "btnCreateProject")
+        Find(Of TextBox)(lEditor, "txtProjectTitle").Text = "Cuisine Tremblay"
+        Click(lEditor, "btnMainSave")
+
+        Dim lTree As TreeView = Find(Of TreeView)(lEditor, "treProjectContent")
+        lTree.SelectedNode = lTree.Nodes(0)
+        Raise(lTree, "OnAfterSelect", New TreeViewEventArgs(lTree.Nodes(0)))
+        Click(lEditor, "btnAddItem")
+        Find(Of TextBox)(lEditor, "txtElementTitle").Text = "Armoires"
+        Click(lEditor, "btnSaveProject")
+
+        Assert.Equal("Armoires", lTree.Nodes(0).Nodes.Cast(Of TreeNode).Single().Text)
+    End Sub
+
     ' ---- helpers
 
     ''' <summary>
