@@ -52,9 +52,10 @@ Public Class SettingsTests
 
     <Fact>
     Public Sub LastAdministratorIsNotDeletedWhileOtherUsersRemain()
+        ' The rule needs a single administrator in the table.
         Dim lSQL As New cSQL
         lSQL.AutoConnect()
-        lSQL.Delete("cUser")
+        lSQL.Delete("cUser", "WHERE Admin<>0")
         Dim lScreen As usrSettings = OpenScreen()
         AddUser(lScreen, "chef", True)
         AddUser(lScreen, "commis", False)
@@ -193,6 +194,7 @@ Public Class SettingsTests
         lType.SaveProjectType(lType)
         lType.Level = 1
         lType.Name = "Lot"
+        lType.DefaultLevel = Nothing
         lType.SaveProjectType(lType)
 
         Dim lEditor As New usrProject

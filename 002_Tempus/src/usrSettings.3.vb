@@ -625,7 +625,7 @@ Partial Public Class usrSettings
     mCurrentLevel = lstLevels.SelectedIndex
     txtLevelName.Text = lstLevels.SelectedItem
     dtgDefaultLevels.Rows.Clear()
-    ' The level's own row has an empty DefaultLevel and is kept in mProjectType for the save (a
+    ' The level's own row has no DefaultLevel and is kept in mProjectType for the save (a
     ' level without one is saved as new); the other rows are its default sub-levels, one grid row
     ' each with its ID in the Tag.
     mInsertNew = True
@@ -667,14 +667,14 @@ Partial Public Class usrSettings
     dtgDefaultLevels.Rows.Remove(dtgDefaultLevels.CurrentRow)
   End Sub
   Private Sub btnGridSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGridSave.Click
-    ' A new level gets ID -1 so that SaveProjectType inserts it; an altered one keeps the row
-    ' that btnAlterLevel_Click read.
+    ' A new level gets ID -1 so that SaveProjectType inserts it, and no DefaultLevel, so that
+    ' the lists of default sub-levels (usrProject) pass over its row. An altered level keeps the
+    ' row that btnAlterLevel_Click read.
     If mInsertNew Then
       mProjectType = New cProjectType
       mProjectType.ID = -1
       mProjectType.LevelID = mCurrentLevelID
       mProjectType.Level = mCurrentLevel
-      mProjectType.DefaultLevel = ""
     End If
     mProjectType.Name = txtLevelName.Text
     mProjectType.NamePlurial = txtLevelNamePlurial.Text
