@@ -215,6 +215,27 @@ Public Class SettingsTests
         Assert.Equal("Armoires", lTree.Nodes(0).Nodes.Cast(Of TreeNode).Single().Text)
     End Sub
 
+    <Fact>
+    Public Sub LogoPickedInThePictureBrowserFitsTheLogoBox()
+        Dim lScreen As New usrSettings
+        Dim lTimer As New Timer
+        lTimer.Interval = 50
+        ' In the browser that "Sélectionner" opens, a 400 × 100 picture is chosen.
+        AddHandler lTimer.Tick, Sub()
+                                    Dim lForm As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Text = "Logo" AndAlso f.Visible)
+                                    If lForm Is Nothing Then Exit Sub
+                                    lTimer.Stop()
+                                    Dim lBrowser As usrPictureBrowser = lForm.Controls.OfType(Of usrPictureBrowser).Single()
+                                    GetType(usrPictureBrowser).GetField("mImage", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(lBrowser, New Bitmap(400, 100))
+                                    Raise(GetType(usrPictureBrowser).GetProperty("btnSelect", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(lBrowser), "OnClick", EventArgs.Empty)
+                                End Sub
+        lTimer.Start()
+        Click(lScreen, "btnSelectLogo")
+        lTimer.Dispose()
+
+        Assert.Equal(New Size(180, 45), lScreen.picLogo.Image.Size)
+    End Sub
+
     ' ---- helpers
 
     ''' <summary>
