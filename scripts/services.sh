@@ -25,3 +25,12 @@ if ! lpstat -p PDF >/dev/null 2>&1; then
   lpadmin -p PDF -v cups-pdf:/ -E -P /usr/share/ppd/cups-pdf/CUPS-PDF_opt.ppd
 fi
 lpadmin -d PDF
+
+# The licence stand-in (stubs/LicenceServer, always refuses) on 127.0.0.1:8765, the endpoint of
+# App.config; built here first on a clean clone.
+LICENCE=$(cd "$(dirname "$0")/.." && pwd)/stubs/LicenceServer
+if ! (exec 3<>/dev/tcp/127.0.0.1/8765) 2>/dev/null; then
+  [ -f "$LICENCE/bin/Debug/net48/LicenceServer.exe" ] || dotnet build "$LICENCE/LicenceServer.vbproj" -nologo -v q
+  (mono "$LICENCE/bin/Debug/net48/LicenceServer.exe" 8765 >/tmp/licence-server.log 2>&1 &)
+  for i in $(seq 1 30); do (exec 3<>/dev/tcp/127.0.0.1/8765) 2>/dev/null && break; sleep 1; done
+fi
