@@ -109,14 +109,14 @@ Public Class cRegistration
         Try
             CertificateString = GetCert.GetCertificate(Settings.CodeClient, Settings.CodeSecurity, IsCertificate)
 
-            'Read the received certificate
-            Xml.Deserialize(CertificateString, CertificateCurrent)
-
             'Check if we have received a valid certificate
             If Not IsCertificate Then
                 Success = False
                 Return "Aucun certificat trouvé. Veuillez-vous assurer que votre CodeClient est valide."
             End If
+
+            'Read the received certificate
+            Xml.Deserialize(CertificateString, CertificateCurrent)
 
             'We know we've downloaded it.
             CertificateCurrent.DateDownloaded = Now
