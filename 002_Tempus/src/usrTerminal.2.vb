@@ -24,6 +24,23 @@ Partial Public Class usrTerminal
 
     End Sub
 
+    Private Sub picTitle_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles picTitle.Click
+
+        ' frmTerminal_Deactivate clicks here to take the focus back: it goes to the current input.
+        If pnlMAINHome.Visible Then
+            txtMat.Focus()
+        ElseIf pnlMAINmsg.Visible Then
+            txtMatSISO.Focus()
+        ElseIf pnlMAINproject.Visible Then
+            txtProject.Focus()
+        ElseIf pnlPassword.Visible Then
+            txtPassword.Focus()
+        Else
+            Me.Focus()
+        End If
+
+    End Sub
+
 
     Private Sub CenterPanel(ByRef Panel As Panel)
 
@@ -83,12 +100,20 @@ Partial Public Class usrTerminal
         ' stored hour differs from the current hour.
         If mCertDate.Ticks = 0 Or mCertDate.Hour <> Now.Hour Then
 
-            mCertificate.GetCertificate()
+            mCertDate = Now
+
+            Try
+                mCertificate.GetCertificate()
+            Catch ex As Exception
+                ' No certificate stored: the title shows no client name and nothing is revoked.
+            End Try
             Me.picTitle.Refresh()
 
             If mCertificate.Revocated = True Then
 
                 mInError = True
+                ' The lock panel shows "Système suspendu" for a revoked certificate.
+                mIsLocked = True
 
             End If
         End If
@@ -442,7 +467,155 @@ Partial Public Class usrTerminal
     End Sub
 
 
+    ''' <summary>
+    ''' Runs every few idle seconds from the timer: the settings and the logo are loaded again when
+    ''' the manager saved them since (DateSet changed, or they can't be read), and the certificate
+    ''' is checked again once an hour.
+    ''' </summary>
     Private Sub SyncSettings()
+
+        Dim uSettings As New cSettings
+
+        Try
+            uSettings.LoadSettings(Nothing)
+        Catch ex As Exception
+        End Try
+
+        If uSettings.DateSet <> mLastDateSet Then
+            LoadSettings()
+        End If
+
+        ApplyCertificate()
+
     End Sub
+
+#Region "Remote commands"
+
+    ''' <summary>
+    ''' The manager's commands (usrSettings, terminal tab). The RPC server raises ExecCmd on its own
+    ''' thread and sends RetRpcCommand back once this returns, so the command runs on the control's
+    ''' thread.
+    ''' </summary>
+    Private Sub mRpcRemote_ExecCmd(ByVal RpcCommand As cRPCcommand, ByRef RetRpcCommand As cRPCcommand) Handles mRpcRemote.ExecCmd
+
+        Dim uRet As cRPCcommand = RetRpcCommand
+
+        If Me.InvokeRequired Then
+            Me.Invoke(New MethodInvoker(Sub() ExecuteRpcCommand(RpcCommand, uRet)))
+        Else
+            ExecuteRpcCommand(RpcCommand, uRet)
+        End If
+
+    End Sub
+
+    Private Sub ExecuteRpcCommand(ByVal RpcCommand As cRPCcommand, ByVal RetRpcCommand As cRPCcommand)
+
+        Dim bWindows As Boolean = (Environment.OSVersion.Platform = PlatformID.Win32NT)
+
+        RetRpcCommand.Command = RpcCommand.Command
+
+        Try
+            Select Case RpcCommand.Command
+
+                Case cRPCcommand.RpcCommand.GetDateTime
+                    RetRpcCommand.Value = Now.ToString
+                    RetRpcCommand.Success = True
+
+                Case cRPCcommand.RpcCommand.ChangeDateTime
+                    Dim uDate As Date = CDate(RpcCommand.Value)
+                    ' Setting the system clock needs the right to; without it the answer is a failure.
+                    If bWindows Then
+                        Today = uDate
+                        TimeOfDay = uDate
+                        RetRpcCommand.Success = True
+                    Else
+                        RetRpcCommand.Success = RunSystemCommand("date", "-s """ & uDate.ToString("yyyy-MM-dd HH:mm:ss") & """")
+                    End If
+                    RetRpcCommand.Value = Now.ToString
+
+                Case cRPCcommand.RpcCommand.Lock
+                    mIsLocked = True
+                    RetRpcCommand.Success = True
+
+                Case cRPCcommand.RpcCommand.Unlock
+                    ' A revoked certificate keeps the terminal locked.
+                    mIsLocked = mCertificate.Revocated
+                    RetRpcCommand.Success = Not mIsLocked
+
+                Case cRPCcommand.RpcCommand.GetLockState
+                    RetRpcCommand.Success = True
+
+                Case cRPCcommand.RpcCommand.GetMacAddress
+                    RetRpcCommand.Value = mTerminal.GetMacAddress
+                    RetRpcCommand.Success = True
+
+                Case cRPCcommand.RpcCommand.GetVersion
+                    RetRpcCommand.Value = My.Application.Info.Version.ToString
+                    RetRpcCommand.Success = True
+
+                Case cRPCcommand.RpcCommand.SendMessage
+                    ' Shown once the answer has left, so the manager does not wait for it to be closed.
+                    Me.BeginInvoke(New MethodInvoker(Sub() MsgBox(RpcCommand.Value, MsgBoxStyle.Information, "Message du gestionnaire")))
+                    RetRpcCommand.Success = True
+
+                Case cRPCcommand.RpcCommand.ExecuteFile
+                    Process.Start(RpcCommand.Value)
+                    RetRpcCommand.Success = True
+
+                Case cRPCcommand.RpcCommand.Update, cRPCcommand.RpcCommand.UpdateFromURL
+                    If RpcCommand.Command = cRPCcommand.RpcCommand.UpdateFromURL Then frmUpdater.URL = RpcCommand.Value
+                    frmUpdater.Show(Me.ParentForm)
+                    RetRpcCommand.Success = True
+
+                Case cRPCcommand.RpcCommand.RestartApplication, cRPCcommand.RpcCommand.ShutDownSoftware
+                    Dim bRestart As Boolean = (RpcCommand.Command = cRPCcommand.RpcCommand.RestartApplication)
+                    Me.BeginInvoke(New MethodInvoker(Sub() EndTerminal(bRestart)))
+                    RetRpcCommand.Success = True
+
+                Case cRPCcommand.RpcCommand.RestartComputer
+                    If bWindows Then
+                        RetRpcCommand.Success = RunSystemCommand("shutdown", "/r /t 0")
+                    Else
+                        RetRpcCommand.Success = RunSystemCommand("shutdown", "-r now")
+                    End If
+
+            End Select
+
+        Catch ex As Exception
+            RetRpcCommand.Value = ex.Message
+            RetRpcCommand.Success = False
+        End Try
+
+        RetRpcCommand.IsLocked = mIsLocked
+
+    End Sub
+
+    ''' <summary>
+    ''' Runs a command of the system and tells whether it succeeded.
+    ''' </summary>
+    Private Function RunSystemCommand(ByVal FileName As String, ByVal Arguments As String) As Boolean
+
+        Dim uStart As New ProcessStartInfo(FileName, Arguments)
+        uStart.UseShellExecute = False
+        uStart.CreateNoWindow = True
+
+        Dim uProcess As Process = Process.Start(uStart)
+        uProcess.WaitForExit()
+
+        Return uProcess.ExitCode = 0
+
+    End Function
+
+    Private Sub EndTerminal(ByVal Restart As Boolean)
+
+        ' Meanwhile the answer leaves for the manager.
+        Sleep(1000)
+
+        If Restart Then Application.Restart()
+        End
+
+    End Sub
+
+#End Region
 
 End Class

@@ -445,7 +445,7 @@ Partial Public Class usrTerminal
 
     End Sub
 
-    Private Sub txtMat_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtMat.KeyDown, txtMatSISO.KeyDown
+    Private Sub txtMat_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtMat.KeyDown, txtMatSISO.KeyDown, txtPassword.KeyDown
 
         mInnerDelay = 0
         If Me.pnlMAINHome.Visible = False Then
@@ -458,7 +458,7 @@ Partial Public Class usrTerminal
 
     End Sub
 
-    Private Sub txtMat_KeyUp(ByVal sender As System.Windows.Forms.TextBox, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtMat_KeyUp(ByVal sender As System.Windows.Forms.TextBox, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtMat.KeyUp, txtMatSISO.KeyUp
 
         Dim BadgeNotFoundMsg As String = String.Empty
         Dim PunchState As cPunch.PunchState
