@@ -42,6 +42,8 @@ Public Class frmTerminal
         End If
     End Sub
     Private Sub SetSize(ByVal Width As Integer, ByVal Height As Integer) Handles mTerminal.SetSize
+        ' A maximized window keeps its size; it must be a normal one to take the new size.
+        Me.WindowState = FormWindowState.Normal
         Me.Width = Width
         Me.Height = Height
     End Sub
