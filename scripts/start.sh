@@ -1,0 +1,14 @@
+#!/usr/bin/env bash
+# The README's start command: starts MariaDB and the PDF printer, builds the program when it is
+# missing or older than a source file, then runs Tempus.exe under Mono (under xvfb-run when there
+# is no display).
+set -e
+cd "$(dirname "$0")/.."
+bash scripts/services.sh
+exe=002_Tempus/src/bin/Debug/net48/Tempus.exe
+if [ ! -f "$exe" ] || [ -n "$(find 001_elrovopowerpacksvs Elrovo.DLL 002_Tempus/src -path '*/obj' -prune -o -path '*/bin' -prune -o -type f -newer "$exe" -print -quit)" ]; then
+  dotnet build Tempus.slnx -nologo -v q
+fi
+cd "$(dirname "$exe")"
+export MONO_IOMAP=all
+if [ -n "${DISPLAY:-}" ]; then exec mono Tempus.exe "$@"; else exec xvfb-run -a mono Tempus.exe "$@"; fi
