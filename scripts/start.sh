@@ -7,7 +7,7 @@ cd "$(dirname "$0")/.."
 bash scripts/services.sh
 exe=002_Tempus/src/bin/Debug/net48/Tempus.exe
 if [ ! -f "$exe" ] || [ -n "$(find 001_elrovopowerpacksvs Elrovo.DLL 002_Tempus/src -path '*/obj' -prune -o -path '*/bin' -prune -o -type f -newer "$exe" -print -quit)" ]; then
-  dotnet build Tempus.slnx -nologo -v q
+  dotnet build Tempus.slnx -nologo -v q && touch "$exe"
 fi
 cd "$(dirname "$exe")"
 export MONO_IOMAP=all
