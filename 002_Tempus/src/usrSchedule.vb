@@ -610,13 +610,94 @@ Public Class usrSchedule
     End Sub
 
 
+    ''' <summary>
+    ''' Draws one element per day in pnlSchedule: the seven days of the default week, or every day
+    ''' of the month chosen in cmbMonth/numYear, placed in its weekday column. Each element raises
+    ''' ClickToChange to ChangeSequence.
+    ''' </summary>
     Private Sub ShowSchedule()
+        Dim lCls As New cScheduleItem
+        Dim lHoliday As New cHoliday
+        Dim lHolidays As List(Of cHoliday)
+        Dim lListItems As List(Of cScheduleItem)
+        Dim lDayItems As List(Of cScheduleItem)
+        Dim lDate As Date
+        Dim lFirstCol As Integer
+        Dim EmpID As Integer
+
+        If mEmployee Is Nothing Then
+            EmpID = -1
+        Else
+            EmpID = mEmployee.ID
+        End If
+
+        pnlSchedule.Controls.Clear()
+        mSelectedInstance = Nothing
+
+        If optDefault.Checked Then
+            ' Default items are stored with WeekDay 0 (Sunday) to 6; the element takes WeekDay + 1.
+            For x As Integer = 0 To 6
+                If EmpID = -1 Then
+                    lListItems = lCls.LoadScheduleItemsDefaultForAllEmployees(x)
+                Else
+                    lListItems = lCls.LoadScheduleItemsDefault(EmpID, x)
+                End If
+                mScheduleElement = New usrScheduleElement(x + 1, True, lListItems)
+                mScheduleElement.ElementBackColor = mScheduleElement.BackColor
+                mScheduleElement.Left = 9 + x * (mScheduleElement.Width + 2)
+                mScheduleElement.Top = 10
+                AddHandler mScheduleElement.ClickToChange, AddressOf ChangeSequence
+                pnlSchedule.Controls.Add(mScheduleElement)
+            Next
+        Else
+            mCurrentMonthView = New Date(numYear.Value, cmbMonth.SelectedIndex + 1, 1)
+            mLastMonth = mCurrentMonthView.AddMonths(-1)
+            mNextMonth = mCurrentMonthView.AddMonths(1)
+
+            If EmpID = -1 Then
+                lListItems = lCls.LoadScheduleItemsForAllEmployees(mCurrentMonthView, mNextMonth.AddDays(-1), False)
+            Else
+                lListItems = lCls.LoadScheduleItems(EmpID, mCurrentMonthView, mNextMonth.AddDays(-1))
+            End If
+            lHolidays = lHoliday.GetHolidays(mCurrentMonthView.Year)
+
+            lnkLastMonth.Text = "<< " & MonthName(mLastMonth.Month)
+            lnkNextMonth.Text = MonthName(mNextMonth.Month) & " >>"
+            pnlSchedule.Controls.Add(lnkLastMonth)
+            pnlSchedule.Controls.Add(lnkNextMonth)
+
+            ' Column of the 1st of the month, Sunday being column 0.
+            lFirstCol = Weekday(mCurrentMonthView, FirstDayOfWeek.Sunday) - 1
+            lDate = mCurrentMonthView
+            Do While lDate < mNextMonth
+                lDayItems = New List(Of cScheduleItem)
+                For Each lItem As cScheduleItem In lListItems
+                    If lItem.DateSch.Date = lDate Then lDayItems.Add(lItem)
+                Next
+                mScheduleElement = New usrScheduleElement(lDate, lDayItems, lHolidays)
+                mScheduleElement.ElementBackColor = mScheduleElement.BackColor
+                mScheduleElement.Left = 9 + (Weekday(lDate, FirstDayOfWeek.Sunday) - 1) * (mScheduleElement.Width + 2)
+                mScheduleElement.Top = lnkLastMonth.Top + lnkLastMonth.Height + 4 + ((lDate.Day - 1 + lFirstCol) \ 7) * (mScheduleElement.Height + 2)
+                AddHandler mScheduleElement.ClickToChange, AddressOf ChangeSequence
+                pnlSchedule.Controls.Add(mScheduleElement)
+                lDate = lDate.AddDays(1)
+            Loop
+            lnkNextMonth.Left = 9 + 7 * (mScheduleElement.Width + 2) - lnkNextMonth.Width
+            lnkNextMonth.Top = lnkLastMonth.Top
+        End If
+
+        btnShowGDI.Enabled = True
+        btnPrint.Enabled = True
+        picTitle.Refresh()
+
     End Sub
 
     Private Sub numYear_ValueChanged(ByVal sender As Object, ByVal e As EventArgs)
+        If optDetailed.Checked And (mEmployee Is Nothing = False Or chkAll.Checked) Then ShowSchedule()
     End Sub
 
     Private Sub cmbMonth_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs)
+        If optDetailed.Checked And (mEmployee Is Nothing = False Or chkAll.Checked) Then ShowSchedule()
     End Sub
 
 End Class 'usrSchedule

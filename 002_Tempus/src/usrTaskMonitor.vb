@@ -1274,7 +1274,62 @@ Public Class usrTaskMonitor
 #End Region
 
 
+    ''' <summary>
+    ''' Rebuilds both grids for ProjectID (or for every active project when it is -2): the task
+    ''' tree with its worked time, present employees and progress, and the punch timeline between
+    ''' mTimePanStart and mTimePanEnd.
+    ''' </summary>
     Private Sub LoadProject()
+        Dim uProject As New cProject
+        Dim uPunch As New cPunch
+
+        If Not mSynchronize Then
+            dtgProject.Rows.Clear()
+            dtgMonitor.Rows.Clear()
+        End If
+        If mProjectID <= 0 And mProjectID <> AllActiveProject Then Exit Sub
+
+        LoadEmployees()
+        mImageList = mProjectType.GetImageList
+
+        If mProjectID = AllActiveProject Then
+            mListProjects = uProject.GetListProjects(cProject.ProjectActive.Active, False)
+        Else
+            uProject.ID = mProjectID
+            mListProjects = New List(Of cProject)
+            mListProjects.Add(uProject)
+        End If
+
+        For Each uListProject As cProject In mListProjects
+            ' The whole tree with the time of all its punches, open punches marking who works now
+            mProject = uProject.GetProject(uListProject.ID, True)
+            mProjectTypeLevels = mProjectType.GetLevels(mProject.ProjectTypeID)
+
+            '   TIME SCALE
+            If chkToday.Checked Then
+                mTimePanStart = Now.Date
+                mTimePanEnd = Now.Date.AddDays(1)
+            ElseIf chkMonitorSpanAuto.Checked Then
+                mTimePanStart = dtpMonitorStart.Value.Date
+                mTimePanEnd = dtpMonitorEnd.Value.Date.AddDays(1)
+            ElseIf chkFullSpan.Checked Then
+                ' Zoom on the activity of the project
+                mTimePanStart = mProject.FirstIN
+                mTimePanEnd = mProject.LastIN
+            Else
+                mTimePanStart = mProject.TimeStart
+                mTimePanEnd = mProject.DateRequired
+            End If
+            ' An unset or inverted end draws the scale up to a day after now
+            If mTimePanEnd <= mTimePanStart Then mTimePanEnd = New Date(Now.Ticks + TimeSpan.TicksPerDay)
+
+            mListPunch = uPunch.GetProjectHistory(mTimePanStart, mTimePanEnd, mProject.ID, mProject.ProjectMasterID, Nothing)
+
+            ShowProjectInGrid(dtgProject)
+            ShowProjectInGrid(dtgMonitor)
+        Next
+
+        picTitle.Refresh()
     End Sub
 
 End Class

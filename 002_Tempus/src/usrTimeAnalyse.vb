@@ -662,6 +662,114 @@ Public Class usrTimeAnalyse
     End Sub
 
     Public Sub LoadData(ByVal FilterPaidYN As cPunch.ShowPaidStatus, ByVal FilterBilledYN As cPunch.ShowBilledStatus, ByVal ProjectList As List(Of cProject), ByVal CustomerIDList As List(Of Integer))
+        Dim uListProjectID As New List(Of Integer)
+        Dim uProject As New cProject
+        Dim uHoliday As New cHoliday
+        Dim uBankCalc As New cTimeBank
+        Dim uCustomer As hCustomers
+        Dim uInPeriod As Boolean
+
+        ' Kept for ReLoadData
+        mFilterPaidYN = FilterPaidYN
+        mFilterBilledYN = FilterBilledYN
+        mProjectList = ProjectList
+        mFilterCustomerList = CustomerIDList
+
+        mSettings.LoadSettings()
+        mEmployee.LoadEmployee(mEmployeeID, True)
+
+        ' The projects of the list are master projects: the punches are matched on their ProjectMasterID
+        For Each uProj As cProject In ProjectList
+            uListProjectID.Add(uProj.ID)
+        Next
+        ' A report limited to some projects or customers is not the whole pay of the employee
+        mIsPartialReport = (ProjectList.Count > 0 Or CustomerIDList.Count > 0)
+        If mIsPartialReport Then
+            lblWarning.Text = "Rapport partiel (projets ou clients choisis): les heures ne seront pas inscrites comme 'Traitées'."
+        Else
+            lblWarning.Text = ""
+        End If
+
+        mListPunch = mPunch.GetPunchHistory(mEmployeeID, mTimeFrom, mTimeTo, -1, uListProjectID, Nothing, CustomerIDList, Nothing, FilterPaidYN, FilterBilledYN)
+        mContainsData = (mListPunch.Count > 0)
+
+        'PERIODES DE TEMPS
+        mDefaultPeriodList = mWorkPeriod.LoadList()
+        mPunchPeriodList.Clear()
+        For Each uPeriod As cWorkPeriod In mDefaultPeriodList
+            mPunchPeriodList.Add(New cPeriodTime(uPeriod.ID))
+        Next
+
+        mTimeSpan = New TimeSpan
+        dtgTable.Rows.Clear()
+        For Each uPunch As cPunch In mListPunch
+            dtgTable.Rows.Add()
+            With dtgTable.Rows(dtgTable.Rows.Count - 1)
+                .Tag = uPunch.ID
+                .Cells(0).Value = WeekdayName(Weekday(uPunch.TimeIN, FirstDayOfWeek.Sunday), False, FirstDayOfWeek.Sunday)
+                .Cells(1).Value = uPunch.TimeIN.ToShortDateString & " " & uPunch.TimeIN.ToShortTimeString
+                ' A punch still open has no end and no time yet
+                If Not uPunch.IsAlive Then
+                    .Cells(2).Value = uPunch.TimeOUT.ToShortDateString & " " & uPunch.TimeOUT.ToShortTimeString
+                    .Cells(3).Value = mTool.ConvTimeToString(uPunch.TimeWorked)
+                End If
+                If uPunch.ProjectMasterID > 0 Then .Cells(4).Value = uProject.GetJobNumber(uPunch.ProjectMasterID)
+                .Cells(5).Value = uPunch.Details
+                .Cells(6).Value = uPunch.PaidYN
+                .Cells(7).Value = uPunch.BilledYN
+                If uPunch.CustomerID > 0 Then
+                    uCustomer = New hCustomers
+                    uCustomer.LoadCustomerInfo(uPunch.CustomerID)
+                    .Cells(8).Value = uCustomer.Info_Name
+                End If
+                .Cells(9).Value = "Corriger"
+            End With
+
+            If Not uPunch.IsAlive Then
+                mTool.AddTime(mTimeSpan, uPunch.TimeWorked)
+                ' Day of a period: 0 every day, 1 to 7 Sunday to Saturday, 8 weekdays, 9 weekend
+                For Each uPeriod As cWorkPeriod In mDefaultPeriodList
+                    Select Case uPeriod.Day
+                        Case usrSettings.WorkPeriod.AllDays
+                            uInPeriod = True
+                        Case usrSettings.WorkPeriod.WeekDays
+                            uInPeriod = (Weekday(uPunch.TimeIN, FirstDayOfWeek.Sunday) >= 2 And Weekday(uPunch.TimeIN, FirstDayOfWeek.Sunday) <= 6)
+                        Case usrSettings.WorkPeriod.WeekEnd
+                            uInPeriod = (Weekday(uPunch.TimeIN, FirstDayOfWeek.Sunday) = 1 Or Weekday(uPunch.TimeIN, FirstDayOfWeek.Sunday) = 7)
+                        Case Else
+                            uInPeriod = (Weekday(uPunch.TimeIN, FirstDayOfWeek.Sunday) = uPeriod.Day)
+                    End Select
+                    If uInPeriod Then
+                        AddTimeInPeriodList(uPeriod.ID, GetTimeInSequence(uPunch.TimeIN, uPunch.TimeOUT, uPeriod.TimeStart, uPeriod.TimeEnd))
+                    End If
+                Next
+            End If
+        Next
+
+        'FÉRIÉS (01 septembre 2010)
+        mHolidayTimeWorkedPAY = New TimeSpan
+        mHolidayTimeHolidayPAY = New TimeSpan
+        mHolidayTimeWorkedBANK = New TimeSpan
+        mHolidayHolidayBANK = New TimeSpan
+        uHoliday.FetchTimeHoliday(mEmployee, mListPunch, mListHolidays, mTimeFrom, mTimeTo, mHolidayTimeWorkedPAY, mHolidayTimeHolidayPAY, mHolidayTimeWorkedBANK, mHolidayHolidayBANK)
+        mHoliday = mHolidayTimeHolidayPAY.Add(mHolidayTimeWorkedPAY)
+
+        ' BANQUE D'HEURES: simulated as the printing will apply it when the hours are treated
+        mTimeBank = New TimeSpan
+        If Not mIsPartialReport And mPunch.AllUnPaid(mListPunch) Then
+            Try
+                uBankCalc.CalculTimeBank(mEmployee, mListPunch, mTimeFrom, mTimeTo, mTimeBank, "", False)
+            Catch ex As Exception
+                mTimeBank = New TimeSpan
+            End Try
+        End If
+        mTimeTotal = mTimeSpan.Add(mHoliday).Subtract(mTimeBank)
+        mTimeBank = mTimeBank.Add(mHolidayHolidayBANK).Add(mHolidayTimeWorkedBANK)
+
+        lblTimeComp.Text = mTool.ConvTimeToString(mTimeSpan)
+        lblTimeHoliday.Text = mTool.ConvTimeToString(mHoliday)
+        lblTimeBank.Text = (mTimeBank.Days * 24 + mTimeBank.Hours).ToString & ":" & (mTimeBank.Minutes).ToString.PadLeft(2, "0"c).Replace("-", "")
+        lblTimeTotal.Text = mTool.ConvTimeToString(mTimeTotal)
     End Sub
 
 End Class
