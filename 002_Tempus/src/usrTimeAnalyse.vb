@@ -663,7 +663,7 @@ Public Class usrTimeAnalyse
 
     Public Sub LoadData(ByVal FilterPaidYN As cPunch.ShowPaidStatus, ByVal FilterBilledYN As cPunch.ShowBilledStatus, ByVal ProjectList As List(Of cProject), ByVal CustomerIDList As List(Of Integer))
         Dim uListProjectID As New List(Of Integer)
-        Dim uProject As New cProject
+        Dim uProjects As List(Of cProject)
         Dim uHoliday As New cHoliday
         Dim uBankCalc As New cTimeBank
         Dim uCustomer As hCustomers
@@ -700,6 +700,9 @@ Public Class usrTimeAnalyse
             mPunchPeriodList.Add(New cPeriodTime(uPeriod.ID))
         Next
 
+        ' Master projects, for the job number of each punch
+        uProjects = New cProject().GetListProjects(cProject.ProjectActive.Both, False)
+
         mTimeSpan = New TimeSpan
         dtgTable.Rows.Clear()
         For Each uPunch As cPunch In mListPunch
@@ -713,7 +716,9 @@ Public Class usrTimeAnalyse
                     .Cells(2).Value = uPunch.TimeOUT.ToShortDateString & " " & uPunch.TimeOUT.ToShortTimeString
                     .Cells(3).Value = mTool.ConvTimeToString(uPunch.TimeWorked)
                 End If
-                If uPunch.ProjectMasterID > 0 Then .Cells(4).Value = uProject.GetJobNumber(uPunch.ProjectMasterID)
+                For Each uProj As cProject In uProjects
+                    If uProj.ID = uPunch.ProjectMasterID Then .Cells(4).Value = uProj.JobNumber
+                Next
                 .Cells(5).Value = uPunch.Details
                 .Cells(6).Value = uPunch.PaidYN
                 .Cells(7).Value = uPunch.BilledYN

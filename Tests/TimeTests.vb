@@ -1,0 +1,287 @@
+Imports System.Reflection
+Imports Elrovo.DLL
+
+''' <summary>
+''' Holidays, punches, the time report (usrTimeAnalyse.LoadData), the month schedule
+''' (usrSchedule.ShowSchedule) and the production monitor (usrTaskMonitor.LoadProject), against
+''' the database of TEMPUS_TEST_DB. Each test owns its employee IDs, years and job numbers.
+''' </summary>
+Public Class TimeTests
+
+    Private Shared mTablesReady As Boolean = False
+
+    ''' <summary>
+    ''' The tables are made the way frmAttach makes them, by CreateTableByObject (its grid rows
+    ''' come from ListScenario; the row index only carries the status text).
+    ''' </summary>
+    Private Shared Sub CreateTables()
+        If mTablesReady Then Return
+        Dim oAttach As New frmAttach
+        Dim oSQL As New cSQL
+        oSQL.AutoConnect()
+        GetType(frmAttach).GetMethod("ListScenario", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(oAttach, Nothing)
+        For Each oType As Type In New Type() {GetType(cEmployee), GetType(cProject), GetType(cProjectType), GetType(cPunch), GetType(cScheduleItem), GetType(cTransaction), GetType(cWorkPeriod), GetType(hCustomers), GetType(cHoliday)}
+            oAttach.CreateTableByObject(oSQL, oType, False, 100, 0)
+        Next
+        mTablesReady = True
+    End Sub
+
+    ''' <summary>
+    ''' cEmployee.Save is behind the licence, so the row is put in directly, as the program's
+    ''' classes write rows. Its earlier punches and schedule items are removed.
+    ''' </summary>
+    Private Shared Sub PutEmployee(ByVal ID As Integer, Optional ByVal HolidayHours As Integer = 0)
+        CreateTables()
+        Dim oSQL As New cSQL
+        Dim oFields As New List(Of FieldValue)
+        oSQL.AutoConnect()
+        oSQL.Delete("cEmployee", ID)
+        oSQL.Delete("cPunch", "WHERE EmployeeID=" & ID.ToString)
+        oSQL.Delete("cScheduleItem", "WHERE EmployeeID=" & ID.ToString)
+        oFields.Add(New FieldValue("ID", FieldValue.FieldTYPEOF.Integer, ID))
+        oFields.Add(New FieldValue("FirstName", FieldValue.FieldTYPEOF.String, "Test"))
+        oFields.Add(New FieldValue("LastName", FieldValue.FieldTYPEOF.String, "Temps" & ID.ToString))
+        oFields.Add(New FieldValue("Badge", FieldValue.FieldTYPEOF.String, ID.ToString))
+        oFields.Add(New FieldValue("Active", FieldValue.FieldTYPEOF.Boolean, True))
+        oFields.Add(New FieldValue("HolidayYN", FieldValue.FieldTYPEOF.Boolean, HolidayHours > 0))
+        oFields.Add(New FieldValue("HolidayHours", FieldValue.FieldTYPEOF.Integer, HolidayHours))
+        oSQL.Insert("cEmployee", oFields)
+    End Sub
+
+    ''' <summary>A closed punch entered as a manual entry is (AlterPunch with ID -1).</summary>
+    Private Shared Sub PutPunch(ByVal EmployeeID As Integer, ByVal TimeIN As Date, ByVal TimeOUT As Date, Optional ByVal ProjectID As Integer = 0, Optional ByVal MasterID As Integer = 0)
+        Dim oPunch As New cPunch
+        oPunch.ID = -1
+        oPunch.EmployeeID = EmployeeID
+        oPunch.TimeIN = TimeIN
+        oPunch.TimeOUT = TimeOUT
+        oPunch.ProjectID = ProjectID
+        oPunch.ProjectMasterID = MasterID
+        oPunch.Details = ""
+        oPunch.AlterPunch()
+    End Sub
+
+    Private Shared Function FindControl(ByVal Parent As Control, ByVal Name As String) As Control
+        Return Parent.Controls.Find(Name, True)(0)
+    End Function
+
+    Private Shared Function GetField(ByVal Obj As Object, ByVal Name As String) As Object
+        Return Obj.GetType().GetField(Name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Obj)
+    End Function
+
+    <Fact>
+    Public Sub HolidaySavedIsReadBackByGetHolidays()
+        CreateTables()
+        Dim oHoliday As New cHoliday
+        For Each oOld As cHoliday In oHoliday.GetHolidays(2037)
+            oOld.Delete()
+        Next
+        oHoliday.Year = 2037
+        oHoliday.Month = 6
+        oHoliday.Day = 24
+        oHoliday.Details = "Fête nationale"
+        oHoliday.Save()
+
+        Dim oList As List(Of cHoliday) = New cHoliday().GetHolidays(2037).FindAll(Function(h) h.Year = 2037)
+        Assert.Single(oList)
+        Assert.True(oList(0).DateIsEquals(New Date(2037, 6, 24)))
+        Assert.Equal("Fête nationale", oList(0).Details)
+    End Sub
+
+    <Fact>
+    Public Sub PunchInThenOutGivesInThenOutState()
+        PutEmployee(7201)
+        Dim oPunch As New cPunch
+        Dim oInfo As New cPunch
+        Dim oState As cPunch.PunchState
+
+        Assert.Equal(cPunch.PunchState._NoPunch, oPunch.Punch(7201, New Date(2036, 3, 3, 8, 0, 0)))
+        oPunch.GetEmployeeCurrentState(7201, oState, oInfo)
+        Assert.Equal(cPunch.PunchState._IN, oState)
+        Assert.Equal(New Date(2036, 3, 3, 8, 0, 0), oInfo.TimeIN)
+
+        Assert.Equal(cPunch.PunchState._Out, oPunch.Punch(7201, New Date(2036, 3, 3, 11, 30, 0)))
+        oState = cPunch.PunchState._Out
+        oInfo = New cPunch
+        oPunch.GetEmployeeCurrentState(7201, oState, oInfo)
+        Assert.Equal(cPunch.PunchState._Out, oState)
+        Assert.Equal(New Date(2036, 3, 3, 11, 30, 0), oInfo.TimeOUT)
+    End Sub
+
+    <Fact>
+    Public Sub PauseReadsInPauseAndTheNextPunchResumes()
+        PutEmployee(7202)
+        Dim oPunch As New cPunch
+        Dim oInfo As New cPunch
+        Dim oState As cPunch.PunchState
+
+        oPunch.Punch(7202, New Date(2036, 3, 4, 8, 0, 0))
+        oPunch.Punch(7202, New Date(2036, 3, 4, 10, 0, 0), 0, 0, True)
+        oPunch.GetEmployeeCurrentState(7202, oState, oInfo)
+        Assert.Equal(cPunch.PunchState._InPause, oState)
+
+        Assert.Equal(cPunch.PunchState._IN, oPunch.Punch(7202, New Date(2036, 3, 4, 10, 15, 0)))
+        oState = cPunch.PunchState._Out
+        oPunch.GetEmployeeCurrentState(7202, oState, oInfo)
+        Assert.Equal(cPunch.PunchState._IN, oState)
+    End Sub
+
+    ''' <summary>The week of Sunday 2038-03-07 to Saturday 2038-03-13, as usrTimeReport sets it.</summary>
+    Private Shared Function AnalyseWeek(ByVal EmployeeID As Integer, ByVal Holidays As List(Of cHoliday)) As usrTimeAnalyse
+        Dim oAnalyse As New usrTimeAnalyse
+        oAnalyse.EmployeeID = EmployeeID
+        oAnalyse.ListHolidays = Holidays
+        oAnalyse.TimeFrom = New Date(2038, 3, 7)
+        oAnalyse.TimeTo = New Date(2038, 3, 13)
+        Return oAnalyse
+    End Function
+
+    <Fact>
+    Public Sub LoadDataTotalsThePunchesOfTheWeek()
+        PutEmployee(7101)
+        PutPunch(7101, New Date(2038, 3, 6, 8, 0, 0), New Date(2038, 3, 6, 12, 0, 0))
+        PutPunch(7101, New Date(2038, 3, 8, 8, 0, 0), New Date(2038, 3, 8, 12, 0, 0))
+        PutPunch(7101, New Date(2038, 3, 8, 13, 0, 0), New Date(2038, 3, 8, 17, 30, 0))
+        PutPunch(7101, New Date(2038, 3, 13, 20, 0, 0), New Date(2038, 3, 13, 23, 0, 0))
+        PutPunch(7101, New Date(2038, 3, 14, 8, 0, 0), New Date(2038, 3, 14, 12, 0, 0))
+
+        Dim oAnalyse As usrTimeAnalyse = AnalyseWeek(7101, New List(Of cHoliday))
+        oAnalyse.LoadData(cPunch.ShowPaidStatus.All, cPunch.ShowBilledStatus.All)
+
+        Assert.True(oAnalyse.ContainsData)
+        Assert.Equal(3, oAnalyse.GetPunchList.Count)
+        Assert.Equal(3, CType(FindControl(oAnalyse, "dtgTable"), DataGridView).Rows.Count)
+        Assert.Equal("11:30", FindControl(oAnalyse, "lblTimeComp").Text)
+        Assert.Equal("11:30", FindControl(oAnalyse, "lblTimeTotal").Text)
+        Assert.False(oAnalyse.IsPartialReport)
+    End Sub
+
+    <Fact>
+    Public Sub LoadDataPaysTheHolidayAndSplitsTheTimeIntoPeriods()
+        PutEmployee(7102, 8)
+        For Each oOld As cWorkPeriod In New cWorkPeriod().LoadList()
+            If oOld.Name = "Soir 7102" Then oOld.Delete()
+        Next
+        Dim oPeriod As New cWorkPeriod
+        oPeriod.Name = "Soir 7102"
+        oPeriod.Day = 0
+        oPeriod.TimeStart = New Date(1900, 1, 1, 18, 0, 0)
+        oPeriod.TimeEnd = New Date(1900, 1, 1, 23, 0, 0)
+        oPeriod.Save()
+        PutPunch(7102, New Date(2038, 3, 9, 14, 0, 0), New Date(2038, 3, 9, 20, 0, 0))
+        Dim oHoliday As New cHoliday
+        oHoliday.Year = 2038
+        oHoliday.Month = 3
+        oHoliday.Day = 10
+
+        Dim oAnalyse As usrTimeAnalyse = AnalyseWeek(7102, New List(Of cHoliday)(New cHoliday() {oHoliday}))
+        oAnalyse.LoadData(cPunch.ShowPaidStatus.All, cPunch.ShowBilledStatus.All)
+
+        Assert.Equal("6:00", FindControl(oAnalyse, "lblTimeComp").Text)
+        Assert.Equal("8:00", FindControl(oAnalyse, "lblTimeHoliday").Text)
+        Assert.Equal("14:00", FindControl(oAnalyse, "lblTimeTotal").Text)
+        Dim oEvening As cPeriodTime = Nothing
+        For Each oPeriodTime As cPeriodTime In GetField(oAnalyse, "mPunchPeriodList")
+            For Each oDefault As cWorkPeriod In GetField(oAnalyse, "mDefaultPeriodList")
+                If oDefault.ID = oPeriodTime.PeriodID And oDefault.Name = "Soir 7102" Then oEvening = oPeriodTime
+            Next
+        Next
+        Assert.Equal(New TimeSpan(2, 0, 0), oEvening.Time)
+    End Sub
+
+    <Fact>
+    Public Sub LoadDataForAProjectKeepsItsPunchesOnlyAndIsPartial()
+        PutEmployee(7103)
+        PutPunch(7103, New Date(2038, 3, 8, 8, 0, 0), New Date(2038, 3, 8, 10, 0, 0), 91031, 91030)
+        PutPunch(7103, New Date(2038, 3, 8, 10, 0, 0), New Date(2038, 3, 8, 11, 0, 0), 0, 0)
+        Dim oProject As New cProject
+        oProject.ID = 91030
+
+        Dim oAnalyse As usrTimeAnalyse = AnalyseWeek(7103, New List(Of cHoliday))
+        oAnalyse.LoadData(cPunch.ShowPaidStatus.All, cPunch.ShowBilledStatus.All, New List(Of cProject)(New cProject() {oProject}), New List(Of Integer))
+
+        Assert.Equal(1, oAnalyse.GetPunchList.Count)
+        Assert.Equal("2:00", FindControl(oAnalyse, "lblTimeComp").Text)
+        Assert.True(oAnalyse.IsPartialReport)
+    End Sub
+
+    <Fact>
+    Public Sub ShowScheduleShowsTheEmployeeItemsInTheMonth()
+        PutEmployee(7501)
+        Dim oItem As New cScheduleItem
+        oItem.EmployeeID = 7501
+        oItem.DateSch = New Date(2038, 5, 12)
+        oItem.TimeIN = New Date(2038, 5, 12, 8, 0, 0)
+        oItem.TimeOut = New Date(2038, 5, 12, 16, 30, 0)
+        oItem.SaveScheduleItem()
+
+        Dim oSchedule As New usrSchedule
+        GetType(usrSchedule).GetMethod("usrSchedule_Load", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(oSchedule, New Object() {oSchedule, EventArgs.Empty})
+        oSchedule.SetNewEmployee(7501)
+        CType(FindControl(oSchedule, "numYear"), NumericUpDown).Value = 2038
+        CType(FindControl(oSchedule, "cmbMonth"), ComboBox).SelectedIndex = 4
+
+        Dim oDays As New List(Of usrScheduleElement)
+        For Each oControl As Control In FindControl(oSchedule, "pnlSchedule").Controls
+            If TypeOf oControl Is usrScheduleElement Then oDays.Add(oControl)
+        Next
+        Assert.Equal(31, oDays.Count)
+        Dim oDay As usrScheduleElement = oDays.Find(Function(d) d.DateSch = New Date(2038, 5, 12))
+        Assert.Single(CType(oDay.SequenceList, List(Of cScheduleItem)))
+
+        ' A click on the day brings its sequences into the editing grid (ClickToChange).
+        GetType(usrScheduleElement).GetMethod("usrScheduleElement_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(oDay, New Object() {oDay, EventArgs.Empty})
+        Dim oGrid As DataGridView = FindControl(oSchedule, "dtgInOut")
+        Assert.Equal("08:00", oGrid.Rows(0).Cells(0).Value)
+        Assert.Equal("16:30", oGrid.Rows(0).Cells(1).Value)
+    End Sub
+
+    <Fact>
+    Public Sub LoadProjectListsTheProjectTreeWithThePresentEmployee()
+        PutEmployee(7301)
+        Dim oType As New cProjectType
+        Dim oSQL As New cSQL
+        oSQL.AutoConnect()
+        oSQL.Delete("cProjectType", "WHERE LevelID=7301")
+        oSQL.Delete("cProject", "WHERE ProjectTypeID=7301")
+        For Each oLevel As String In New String() {"Projet", "Tâche"}
+            oType = New cProjectType
+            oType.ID = -1
+            oType.LevelID = 7301
+            oType.Name = oLevel
+            oType.Level = If(oLevel = "Projet", 0, 1)
+            oType.SaveProjectType(oType)
+        Next
+
+        Dim oMaster As New cProject
+        oMaster.Title = "Suivi 7301"
+        oMaster.JobNumber = "TM-7301"
+        oMaster.ProjectTypeID = 7301
+        oMaster.TimeStart = Now.AddDays(-1)
+        oMaster.DateRequired = Now.AddDays(1)
+        oMaster.ID = oMaster.SaveProject(oMaster, True)
+        oMaster.ProjectMasterID = oMaster.ID
+        oMaster.SaveProject(oMaster, True)
+        Dim oTask As New cProject
+        oTask.Title = "Découpe"
+        oTask.ProjectTypeID = 7301
+        oTask.Level = 1
+        oTask.ParentProject = oMaster.ID
+        oTask.ProjectMasterID = oMaster.ID
+        Dim lTaskID As Integer = oTask.SaveProject(oTask, True)
+        Dim oPunch As New cPunch
+        oPunch.Punch(7301, Now.AddHours(-1), lTaskID, oMaster.ID, False)
+
+        Dim oMonitor As New usrTaskMonitor
+        oMonitor.ProjectID = oMaster.ID
+
+        Dim oGrid As DataGridView = FindControl(oMonitor, "dtgProject")
+        Assert.Equal(2, oGrid.Rows.Count)
+        Assert.Equal(oMaster.ID, oGrid.Rows(0).Tag)
+        Assert.Equal(lTaskID, oGrid.Rows(1).Tag)
+        Assert.Equal("Test Temps7301", oGrid.Rows(1).Cells(3).Value)
+        ' The timeline grid has its scale row above the same two rows.
+        Assert.Equal(3, CType(FindControl(oMonitor, "dtgMonitor"), DataGridView).Rows.Count)
+    End Sub
+
+End Class
