@@ -93,7 +93,8 @@ Public Class cSQL
 
     ''' <summary>
     ''' An integer primary key (isPK, or the Autoincrement kind) is an AUTO_INCREMENT key. Strings
-    ''' take their own Length, or CharLength when they have none.
+    ''' take their own Length, or CharLength when they have none; a Text (what frmAttach makes of a
+    ''' String property) has no set length.
     ''' </summary>
     Public Sub CreateTable(ByVal Table As String, ByVal Fields As List(Of FieldValue), ByVal CharLength As Integer)
         Dim lColumns As New List(Of String)
@@ -105,7 +106,8 @@ Public Class cSQL
     End Sub
 
     ''' <summary>
-    ''' Adds the columns the table lacks and returns a report of what it did.
+    ''' Adds the columns the table lacks (a string with no Length of its own takes 255) and returns
+    ''' a report of what it did.
     ''' </summary>
     Public Function AlterTable(ByVal Table As String, ByVal Fields As List(Of FieldValue)) As String
         Dim lTable As String = RealTableName(Table)
@@ -118,9 +120,7 @@ Public Class cSQL
 
         For Each oField As FieldValue In Fields
             If Not lExisting.Contains(oField.Field.ToLowerInvariant) Then
-                ' A key can only be added to a table that has none.
-                Dim lKeyless As New FieldValue(oField.Field, oField.ValueTYPEoF, Nothing, oField.Length, False)
-                Run("ALTER TABLE " & Quote(lTable) & " ADD COLUMN " & ColumnDefinition(lKeyless, 255), Nothing)
+                Run("ALTER TABLE " & Quote(lTable) & " ADD COLUMN " & ColumnDefinition(oField, 255), Nothing)
                 lReport &= "Colonne ajoutée: " & oField.Field & vbCrLf
             End If
         Next
@@ -366,12 +366,13 @@ Public Class cSQL
 
     ''' <summary>
     ''' The SQL Server forms the program writes that MariaDB reads otherwise: CONVERT(DATETIME,
-    ''' 'yyyy-mm-dd', 120) becomes CAST('yyyy-mm-dd' AS DATETIME), and a number stuck to ORDER BY
-    ''' ("Active=1ORDER BY") gets its space back.
+    ''' 'yyyy-mm-dd', 120) becomes CAST('yyyy-mm-dd' AS DATETIME), and a number stuck to the
+    ''' keyword after it ("Active=1ORDER BY", "ProjectMasterID=3AND"), which MariaDB would read as
+    ''' one name, gets its space back.
     ''' </summary>
     Private Shared Function ToMariaDB(ByVal Statement As String) As String
         Statement = Regex.Replace(Statement, "CONVERT\s*\(\s*DATETIME\s*,\s*('[^']*')\s*,\s*120\s*\)", "CAST($1 AS DATETIME)", RegexOptions.IgnoreCase)
-        Statement = Regex.Replace(Statement, "(\d)(ORDER\s+BY\b)", "$1 $2", RegexOptions.IgnoreCase)
+        Statement = Regex.Replace(Statement, "\b(\d+)(AND|OR|ORDER)\b", "$1 $2", RegexOptions.IgnoreCase)
         Return Statement
     End Function
 

@@ -72,12 +72,13 @@ Public Class DataTests
         lOut.Add(New FieldValue("TimeOUT", FieldValue.FieldTYPEOF.[Date], #3/5/2024 4:30:00 PM#, 0, False))
         oSQL.Update("DataTestPunch", lOut, New FieldValue("ID", FieldValue.FieldTYPEOF.[Integer], lOpenID, 0, False))
 
-        ' hTime.vb:305 and cEmployee.LoadEmployees ("Active=1" & "ORDER BY ...") forms.
+        ' hTime.vb:305, and the number stuck to the next keyword of cProject.vb:447 and
+        ' cEmployee.LoadEmployees ("Active=1" & "ORDER BY ...").
         Dim oGrid As cDataGrid = oSQL.SelectData("DataTestPunch", Nothing, "WHERE EmployeeID=7 and TimeIN>=CONVERT(DATETIME, '2024-03-01' , 120)" & " ORDER BY TIMEIN", False)
         Assert.Equal(1, oGrid.GridOfData.Count)
         Assert.Equal(lOpenID, CInt(oGrid.GetRow(0).GetData("ID").Value))
         Assert.Equal(#3/5/2024 4:30:00 PM#, CDate(oGrid.GetRow(0).GetData("TimeOUT").Value))
-        Assert.Equal(2, oSQL.SelectData("DataTestPunch", Nothing, "WHERE Paused=0" & "ORDER BY ID DESC", True).GridOfData.Count)
+        Assert.Equal(2, oSQL.SelectData("DataTestPunch", Nothing, "WHERE ProjectMasterID=3" & "AND Paused=0" & "ORDER BY ID DESC", True).GridOfData.Count)
 
         ' cProject.SetFirstIn and cEmployee.GetIDofBadge.
         Dim oFirstIn As New FieldValue("TimeIN", FieldValue.FieldTYPEOF.dtime)
