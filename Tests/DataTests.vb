@@ -149,6 +149,7 @@ Public Class DataTests
         Assert.Equal("C:\Données\Tempus.sdf", oLoaded.SQLCEFilename)
         Assert.Equal("tempus", New cSecurity().DecryptString(oLoaded.SQLPassword))
         Assert.True(oLoaded.SQLDatabaseSource = "" And oLoaded.OLEFilename = "")
+        IO.Directory.Delete(lFolder, True)
 
         ' The program's own folder string and the one AutoConnect reads reach the same file.
         Dim oProgram As New cLocalSettings(Replace(IO.Path.GetDirectoryName(GetType(Tempus.cTools).Assembly.CodeBase), "file:\", "") & "\")
