@@ -229,7 +229,7 @@ Public Class cHtmlText
     Public Overrides Function GetHtmlTag() As String
         Dim mStyle As String = "margin:0;text-align:" & HtmlAlign(mAlignement) & ";"
         If Not mFont Is Nothing Then
-            mStyle &= "font-family:'" & mFont.Name & "';font-size:" & mFont.SizeInPoints.ToString(Globalization.CultureInfo.InvariantCulture) & "pt;" & _
+            mStyle &= "font-family:'" & mFont.OriginalFontName & "';font-size:" & mFont.SizeInPoints.ToString(Globalization.CultureInfo.InvariantCulture) & "pt;" & _
                       "font-weight:" & If(mFont.Bold, "bold", "normal") & ";font-style:" & If(mFont.Italic, "italic", "normal") & ";"
             If mFont.Underline Then mStyle &= "text-decoration:underline;"
         End If

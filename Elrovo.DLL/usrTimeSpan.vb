@@ -10,7 +10,6 @@ Public Class usrTimeSpan
 
     Public Sub New()
         numHours.Maximum = 999999
-        numHours.TextAlign = HorizontalAlignment.Right
         numMinutes.Maximum = 59
         lblSeparator.Text = "h"
         lblSeparator.AutoSize = True

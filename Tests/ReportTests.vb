@@ -28,7 +28,7 @@ Public Class ReportTests
 
     <Fact>
     Public Sub TwoPagesPrintToThePdfPrinterWithTheirNumbers()
-        Dim uStart As Date = Now.AddSeconds(-1)
+        Dim uBefore As List(Of String) = PdfFiles()
         Dim uDocument As New cDocumentToPrint(New PrinterSettings)
         For i As Integer = 1 To 2
             Dim uPage As New cPage
@@ -38,11 +38,30 @@ Public Class ReportTests
         Next
         uDocument.Print()
 
-        Dim uPdf As String = WaitForPdf(uStart)
+        Dim uPdf As String = WaitForPdf(uBefore)
         Assert.Matches("Pages:\s+2\n", RunTool("pdfinfo", uPdf))
         Dim uText As String = RunTool("pdftotext", """" & uPdf & """ -")
         Assert.Contains("Page 1 de 2", uText)
         Assert.Contains("Page 2 de 2", uText)
+    End Sub
+
+    <Fact>
+    Public Sub ShippingLabelPrintsInLandscape()
+        Dim uBefore As List(Of String) = PdfFiles()
+        Dim uCustomer As New Tempus.hCustomers
+        uCustomer.Info_Name = "Quincaillerie Dubé"
+        uCustomer.Info_Address = "12 rue des Érables"
+        uCustomer.Info_Town = "Québec"
+
+        uCustomer.PrintShippingLabel("Marie Tremblay", New PrinterSettings)
+
+        Dim uPdf As String = WaitForPdf(uBefore)
+        Dim uSize As Text.RegularExpressions.Match = Text.RegularExpressions.Regex.Match(RunTool("pdfinfo", uPdf), "Page size:\s+([\d.]+) x ([\d.]+)")
+        Assert.True(CDbl(uSize.Groups(1).Value) > CDbl(uSize.Groups(2).Value), uSize.Value)
+        Dim uText As String = RunTool("pdftotext", """" & uPdf & """ -")
+        For Each uLine As String In {"Quincaillerie Dubé", "A/S: Marie Tremblay", "12 rue des Érables"}
+            Assert.Contains(uLine, uText)
+        Next
     End Sub
 
     <Fact>
@@ -62,19 +81,42 @@ Public Class ReportTests
         Assert.Empty(uCommon.StringWrap(uImage, "", uFont, 200))
     End Sub
 
+    <Fact>
+    Public Sub BadgeBarcodeReadsBackAsItsCode()
+        ' As cEmployee.GetBadgeImageT makes it, drawn three times larger as a printer would.
+        Dim uBarcode As New cBarcode93(1)
+        Dim uImage As Image = uBarcode.GenerateBarcode("EMP-0421b", 400, 50)
+        Dim uScan As New Bitmap(uBarcode.Width * 3 + 60, 150)
+        Using g As Graphics = Graphics.FromImage(uScan)
+            g.Clear(Color.White)
+            g.InterpolationMode = Drawing2D.InterpolationMode.NearestNeighbor
+            g.DrawImage(uImage, 30, 0, uBarcode.Width * 3, 150)
+        End Using
+        Dim uFile As String = Path.Combine(Path.GetTempPath(), "badge-barcode.png")
+        uScan.Save(uFile, Imaging.ImageFormat.Png)
+
+        Assert.Equal(uBarcode.Width, uImage.Width)
+        Assert.Equal("CODE-93:EMP-0421b", RunTool("zbarimg", "-q """ & uFile & """").Trim)
+    End Sub
+
     ''' <summary>
-    ''' The newest PDF that CUPS-PDF wrote since Start (~/PDF, or its ANONYMOUS spool folder).
+    ''' The PDFs that CUPS-PDF has written (~/PDF, or its ANONYMOUS spool folder).
     ''' </summary>
-    Friend Shared Function WaitForPdf(ByVal Start As Date) As String
-        Dim uFolders() As String = {Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF"), "/var/spool/cups-pdf/ANONYMOUS"}
+    Friend Shared Function PdfFiles() As List(Of String)
+        Dim uFiles As New List(Of String)
+        For Each uFolder As String In {Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF"), "/var/spool/cups-pdf/ANONYMOUS"}
+            If Directory.Exists(uFolder) Then uFiles.AddRange(Directory.GetFiles(uFolder, "*.pdf"))
+        Next
+        Return uFiles
+    End Function
+
+    ''' <summary>
+    ''' The first PDF not in Before, once pdfinfo can read it whole (CUPS-PDF writes it in place).
+    ''' </summary>
+    Friend Shared Function WaitForPdf(ByVal Before As List(Of String)) As String
         For i As Integer = 1 To 120
-            For Each uFolder As String In uFolders
-                If Directory.Exists(uFolder) Then
-                    For Each uFile As FileInfo In New DirectoryInfo(uFolder).GetFiles("*.pdf")
-                        ' CUPS-PDF writes the file in place: wait until pdfinfo can read it whole.
-                        If uFile.LastWriteTime >= Start AndAlso RunTool("pdfinfo", uFile.FullName).Contains("Pages:") Then Return uFile.FullName
-                    Next
-                End If
+            For Each uFile As String In PdfFiles()
+                If Not Before.Contains(uFile) AndAlso RunTool("pdfinfo", """" & uFile & """").Contains("Pages:") Then Return uFile
             Next
             Threading.Thread.Sleep(500)
         Next
