@@ -2,29 +2,35 @@ Imports Elrovo.DLL
 
 Public Class RpcTests
 
-    ''' <summary>
-    ''' Answers each message with its own text inside an "answer" element, and keeps the client seen.
-    ''' </summary>
-    Private Class cEchoServer
-        Inherits cRPCserver
-        Public LastClient As String
-        Protected Overrides Sub HandleXMLobject(ByVal XMLstr As String, ByVal Client As String)
-            LastClient = Client
-            Me.rAnswer = "<answer>" & XMLstr & "</answer>"
-        End Sub
-    End Class
-
     <Fact>
-    Public Sub ClientMessageIsHandledAndAnswered()
-        Dim uServer As New cEchoServer
-        uServer.StartServer(18231)
-        Dim uClient As New cRpcClient
-        uClient.Init("127.0.0.1", 18231)
+    Public Sub TerminalAnswersTheManagersCommand()
+        ' The kiosk side as usrTerminal starts it, the manager side as usrSettings sends to it.
+        Dim uTerminal As New Tempus.cRemoteRPC
+        AddHandler uTerminal.ExecCmd, Sub(uReceived As Tempus.cRPCcommand, ByRef uAnswer As Tempus.cRPCcommand)
+                                           uAnswer.Success = (uReceived.Command = Tempus.cRPCcommand.RpcCommand.GetLockState)
+                                           uAnswer.Value = uReceived.Value
+                                           uAnswer.IsLocked = True
+                                       End Sub
+        uTerminal.mPort = 18232
+        uTerminal.StartServer(18232)
 
-        Assert.Equal("<answer><cmd>Réveil</cmd></answer>", uClient.SendMessage("<cmd>Réveil</cmd>", True))
-        Assert.Equal("127.0.0.1", uServer.LastClient)
+        Dim uClient As New cRpcClient
+        Dim uXml As New cXml
+        Dim uCommand As New Tempus.cRPCcommand
+        Dim uResponse As New Tempus.cRPCcommand
+        uCommand.Command = Tempus.cRPCcommand.RpcCommand.GetLockState
+        uCommand.Value = "Poste d'accueil é"
+        uClient.Init("127.0.0.1", 18232)
+        uXml.Deserialize(uClient.SendMessage(uXml.Serialize(uCommand), True), uResponse)
+
+        Assert.True(uResponse.Success)
+        Assert.True(uResponse.IsLocked)
+        Assert.Equal("Poste d'accueil é", uResponse.Value)
+
         ' The same client serves again, one connection per message.
-        Assert.Equal("<answer><cmd>2</cmd></answer>", uClient.SendMessage("<cmd>2</cmd>", True))
+        uCommand.Command = Tempus.cRPCcommand.RpcCommand.Lock
+        uXml.Deserialize(uClient.SendMessage(uXml.Serialize(uCommand), True), uResponse)
+        Assert.False(uResponse.Success)
     End Sub
 
 End Class
