@@ -58,7 +58,7 @@ Public Class ReportTests
 
         Dim uPdf As String = WaitForPdf(uBefore)
         Dim uSize As Text.RegularExpressions.Match = Text.RegularExpressions.Regex.Match(RunTool("pdfinfo", uPdf), "Page size:\s+([\d.]+) x ([\d.]+)")
-        Assert.True(CDbl(uSize.Groups(1).Value) > CDbl(uSize.Groups(2).Value), uSize.Value)
+        Assert.True(Val(uSize.Groups(1).Value) > Val(uSize.Groups(2).Value), uSize.Value)
         Dim uText As String = RunTool("pdftotext", """" & uPdf & """ -")
         For Each uLine As String In {"Quincaillerie Dubé", "A/S: Marie Tremblay", "12 rue des Érables"}
             Assert.Contains(uLine, uText)
