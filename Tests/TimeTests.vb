@@ -11,42 +11,50 @@ Public Class TimeTests
     Private Shared mTablesReady As Boolean = False
 
     ''' <summary>
-    ''' The tables are made the way frmAttach makes them, by CreateTableByObject (its grid rows
-    ''' come from ListScenario; the row index only carries the status text).
+    ''' Points the program at the test database and makes the tables with frmAttach's own
+    ''' "Exécuter"; the message box that ends its first run is answered by a timer.
     ''' </summary>
-    Private Shared Sub CreateTables()
+    Public Sub New()
+        TestDatabase.Use()
         If mTablesReady Then Return
         Dim oAttach As New frmAttach
-        Dim oSQL As New cSQL
-        oSQL.AutoConnect()
+        Dim oTimer As New Timer
+        oTimer.Interval = 50
+        AddHandler oTimer.Tick, Sub()
+                                    For Each oForm As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                        If oForm.GetType().Name = "MessageBoxForm" AndAlso oForm.Visible Then oForm.DialogResult = DialogResult.OK
+                                    Next
+                                End Sub
         GetType(frmAttach).GetMethod("ListScenario", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(oAttach, Nothing)
-        For Each oType As Type In New Type() {GetType(cEmployee), GetType(cProject), GetType(cProjectType), GetType(cPunch), GetType(cScheduleItem), GetType(cTransaction), GetType(cWorkPeriod), GetType(hCustomers), GetType(cHoliday)}
-            oAttach.CreateTableByObject(oSQL, oType, False, 100, 0)
-        Next
+        oTimer.Start()
+        GetType(frmAttach).GetMethod("btnRun_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(oAttach, New Object() {Nothing, EventArgs.Empty})
+        oTimer.Dispose()
         mTablesReady = True
     End Sub
 
     ''' <summary>
     ''' cEmployee.Save is behind the licence, so the row is put in directly, as the program's
-    ''' classes write rows. Its earlier punches and schedule items are removed.
+    ''' classes write rows, and its new ID is returned. The employee of an earlier run with this
+    ''' badge goes first, with its punches and schedule items.
     ''' </summary>
-    Private Shared Sub PutEmployee(ByVal ID As Integer, Optional ByVal HolidayHours As Integer = 0)
-        CreateTables()
+    Private Shared Function PutEmployee(ByVal Badge As String, Optional ByVal HolidayHours As Integer = 0) As Integer
         Dim oSQL As New cSQL
         Dim oFields As New List(Of FieldValue)
         oSQL.AutoConnect()
-        oSQL.Delete("cEmployee", ID)
-        oSQL.Delete("cPunch", "WHERE EmployeeID=" & ID.ToString)
-        oSQL.Delete("cScheduleItem", "WHERE EmployeeID=" & ID.ToString)
-        oFields.Add(New FieldValue("ID", FieldValue.FieldTYPEOF.Integer, ID))
+        For Each oRow As cDataRow In oSQL.SelectData("cEmployee", Nothing, "WHERE Badge='" & Badge & "'").GridOfData
+            oSQL.Delete("cPunch", "WHERE EmployeeID=" & oRow.GetData("ID").Value.ToString)
+            oSQL.Delete("cScheduleItem", "WHERE EmployeeID=" & oRow.GetData("ID").Value.ToString)
+            oSQL.Delete("cEmployee", CInt(oRow.GetData("ID").Value))
+        Next
         oFields.Add(New FieldValue("FirstName", FieldValue.FieldTYPEOF.String, "Test"))
-        oFields.Add(New FieldValue("LastName", FieldValue.FieldTYPEOF.String, "Temps" & ID.ToString))
-        oFields.Add(New FieldValue("Badge", FieldValue.FieldTYPEOF.String, ID.ToString))
+        oFields.Add(New FieldValue("LastName", FieldValue.FieldTYPEOF.String, "Temps" & Badge))
+        oFields.Add(New FieldValue("Badge", FieldValue.FieldTYPEOF.String, Badge))
         oFields.Add(New FieldValue("Active", FieldValue.FieldTYPEOF.Boolean, True))
         oFields.Add(New FieldValue("HolidayYN", FieldValue.FieldTYPEOF.Boolean, HolidayHours > 0))
         oFields.Add(New FieldValue("HolidayHours", FieldValue.FieldTYPEOF.Integer, HolidayHours))
         oSQL.Insert("cEmployee", oFields)
-    End Sub
+        Return oSQL.GetLastID("cEmployee")
+    End Function
 
     ''' <summary>A closed punch entered as a manual entry is (AlterPunch with ID -1).</summary>
     Private Shared Sub PutPunch(ByVal EmployeeID As Integer, ByVal TimeIN As Date, ByVal TimeOUT As Date, Optional ByVal ProjectID As Integer = 0, Optional ByVal MasterID As Integer = 0)
@@ -71,7 +79,6 @@ Public Class TimeTests
 
     <Fact>
     Public Sub HolidaySavedIsReadBackByGetHolidays()
-        CreateTables()
         Dim oHoliday As New cHoliday
         For Each oOld As cHoliday In oHoliday.GetHolidays(2037)
             oOld.Delete()
@@ -90,39 +97,39 @@ Public Class TimeTests
 
     <Fact>
     Public Sub PunchInThenOutGivesInThenOutState()
-        PutEmployee(7201)
+        Dim lEmp As Integer = PutEmployee("T7201")
         Dim oPunch As New cPunch
         Dim oInfo As New cPunch
         Dim oState As cPunch.PunchState
 
-        Assert.Equal(cPunch.PunchState._NoPunch, oPunch.Punch(7201, New Date(2036, 3, 3, 8, 0, 0)))
-        oPunch.GetEmployeeCurrentState(7201, oState, oInfo)
+        Assert.Equal(cPunch.PunchState._NoPunch, oPunch.Punch(lEmp, New Date(2036, 3, 3, 8, 0, 0)))
+        oPunch.GetEmployeeCurrentState(lEmp, oState, oInfo)
         Assert.Equal(cPunch.PunchState._IN, oState)
         Assert.Equal(New Date(2036, 3, 3, 8, 0, 0), oInfo.TimeIN)
 
-        Assert.Equal(cPunch.PunchState._Out, oPunch.Punch(7201, New Date(2036, 3, 3, 11, 30, 0)))
+        Assert.Equal(cPunch.PunchState._Out, oPunch.Punch(lEmp, New Date(2036, 3, 3, 11, 30, 0)))
         oState = cPunch.PunchState._Out
         oInfo = New cPunch
-        oPunch.GetEmployeeCurrentState(7201, oState, oInfo)
+        oPunch.GetEmployeeCurrentState(lEmp, oState, oInfo)
         Assert.Equal(cPunch.PunchState._Out, oState)
         Assert.Equal(New Date(2036, 3, 3, 11, 30, 0), oInfo.TimeOUT)
     End Sub
 
     <Fact>
     Public Sub PauseReadsInPauseAndTheNextPunchResumes()
-        PutEmployee(7202)
+        Dim lEmp As Integer = PutEmployee("T7202")
         Dim oPunch As New cPunch
         Dim oInfo As New cPunch
         Dim oState As cPunch.PunchState
 
-        oPunch.Punch(7202, New Date(2036, 3, 4, 8, 0, 0))
-        oPunch.Punch(7202, New Date(2036, 3, 4, 10, 0, 0), 0, 0, True)
-        oPunch.GetEmployeeCurrentState(7202, oState, oInfo)
+        oPunch.Punch(lEmp, New Date(2036, 3, 4, 8, 0, 0))
+        oPunch.Punch(lEmp, New Date(2036, 3, 4, 10, 0, 0), 0, 0, True)
+        oPunch.GetEmployeeCurrentState(lEmp, oState, oInfo)
         Assert.Equal(cPunch.PunchState._InPause, oState)
 
-        Assert.Equal(cPunch.PunchState._IN, oPunch.Punch(7202, New Date(2036, 3, 4, 10, 15, 0)))
+        Assert.Equal(cPunch.PunchState._IN, oPunch.Punch(lEmp, New Date(2036, 3, 4, 10, 15, 0)))
         oState = cPunch.PunchState._Out
-        oPunch.GetEmployeeCurrentState(7202, oState, oInfo)
+        oPunch.GetEmployeeCurrentState(lEmp, oState, oInfo)
         Assert.Equal(cPunch.PunchState._IN, oState)
     End Sub
 
@@ -138,14 +145,14 @@ Public Class TimeTests
 
     <Fact>
     Public Sub LoadDataTotalsThePunchesOfTheWeek()
-        PutEmployee(7101)
-        PutPunch(7101, New Date(2038, 3, 6, 8, 0, 0), New Date(2038, 3, 6, 12, 0, 0))
-        PutPunch(7101, New Date(2038, 3, 8, 8, 0, 0), New Date(2038, 3, 8, 12, 0, 0))
-        PutPunch(7101, New Date(2038, 3, 8, 13, 0, 0), New Date(2038, 3, 8, 17, 30, 0))
-        PutPunch(7101, New Date(2038, 3, 13, 20, 0, 0), New Date(2038, 3, 13, 23, 0, 0))
-        PutPunch(7101, New Date(2038, 3, 14, 8, 0, 0), New Date(2038, 3, 14, 12, 0, 0))
+        Dim lEmp As Integer = PutEmployee("T7101")
+        PutPunch(lEmp, New Date(2038, 3, 6, 8, 0, 0), New Date(2038, 3, 6, 12, 0, 0))
+        PutPunch(lEmp, New Date(2038, 3, 8, 8, 0, 0), New Date(2038, 3, 8, 12, 0, 0))
+        PutPunch(lEmp, New Date(2038, 3, 8, 13, 0, 0), New Date(2038, 3, 8, 17, 30, 0))
+        PutPunch(lEmp, New Date(2038, 3, 13, 20, 0, 0), New Date(2038, 3, 13, 23, 0, 0))
+        PutPunch(lEmp, New Date(2038, 3, 14, 8, 0, 0), New Date(2038, 3, 14, 12, 0, 0))
 
-        Dim oAnalyse As usrTimeAnalyse = AnalyseWeek(7101, New List(Of cHoliday))
+        Dim oAnalyse As usrTimeAnalyse = AnalyseWeek(lEmp, New List(Of cHoliday))
         oAnalyse.LoadData(cPunch.ShowPaidStatus.All, cPunch.ShowBilledStatus.All)
 
         Assert.True(oAnalyse.ContainsData)
@@ -158,7 +165,7 @@ Public Class TimeTests
 
     <Fact>
     Public Sub LoadDataPaysTheHolidayAndSplitsTheTimeIntoPeriods()
-        PutEmployee(7102, 8)
+        Dim lEmp As Integer = PutEmployee("T7102", 8)
         For Each oOld As cWorkPeriod In New cWorkPeriod().LoadList()
             If oOld.Name = "Soir 7102" Then oOld.Delete()
         Next
@@ -168,13 +175,13 @@ Public Class TimeTests
         oPeriod.TimeStart = New Date(1900, 1, 1, 18, 0, 0)
         oPeriod.TimeEnd = New Date(1900, 1, 1, 23, 0, 0)
         oPeriod.Save()
-        PutPunch(7102, New Date(2038, 3, 9, 14, 0, 0), New Date(2038, 3, 9, 20, 0, 0))
+        PutPunch(lEmp, New Date(2038, 3, 9, 14, 0, 0), New Date(2038, 3, 9, 20, 0, 0))
         Dim oHoliday As New cHoliday
         oHoliday.Year = 2038
         oHoliday.Month = 3
         oHoliday.Day = 10
 
-        Dim oAnalyse As usrTimeAnalyse = AnalyseWeek(7102, New List(Of cHoliday)(New cHoliday() {oHoliday}))
+        Dim oAnalyse As usrTimeAnalyse = AnalyseWeek(lEmp, New List(Of cHoliday)(New cHoliday() {oHoliday}))
         oAnalyse.LoadData(cPunch.ShowPaidStatus.All, cPunch.ShowBilledStatus.All)
 
         Assert.Equal("6:00", FindControl(oAnalyse, "lblTimeComp").Text)
@@ -191,13 +198,13 @@ Public Class TimeTests
 
     <Fact>
     Public Sub LoadDataForAProjectKeepsItsPunchesOnlyAndIsPartial()
-        PutEmployee(7103)
-        PutPunch(7103, New Date(2038, 3, 8, 8, 0, 0), New Date(2038, 3, 8, 10, 0, 0), 91031, 91030)
-        PutPunch(7103, New Date(2038, 3, 8, 10, 0, 0), New Date(2038, 3, 8, 11, 0, 0), 0, 0)
+        Dim lEmp As Integer = PutEmployee("T7103")
+        PutPunch(lEmp, New Date(2038, 3, 8, 8, 0, 0), New Date(2038, 3, 8, 10, 0, 0), 91031, 91030)
+        PutPunch(lEmp, New Date(2038, 3, 8, 10, 0, 0), New Date(2038, 3, 8, 11, 0, 0), 0, 0)
         Dim oProject As New cProject
         oProject.ID = 91030
 
-        Dim oAnalyse As usrTimeAnalyse = AnalyseWeek(7103, New List(Of cHoliday))
+        Dim oAnalyse As usrTimeAnalyse = AnalyseWeek(lEmp, New List(Of cHoliday))
         oAnalyse.LoadData(cPunch.ShowPaidStatus.All, cPunch.ShowBilledStatus.All, New List(Of cProject)(New cProject() {oProject}), New List(Of Integer))
 
         Assert.Equal(1, oAnalyse.GetPunchList.Count)
@@ -207,9 +214,9 @@ Public Class TimeTests
 
     <Fact>
     Public Sub ShowScheduleShowsTheEmployeeItemsInTheMonth()
-        PutEmployee(7501)
+        Dim lEmp As Integer = PutEmployee("T7501")
         Dim oItem As New cScheduleItem
-        oItem.EmployeeID = 7501
+        oItem.EmployeeID = lEmp
         oItem.DateSch = New Date(2038, 5, 12)
         oItem.TimeIN = New Date(2038, 5, 12, 8, 0, 0)
         oItem.TimeOut = New Date(2038, 5, 12, 16, 30, 0)
@@ -217,7 +224,7 @@ Public Class TimeTests
 
         Dim oSchedule As New usrSchedule
         GetType(usrSchedule).GetMethod("usrSchedule_Load", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(oSchedule, New Object() {oSchedule, EventArgs.Empty})
-        oSchedule.SetNewEmployee(7501)
+        oSchedule.SetNewEmployee(lEmp)
         CType(FindControl(oSchedule, "numYear"), NumericUpDown).Value = 2038
         CType(FindControl(oSchedule, "cmbMonth"), ComboBox).SelectedIndex = 4
 
@@ -238,7 +245,7 @@ Public Class TimeTests
 
     <Fact>
     Public Sub LoadProjectListsTheProjectTreeWithThePresentEmployee()
-        PutEmployee(7301)
+        Dim lEmp As Integer = PutEmployee("T7301")
         Dim oType As New cProjectType
         Dim oSQL As New cSQL
         oSQL.AutoConnect()
@@ -270,7 +277,7 @@ Public Class TimeTests
         oTask.ProjectMasterID = oMaster.ID
         Dim lTaskID As Integer = oTask.SaveProject(oTask, True)
         Dim oPunch As New cPunch
-        oPunch.Punch(7301, Now.AddHours(-1), lTaskID, oMaster.ID, False)
+        oPunch.Punch(lEmp, Now.AddHours(-1), lTaskID, oMaster.ID, False)
 
         Dim oMonitor As New usrTaskMonitor
         oMonitor.ProjectID = oMaster.ID
@@ -279,7 +286,7 @@ Public Class TimeTests
         Assert.Equal(2, oGrid.Rows.Count)
         Assert.Equal(oMaster.ID, oGrid.Rows(0).Tag)
         Assert.Equal(lTaskID, oGrid.Rows(1).Tag)
-        Assert.Equal("Test Temps7301", oGrid.Rows(1).Cells(3).Value)
+        Assert.Equal("Test TempsT7301", oGrid.Rows(1).Cells(3).Value)
         ' The timeline grid has its scale row above the same two rows.
         Assert.Equal(3, CType(FindControl(oMonitor, "dtgMonitor"), DataGridView).Rows.Count)
     End Sub
