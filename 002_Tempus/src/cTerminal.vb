@@ -258,6 +258,8 @@ Public Class cTerminal
         Dim i As Integer = 0
 
         For Each nic As System.Net.NetworkInformation.NetworkInterface In System.Net.NetworkInformation.NetworkInterface.GetAllNetworkInterfaces()
+            ' The loopback has no address (Linux lists it first).
+            If nic.NetworkInterfaceType = System.Net.NetworkInformation.NetworkInterfaceType.Loopback Then Continue For
             macAddress = nic.GetPhysicalAddress().ToString()
             Do
                 macAddresses += macAddress(i)

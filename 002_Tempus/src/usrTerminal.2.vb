@@ -493,22 +493,11 @@ Partial Public Class usrTerminal
 
     ''' <summary>
     ''' The manager's commands (usrSettings, terminal tab). The RPC server raises ExecCmd on its own
-    ''' thread and sends RetRpcCommand back once this returns, so the command runs on the control's
-    ''' thread.
+    ''' thread and sends RetRpcCommand back once this returns; what the screen shows is posted to
+    ''' the control's thread, so the answer never waits on it (a manager opened on this terminal
+    ''' waits for the answer on that very thread).
     ''' </summary>
     Private Sub mRpcRemote_ExecCmd(ByVal RpcCommand As cRPCcommand, ByRef RetRpcCommand As cRPCcommand) Handles mRpcRemote.ExecCmd
-
-        Dim uRet As cRPCcommand = RetRpcCommand
-
-        If Me.InvokeRequired Then
-            Me.Invoke(New MethodInvoker(Sub() ExecuteRpcCommand(RpcCommand, uRet)))
-        Else
-            ExecuteRpcCommand(RpcCommand, uRet)
-        End If
-
-    End Sub
-
-    Private Sub ExecuteRpcCommand(ByVal RpcCommand As cRPCcommand, ByVal RetRpcCommand As cRPCcommand)
 
         Dim bWindows As Boolean = (Environment.OSVersion.Platform = PlatformID.Win32NT)
 
@@ -534,6 +523,7 @@ Partial Public Class usrTerminal
                     RetRpcCommand.Value = Now.ToString
 
                 Case cRPCcommand.RpcCommand.Lock
+                    ' The timer shows the "Terminal verrouillé" panel at its next tick.
                     mIsLocked = True
                     RetRpcCommand.Success = True
 
@@ -554,7 +544,6 @@ Partial Public Class usrTerminal
                     RetRpcCommand.Success = True
 
                 Case cRPCcommand.RpcCommand.SendMessage
-                    ' Shown once the answer has left, so the manager does not wait for it to be closed.
                     Me.BeginInvoke(New MethodInvoker(Sub() MsgBox(RpcCommand.Value, MsgBoxStyle.Information, "Message du gestionnaire")))
                     RetRpcCommand.Success = True
 
@@ -563,13 +552,11 @@ Partial Public Class usrTerminal
                     RetRpcCommand.Success = True
 
                 Case cRPCcommand.RpcCommand.Update, cRPCcommand.RpcCommand.UpdateFromURL
-                    If RpcCommand.Command = cRPCcommand.RpcCommand.UpdateFromURL Then frmUpdater.URL = RpcCommand.Value
-                    frmUpdater.Show(Me.ParentForm)
+                    Me.BeginInvoke(New MethodInvoker(Sub() ShowUpdater(RpcCommand)))
                     RetRpcCommand.Success = True
 
                 Case cRPCcommand.RpcCommand.RestartApplication, cRPCcommand.RpcCommand.ShutDownSoftware
-                    Dim bRestart As Boolean = (RpcCommand.Command = cRPCcommand.RpcCommand.RestartApplication)
-                    Me.BeginInvoke(New MethodInvoker(Sub() EndTerminal(bRestart)))
+                    Me.BeginInvoke(New MethodInvoker(Sub() EndTerminal(RpcCommand.Command = cRPCcommand.RpcCommand.RestartApplication)))
                     RetRpcCommand.Success = True
 
                 Case cRPCcommand.RpcCommand.RestartComputer
@@ -605,6 +592,13 @@ Partial Public Class usrTerminal
         Return uProcess.ExitCode = 0
 
     End Function
+
+    Private Sub ShowUpdater(ByVal RpcCommand As cRPCcommand)
+
+        If RpcCommand.Command = cRPCcommand.RpcCommand.UpdateFromURL Then frmUpdater.URL = RpcCommand.Value
+        frmUpdater.Show(Me.ParentForm)
+
+    End Sub
 
     Private Sub EndTerminal(ByVal Restart As Boolean)
 
