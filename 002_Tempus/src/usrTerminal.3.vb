@@ -741,4 +741,16 @@ Partial Public Class usrTerminal
     Private Sub btnRegisterBack_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRegisterBack.Click
         RemovePanelRegister()
     End Sub
+
+    Private Sub btnDone_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDone.Click
+        SetProjectAsFinished()
+    End Sub
+
+    Private Sub btnEmployeeServices_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEmployeeServices.Click
+        ShowServiceMenu()
+    End Sub
+
+    Private Sub btnPassword_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPassword.Click
+        RemovePanelPassword()
+    End Sub
 End Class
