@@ -24,6 +24,23 @@ Partial Public Class usrTerminal
 
     End Sub
 
+    Private Sub picTitle_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles picTitle.Click
+
+        ' frmTerminal_Deactivate clicks here to take the focus back: it goes to the current input.
+        If pnlMAINHome.Visible Then
+            txtMat.Focus()
+        ElseIf pnlMAINmsg.Visible Then
+            txtMatSISO.Focus()
+        ElseIf pnlMAINproject.Visible Then
+            txtProject.Focus()
+        ElseIf pnlPassword.Visible Then
+            txtPassword.Focus()
+        Else
+            Me.Focus()
+        End If
+
+    End Sub
+
 
     Private Sub CenterPanel(ByRef Panel As Panel)
 
@@ -83,12 +100,20 @@ Partial Public Class usrTerminal
         ' stored hour differs from the current hour.
         If mCertDate.Ticks = 0 Or mCertDate.Hour <> Now.Hour Then
 
-            mCertificate.GetCertificate()
+            mCertDate = Now
+
+            Try
+                mCertificate.GetCertificate()
+            Catch ex As Exception
+                ' No certificate stored: the title shows no client name and nothing is revoked.
+            End Try
             Me.picTitle.Refresh()
 
             If mCertificate.Revocated = True Then
 
                 mInError = True
+                ' The lock panel shows "Système suspendu" for a revoked certificate.
+                mIsLocked = True
 
             End If
         End If
@@ -442,7 +467,149 @@ Partial Public Class usrTerminal
     End Sub
 
 
+    ''' <summary>
+    ''' Runs every few idle seconds from the timer: the settings and the logo are loaded again when
+    ''' the manager saved them since (DateSet changed, or they can't be read), and the certificate
+    ''' is checked again once an hour.
+    ''' </summary>
     Private Sub SyncSettings()
+
+        Dim uSettings As New cSettings
+
+        Try
+            uSettings.LoadSettings(Nothing)
+        Catch ex As Exception
+        End Try
+
+        If uSettings.DateSet <> mLastDateSet Then
+            LoadSettings()
+        End If
+
+        ApplyCertificate()
+
     End Sub
+
+#Region "Remote commands"
+
+    ''' <summary>
+    ''' The manager's commands (usrSettings, terminal tab). The RPC server raises ExecCmd on its own
+    ''' thread and sends RetRpcCommand back once this returns; what the screen shows is posted to
+    ''' the control's thread, so the answer never waits on it (a manager opened on this terminal
+    ''' waits for the answer on that very thread).
+    ''' </summary>
+    Private Sub mRpcRemote_ExecCmd(ByVal RpcCommand As cRPCcommand, ByRef RetRpcCommand As cRPCcommand) Handles mRpcRemote.ExecCmd
+
+        Dim bWindows As Boolean = (Environment.OSVersion.Platform = PlatformID.Win32NT)
+
+        RetRpcCommand.Command = RpcCommand.Command
+
+        Try
+            Select Case RpcCommand.Command
+
+                Case cRPCcommand.RpcCommand.GetDateTime
+                    RetRpcCommand.Value = Now.ToString
+                    RetRpcCommand.Success = True
+
+                Case cRPCcommand.RpcCommand.ChangeDateTime
+                    Dim uDate As Date = CDate(RpcCommand.Value)
+                    ' Setting the system clock needs the right to; without it the answer is a failure.
+                    If bWindows Then
+                        Today = uDate
+                        TimeOfDay = uDate
+                        RetRpcCommand.Success = True
+                    Else
+                        RetRpcCommand.Success = RunSystemCommand("date", "-s """ & uDate.ToString("yyyy-MM-dd HH:mm:ss") & """")
+                    End If
+                    RetRpcCommand.Value = Now.ToString
+
+                Case cRPCcommand.RpcCommand.Lock
+                    ' The timer shows the "Terminal verrouillé" panel at its next tick.
+                    mIsLocked = True
+                    RetRpcCommand.Success = True
+
+                Case cRPCcommand.RpcCommand.Unlock
+                    ' A revoked certificate keeps the terminal locked.
+                    mIsLocked = mCertificate.Revocated
+                    RetRpcCommand.Success = Not mIsLocked
+
+                Case cRPCcommand.RpcCommand.GetLockState
+                    RetRpcCommand.Success = True
+
+                Case cRPCcommand.RpcCommand.GetMacAddress
+                    RetRpcCommand.Value = mTerminal.GetMacAddress
+                    RetRpcCommand.Success = True
+
+                Case cRPCcommand.RpcCommand.GetVersion
+                    RetRpcCommand.Value = My.Application.Info.Version.ToString
+                    RetRpcCommand.Success = True
+
+                Case cRPCcommand.RpcCommand.SendMessage
+                    Me.BeginInvoke(New MethodInvoker(Sub() MsgBox(RpcCommand.Value, MsgBoxStyle.Information, "Message du gestionnaire")))
+                    RetRpcCommand.Success = True
+
+                Case cRPCcommand.RpcCommand.ExecuteFile
+                    Process.Start(RpcCommand.Value)
+                    RetRpcCommand.Success = True
+
+                Case cRPCcommand.RpcCommand.Update, cRPCcommand.RpcCommand.UpdateFromURL
+                    Me.BeginInvoke(New MethodInvoker(Sub() ShowUpdater(RpcCommand)))
+                    RetRpcCommand.Success = True
+
+                Case cRPCcommand.RpcCommand.RestartApplication, cRPCcommand.RpcCommand.ShutDownSoftware
+                    Me.BeginInvoke(New MethodInvoker(Sub() EndTerminal(RpcCommand.Command = cRPCcommand.RpcCommand.RestartApplication)))
+                    RetRpcCommand.Success = True
+
+                Case cRPCcommand.RpcCommand.RestartComputer
+                    If bWindows Then
+                        RetRpcCommand.Success = RunSystemCommand("shutdown", "/r /t 0")
+                    Else
+                        RetRpcCommand.Success = RunSystemCommand("shutdown", "-r now")
+                    End If
+
+            End Select
+
+        Catch ex As Exception
+            RetRpcCommand.Value = ex.Message
+            RetRpcCommand.Success = False
+        End Try
+
+        RetRpcCommand.IsLocked = mIsLocked
+
+    End Sub
+
+    ''' <summary>
+    ''' Runs a command of the system and tells whether it succeeded.
+    ''' </summary>
+    Private Function RunSystemCommand(ByVal FileName As String, ByVal Arguments As String) As Boolean
+
+        Dim uStart As New ProcessStartInfo(FileName, Arguments)
+        uStart.UseShellExecute = False
+        uStart.CreateNoWindow = True
+
+        Dim uProcess As Process = Process.Start(uStart)
+        uProcess.WaitForExit()
+
+        Return uProcess.ExitCode = 0
+
+    End Function
+
+    Private Sub ShowUpdater(ByVal RpcCommand As cRPCcommand)
+
+        If RpcCommand.Command = cRPCcommand.RpcCommand.UpdateFromURL Then frmUpdater.URL = RpcCommand.Value
+        frmUpdater.Show(Me.ParentForm)
+
+    End Sub
+
+    Private Sub EndTerminal(ByVal Restart As Boolean)
+
+        ' Meanwhile the answer leaves for the manager.
+        Sleep(1000)
+
+        If Restart Then Application.Restart()
+        End
+
+    End Sub
+
+#End Region
 
 End Class

@@ -445,7 +445,7 @@ Partial Public Class usrTerminal
 
     End Sub
 
-    Private Sub txtMat_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtMat.KeyDown, txtMatSISO.KeyDown
+    Private Sub txtMat_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtMat.KeyDown, txtMatSISO.KeyDown, txtPassword.KeyDown
 
         mInnerDelay = 0
         If Me.pnlMAINHome.Visible = False Then
@@ -458,7 +458,7 @@ Partial Public Class usrTerminal
 
     End Sub
 
-    Private Sub txtMat_KeyUp(ByVal sender As System.Windows.Forms.TextBox, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtMat_KeyUp(ByVal sender As System.Windows.Forms.TextBox, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtMat.KeyUp, txtMatSISO.KeyUp
 
         Dim BadgeNotFoundMsg As String = String.Empty
         Dim PunchState As cPunch.PunchState
@@ -740,5 +740,17 @@ Partial Public Class usrTerminal
 
     Private Sub btnRegisterBack_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRegisterBack.Click
         RemovePanelRegister()
+    End Sub
+
+    Private Sub btnDone_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDone.Click
+        SetProjectAsFinished()
+    End Sub
+
+    Private Sub btnEmployeeServices_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEmployeeServices.Click
+        ShowServiceMenu()
+    End Sub
+
+    Private Sub btnPassword_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPassword.Click
+        RemovePanelPassword()
     End Sub
 End Class
