@@ -625,8 +625,8 @@ Partial Public Class usrSettings
     mCurrentLevel = lstLevels.SelectedIndex
     txtLevelName.Text = lstLevels.SelectedItem
     dtgDefaultLevels.Rows.Clear()
-    ' The level's own row has no DefaultLevel and is kept in mProjectType for the save (a
-    ' level without one is saved as new); the other rows are its default sub-levels, one grid row
+    ' The level's own row has no DefaultLevel and is kept in mProjectType for the save (without
+    ' such a row the save inserts one); the other rows are its default sub-levels, one grid row
     ' each with its ID in the Tag.
     mInsertNew = True
     For Each lType As cProjectType In mProjectType.GetDefaultLevels(mCurrentLevelID, mCurrentLevel)
