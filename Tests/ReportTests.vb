@@ -47,7 +47,7 @@ Public Class ReportTests
 
     <Fact>
     Public Sub ShippingLabelPrintsInLandscape()
-        MakeTables()
+        TestDatabase.Use()
         Dim uBefore As List(Of String) = PdfFiles()
         Dim uCustomer As New Tempus.hCustomers
         uCustomer.Info_Name = "Quincaillerie Dubé"
@@ -98,29 +98,6 @@ Public Class ReportTests
 
         Assert.Equal(uBarcode.Width, uImage.Width)
         Assert.Equal("CODE-93:EMP-0421b", RunTool("zbarimg", "-q """ & uFile & """").Trim)
-    End Sub
-
-    ''' <summary>
-    ''' The test database with the tables and the settings row that frmAttach's "Exécuter" makes;
-    ''' its closing message box is answered.
-    ''' </summary>
-    Friend Shared Sub MakeTables()
-        TestDatabase.Use()
-        Dim uAttach As New Tempus.frmAttach
-        Dim uTimer As New Timer
-        uTimer.Interval = 50
-        AddHandler uTimer.Tick, Sub()
-                                    For Each uForm As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                        If uForm.GetType().Name = "MessageBoxForm" Then uForm.DialogResult = DialogResult.OK
-                                    Next
-                                End Sub
-        GetType(Tempus.frmAttach).GetMethod("ListScenario", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(uAttach, Nothing)
-        uTimer.Start()
-        Try
-            GetType(Tempus.frmAttach).GetMethod("btnRun_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(uAttach, {Nothing, EventArgs.Empty})
-        Finally
-            uTimer.Dispose()
-        End Try
     End Sub
 
     ''' <summary>

@@ -8,17 +8,8 @@ Imports Tempus
 ''' </summary>
 Public Class SettingsTests
 
-    Private Shared mTablesMade As Boolean
-
     Public Sub New()
         TestDatabase.Use()
-        If Not mTablesMade Then
-            ' frmAttach's own "Exécuter"; once the tables exist it ends without its message.
-            Dim lAttach As New frmAttach
-            Raise(lAttach, "OnLoad", EventArgs.Empty)
-            AnswerMessageBoxes(Sub() Click(lAttach, "btnRun"))
-            mTablesMade = True
-        End If
     End Sub
 
     <Fact>
@@ -27,23 +18,23 @@ Public Class SettingsTests
         Dim lName As String = "u" & Guid.NewGuid.ToString("N").Substring(0, 8)
 
         Click(lScreen, "BtnAddUser")
-        Find(Of TextBox)(lScreen, "txtUserName").Text = lName
-        Find(Of TextBox)(lScreen, "txtPassword").Text = "secret"
-        Find(Of TextBox)(lScreen, "txtFirstName").Text = "Marie"
-        Find(Of CheckBox)(lScreen, "chkTreatment").Checked = True
+        Part(Of TextBox)(lScreen, "txtUserName").Text = lName
+        Part(Of TextBox)(lScreen, "txtPassword").Text = "secret"
+        Part(Of TextBox)(lScreen, "txtFirstName").Text = "Marie"
+        Part(Of CheckBox)(lScreen, "chkTreatment").Checked = True
         Click(lScreen, "btnSaveUser")
 
-        Dim lUsers As ListBox = Find(Of ListBox)(lScreen, "lstUsers")
+        Dim lUsers As ListBox = Part(Of ListBox)(lScreen, "lstUsers")
         Assert.Equal(lName, lUsers.SelectedItem)
 
         ' Found again from a fresh screen.
         lScreen = OpenScreen()
-        lUsers = Find(Of ListBox)(lScreen, "lstUsers")
+        lUsers = Part(Of ListBox)(lScreen, "lstUsers")
         lUsers.SelectedIndex = lUsers.Items.IndexOf(lName)
         Click(lScreen, "lstUsers")
-        Assert.Equal("Marie", Find(Of TextBox)(lScreen, "txtFirstName").Text)
-        Assert.True(Find(Of CheckBox)(lScreen, "chkTreatment").Checked)
-        Assert.True(Find(Of RadioButton)(lScreen, "optRh").Checked)
+        Assert.Equal("Marie", Part(Of TextBox)(lScreen, "txtFirstName").Text)
+        Assert.True(Part(Of CheckBox)(lScreen, "chkTreatment").Checked)
+        Assert.True(Part(Of RadioButton)(lScreen, "optRh").Checked)
 
         AnswerMessageBoxes(Sub() Click(lScreen, "btnDeleteUser"))
         Assert.DoesNotContain(lName, lUsers.Items.Cast(Of String))
@@ -60,12 +51,12 @@ Public Class SettingsTests
         AddUser(lScreen, "chef", True)
         AddUser(lScreen, "commis", False)
 
-        Dim lUsers As ListBox = Find(Of ListBox)(lScreen, "lstUsers")
+        Dim lUsers As ListBox = Part(Of ListBox)(lScreen, "lstUsers")
         lUsers.SelectedIndex = lUsers.Items.IndexOf("chef")
         Click(lScreen, "lstUsers")
-        Dim lShown As List(Of String) = AnswerMessageBoxes(Sub() Click(lScreen, "btnDeleteUser"))
+        Dim lShown As List(Of String()) = AnswerMessageBoxes(Sub() Click(lScreen, "btnDeleteUser"))
 
-        Assert.Contains(lShown, Function(t) t.Contains("seul compte administrateur"))
+        Assert.Contains(lShown, Function(t) t(1).Contains("seul compte administrateur"))
         Assert.Contains("chef", lUsers.Items.Cast(Of String))
         Assert.Contains(New cUser().GetList(), Function(u) u.UserName = "chef")
     End Sub
@@ -74,7 +65,7 @@ Public Class SettingsTests
     Public Sub WorkPeriodIsAddedSavedAndDeleted()
         Dim lScreen As usrSettings = OpenScreen()
         Dim lName As String = "p" & Guid.NewGuid.ToString("N").Substring(0, 8)
-        Dim lGrid As DataGridView = Find(Of DataGridView)(lScreen, "dtgWorkPeriod")
+        Dim lGrid As DataGridView = Part(Of DataGridView)(lScreen, "dtgWorkPeriod")
 
         Click(lScreen, "btnAdd")
         Dim lRow As DataGridViewRow = lGrid.Rows(lGrid.Rows.Count - 1)
@@ -91,7 +82,7 @@ Public Class SettingsTests
 
         ' Deleted through a fresh screen: the row is blanked and the next save removes it.
         lScreen = OpenScreen()
-        lGrid = Find(Of DataGridView)(lScreen, "dtgWorkPeriod")
+        lGrid = Part(Of DataGridView)(lScreen, "dtgWorkPeriod")
         lGrid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(0).Value) = lName).Cells(0).Selected = True
         Click(lScreen, "btnDelete")
         SaveScreen(lScreen)
@@ -102,11 +93,11 @@ Public Class SettingsTests
     Public Sub ProjectTypeIsCreatedWithTwoLevelsAndDefaultsThenALevelIsDeleted()
         Dim lScreen As usrSettings = OpenScreen()
         Dim lName As String = "t" & Guid.NewGuid.ToString("N").Substring(0, 8)
-        Dim lTypes As ComboBox = Find(Of ComboBox)(lScreen, "cboTypeProject")
-        Dim lLevels As ListBox = Find(Of ListBox)(lScreen, "lstLevels")
+        Dim lTypes As ComboBox = Part(Of ComboBox)(lScreen, "cboTypeProject")
+        Dim lLevels As ListBox = Part(Of ListBox)(lScreen, "lstLevels")
 
         Click(lScreen, "btnProjectNew")
-        Find(Of TextBox)(lScreen, "txtProjectTypeName").Text = lName
+        Part(Of TextBox)(lScreen, "txtProjectTypeName").Text = lName
         Click(lScreen, "btnProjectCreate")
         Assert.Equal(lName, lTypes.Text)
         Dim lLevelID As Integer = New cProjectType().GetList().Single(Function(t) t.Name = lName).LevelID
@@ -121,7 +112,7 @@ Public Class SettingsTests
         ' The level editor reads the defaults back.
         lLevels.SelectedIndex = 1
         Click(lScreen, "btnAlterLevel")
-        Assert.Equal({"Plan", "Montage"}, Find(Of DataGridView)(lScreen, "dtgDefaultLevels").Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value)))
+        Assert.Equal({"Plan", "Montage"}, Part(Of DataGridView)(lScreen, "dtgDefaultLevels").Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value)))
         Click(lScreen, "btnGridCancel")
 
         lLevels.SelectedIndex = 2
@@ -135,12 +126,12 @@ Public Class SettingsTests
         Dim lName As String = "POSTE-" & Guid.NewGuid.ToString("N").Substring(0, 6)
         Call New cTerminal().SubScribe(lName, "127.0.0.1", False)
         Dim lScreen As usrSettings = OpenScreen()
-        Dim lGrid As DataGridView = Find(Of DataGridView)(lScreen, "dtgTerminals")
+        Dim lGrid As DataGridView = Part(Of DataGridView)(lScreen, "dtgTerminals")
         Dim lIndex As Integer = lGrid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(0).Value) = lName).Index
 
         Raise(lGrid, "OnCellClick", New DataGridViewCellEventArgs(0, lIndex))
-        Assert.Equal(lName, Find(Of Label)(lScreen, "lblTerminalName").Text)
-        Find(Of TextBox)(lScreen, "txtTermDetails").Text = "Entrée nord"
+        Assert.Equal(lName, Part(Of Label)(lScreen, "lblTerminalName").Text)
+        Part(Of TextBox)(lScreen, "txtTermDetails").Text = "Entrée nord"
         Click(lScreen, "btnTermSaveDetails")
 
         Dim lTerminal As New cTerminal
@@ -199,17 +190,17 @@ Public Class SettingsTests
 
         Dim lEditor As New usrProject
         Raise(lEditor, "OnLoad", EventArgs.Empty)
-        Dim lTypes As ComboBox = Find(Of ComboBox)(lEditor, "cboTypeProject")
+        Dim lTypes As ComboBox = Part(Of ComboBox)(lEditor, "cboTypeProject")
         lTypes.SelectedIndex = lTypes.Items.Count - 1
         Click(lEditor, "btnCreateProject")
-        Find(Of TextBox)(lEditor, "txtProjectTitle").Text = "Cuisine Tremblay"
+        Part(Of TextBox)(lEditor, "txtProjectTitle").Text = "Cuisine Tremblay"
         Click(lEditor, "btnMainSave")
 
-        Dim lTree As TreeView = Find(Of TreeView)(lEditor, "treProjectContent")
+        Dim lTree As TreeView = Part(Of TreeView)(lEditor, "treProjectContent")
         lTree.SelectedNode = lTree.Nodes(0)
         Raise(lTree, "OnAfterSelect", New TreeViewEventArgs(lTree.Nodes(0)))
         Click(lEditor, "btnAddItem")
-        Find(Of TextBox)(lEditor, "txtElementTitle").Text = "Armoires"
+        Part(Of TextBox)(lEditor, "txtElementTitle").Text = "Armoires"
         Click(lEditor, "btnSaveProject")
 
         Assert.Equal("Armoires", lTree.Nodes(0).Nodes.Cast(Of TreeNode).Single().Text)
@@ -227,7 +218,7 @@ Public Class SettingsTests
                                     lTimer.Stop()
                                     Dim lBrowser As usrPictureBrowser = lForm.Controls.OfType(Of usrPictureBrowser).Single()
                                     GetType(usrPictureBrowser).GetField("mImage", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(lBrowser, New Bitmap(400, 100))
-                                    Raise(GetType(usrPictureBrowser).GetProperty("btnSelect", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(lBrowser), "OnClick", EventArgs.Empty)
+                                    Click(lBrowser, "btnSelect")
                                 End Sub
         lTimer.Start()
         Click(lScreen, "btnSelectLogo")
@@ -255,16 +246,16 @@ Public Class SettingsTests
 
     Private Sub AddUser(ByVal Screen As usrSettings, ByVal Name As String, ByVal Admin As Boolean)
         Click(Screen, "BtnAddUser")
-        Find(Of TextBox)(Screen, "txtUserName").Text = Name
-        Find(Of RadioButton)(Screen, "optAdministrator").Checked = Admin
+        Part(Of TextBox)(Screen, "txtUserName").Text = Name
+        Part(Of RadioButton)(Screen, "optAdministrator").Checked = Admin
         Click(Screen, "btnSaveUser")
     End Sub
 
     ''' <summary>"Ajouter un Niveau" with its default sub-levels (40 % of the time for the first).</summary>
     Private Sub AddLevel(ByVal Screen As usrSettings, ByVal Name As String, ByVal ParamArray Defaults() As String)
-        Dim lGrid As DataGridView = Find(Of DataGridView)(Screen, "dtgDefaultLevels")
+        Dim lGrid As DataGridView = Part(Of DataGridView)(Screen, "dtgDefaultLevels")
         Click(Screen, "btnAddLevel")
-        Find(Of TextBox)(Screen, "txtLevelName").Text = Name
+        Part(Of TextBox)(Screen, "txtLevelName").Text = Name
         For i As Integer = 0 To Defaults.Length - 1
             Click(Screen, "btnAddNewSubLevel")
             lGrid.Rows(i).Cells(0).Value = Defaults(i)
@@ -273,42 +264,5 @@ Public Class SettingsTests
         Next
         Click(Screen, "btnGridSave")
     End Sub
-
-    Private Shared Function Find(Of T As Control)(ByVal Screen As Control, ByVal Name As String) As T
-        Return CType(Screen.Controls.Find(Name, True)(0), T)
-    End Function
-
-    ''' <summary>Raises the named control's Click event, as a click does.</summary>
-    Private Shared Sub Click(ByVal Screen As Control, ByVal Name As String)
-        Raise(Screen.Controls.Find(Name, True)(0), "OnClick", EventArgs.Empty)
-    End Sub
-
-    Private Shared Sub Raise(ByVal Target As Control, ByVal OnEvent As String, ByVal Args As EventArgs)
-        Target.GetType().GetMethod(OnEvent, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Target, {Args})
-    End Sub
-
-    ''' <summary>
-    ''' Runs Action, answering "Oui"/"OK" to every message box it shows, and returns their texts.
-    ''' </summary>
-    Private Shared Function AnswerMessageBoxes(ByVal Action As Action) As List(Of String)
-        Dim lTexts As New List(Of String)
-        Dim lTimer As New Timer
-        lTimer.Interval = 50
-        AddHandler lTimer.Tick, Sub()
-                                    For Each lForm As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                        If lForm.GetType().Name = "MessageBoxForm" AndAlso lForm.Visible Then
-                                            lTexts.Add(CStr(lForm.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(lForm)))
-                                            lForm.DialogResult = DialogResult.Yes
-                                        End If
-                                    Next
-                                End Sub
-        lTimer.Start()
-        Try
-            Action()
-        Finally
-            lTimer.Dispose()
-        End Try
-        Return lTexts
-    End Function
 
 End Class

@@ -1,76 +1,20 @@
-Imports System.Reflection
 Imports Elrovo.DLL
 
 ''' <summary>
 ''' The program's start and the manager's shell: the startup selector, frmAttach's Exécuter, the
-''' toolbox title buttons, usrLogin and usrFind, each through the screen or the handler the
-''' program joins it with.
+''' toolbox title buttons, usrEmployees from the employee toolbox, usrLogin and usrFind, each
+''' through the screen or the handler the program joins it with.
 ''' </summary>
 Public Class ShellTests
 
-    Private Shared mTablesMade As Boolean
-
-    ''' <summary>
-    ''' A control, field or property of a screen, whatever its access.
-    ''' </summary>
-    Private Shared Function Part(ByVal Owner As Object, ByVal Name As String) As Object
-        Dim Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic
-        Dim Prop As PropertyInfo = Owner.GetType.GetProperty(Name, Flags)
-        If Prop IsNot Nothing Then Return Prop.GetValue(Owner, Nothing)
-        Return Owner.GetType.GetField(Name, Flags).GetValue(Owner)
-    End Function
-
-    Private Shared Sub Click(ByVal Ctl As Control)
-        GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Ctl, New Object() {EventArgs.Empty})
-    End Sub
-
-    ''' <summary>
-    ''' Runs Action while a timer answers OK to every message box the program opens.
-    ''' </summary>
-    Private Shared Sub AnswerMessageBoxes(ByVal Action As Action)
-        Dim Tmr As New Timer
-        Tmr.Interval = 200
-        AddHandler Tmr.Tick, Sub()
-                                 For Each Frm As Form In Application.OpenForms
-                                     If Frm.GetType.Name = "MessageBoxForm" Then Frm.DialogResult = DialogResult.OK
-                                 Next
-                             End Sub
-        Tmr.Start()
-        Try
-            Action()
-        Finally
-            Tmr.Dispose()
-        End Try
-    End Sub
-
-    ''' <summary>
-    ''' Runs frmAttach's Exécuter on the open settings and returns its scenario grid.
-    ''' </summary>
-    Private Shared Function RunAttach() As DataGridView
-        Dim Frm As New Tempus.frmAttach
-        Frm.Show()
-        AnswerMessageBoxes(Sub() CType(Part(Frm, "btnRun"), Button).PerformClick())
-        Return Part(Frm, "dtgScenario")
-    End Function
-
-    ''' <summary>
-    ''' The test database with every table of the program, made once per run.
-    ''' </summary>
-    Private Shared Sub UseTables()
+    Public Sub New()
         TestDatabase.Use()
-        If Not mTablesMade Then RunAttach()
-        mTablesMade = True
     End Sub
-
-    Private Shared Function SettingsFolder() As String
-        Return Replace(IO.Path.GetDirectoryName(GetType(Tempus.cTools).Assembly.CodeBase), "file:\", "") & "\"
-    End Function
 
     <Fact>
     Public Sub AttachRunCreatesEveryTableAndTheSettingsRow()
-        Dim Db As String = TestDatabase.Use()
-        Dim Fresh As String = Db & "_attach"
-        Dim Settings As New cLocalSettings(SettingsFolder())
+        Dim Fresh As String = TestDatabase.Use() & "_attach"
+        Dim Settings As New cLocalSettings(TestDatabase.SettingsFolder())
         Dim Sql As New cSQL
 
         Sql.AutoConnect()
@@ -80,10 +24,11 @@ Public Class ShellTests
         Settings.SQLCatalog = Fresh
         Settings.SaveSettings()
         Try
-            Dim Grid As DataGridView = RunAttach()
-            For Each Row As DataGridViewRow In Grid.Rows
+            Dim Attach As Tempus.frmAttach = TestDatabase.RunAttach()
+            For Each Row As DataGridViewRow In CType(Part(Attach, "dtgScenario"), DataGridView).Rows
                 Assert.Equal("Succès", Row.Cells(2).Value)
             Next
+            Attach.Dispose()
 
             Sql = New cSQL
             Sql.AutoConnect()
@@ -99,7 +44,6 @@ Public Class ShellTests
 
     <Fact>
     Public Sub TitleButtonsFillTheToolboxFromTheDatabase()
-        UseTables()
         Dim Key As String = Guid.NewGuid.ToString("N").Substring(0, 8)
 
         Dim Customer As New Tempus.hCustomers
@@ -113,17 +57,7 @@ Public Class ShellTests
         Project.TimeStart = Today
         Dim ProjectID As Integer = Project.SaveProject(Project, True)
 
-        ' cEmployee.Save stops at the licence, so the employee row is written directly.
-        Dim Fields As New List(Of FieldValue)
-        Fields.Add(New FieldValue("Badge", FieldValue.FieldTYPEOF.Text, Key))
-        Fields.Add(New FieldValue("FirstName", FieldValue.FieldTYPEOF.Text, "Prénom"))
-        Fields.Add(New FieldValue("LastName", FieldValue.FieldTYPEOF.Text, Key))
-        Fields.Add(New FieldValue("Active", FieldValue.FieldTYPEOF.Boolean, True))
-        Fields.Add(New FieldValue("Female", FieldValue.FieldTYPEOF.Boolean, False))
-        Dim Sql As New cSQL
-        Sql.AutoConnect()
-        Sql.Insert("cEmployee", Fields)
-        Dim EmployeeID As Integer = Sql.GetLastID("cEmployee")
+        Dim EmployeeID As Integer = TestDatabase.PutEmployee(Nothing, Key)
 
         Dim Manager As New Tempus.frmManager
         For Each Pair As String() In New String()() {New String() {"btnTitleEmployee", "pnlToolBoxEmployees", EmployeeID}, _
@@ -136,8 +70,30 @@ Public Class ShellTests
     End Sub
 
     <Fact>
+    Public Sub EmployeeButtonOpensTheEmployeeScreenWithTheStoredEmployee()
+        Dim EmployeeID As Integer = TestDatabase.PutEmployee(Nothing, "Gagnon", New FieldValue("City", FieldValue.FieldTYPEOF.Text, "Lévis"), _
+                                                             New FieldValue("HolidayYN", FieldValue.FieldTYPEOF.Boolean, True), _
+                                                             New FieldValue("HolidayHours", FieldValue.FieldTYPEOF.Integer, 7))
+
+        ' The manager as it loads, then its employee toolbox and the employee's button in it.
+        Dim Manager As New Tempus.frmManager
+        Raise(Manager, "OnLoad", EventArgs.Empty)
+        CType(Part(Manager, "tmrRefresh"), Timer).Enabled = False
+        Click(Manager, "btnTitleEmployee")
+        Click(CType(Part(Manager, "pnlToolBoxEmployees"), Panel).Controls.Cast(Of Control).Single(Function(Btn) CStr(Btn.Tag) = EmployeeID))
+
+        Dim Screen As Tempus.usrEmployees = Part(Manager, "mEmployees")
+        Dim Editors As Dictionary(Of String, Control) = Part(Screen, "mEditors")
+        Assert.Same(Screen, CType(Part(Manager, "tabInstances"), TabControl).SelectedTab.Controls(0))
+        Assert.Equal("Gagnon", Editors("LastName").Text)
+        Assert.Equal("Lévis", Editors("City").Text)
+        Assert.True(CType(Editors("HolidayYN"), CheckBox).Checked)
+        Assert.Equal(7D, CType(Editors("HolidayHours"), NumericUpDown).Value)
+        Manager.Dispose()
+    End Sub
+
+    <Fact>
     Public Sub LoginRaisesAuthenticateOnlyForTheRightPassword()
-        UseTables()
         Dim User As New Tempus.cUser
         User.UserName = "u" & Guid.NewGuid.ToString("N").Substring(0, 8)
         User.Password = "secret"
@@ -147,22 +103,20 @@ Public Class ShellTests
         Dim Login As New Tempus.usrLogin
         Dim Authenticated As Tempus.cUser = Nothing
         AddHandler Login.Authenticate, Sub(U As Tempus.cUser) Authenticated = U
-        Dim Handler As MethodInfo = GetType(Tempus.usrLogin).GetMethod("btnLogin_Click", BindingFlags.Instance Or BindingFlags.NonPublic)
 
         CType(Part(Login, "txtUserName"), TextBox).Text = User.UserName
         CType(Part(Login, "txtPassword"), TextBox).Text = "wrong"
-        Handler.Invoke(Login, New Object() {Nothing, EventArgs.Empty})
+        Invoke(Login, "btnLogin_Click", Nothing, EventArgs.Empty)
         Assert.Null(Authenticated)
 
         CType(Part(Login, "txtPassword"), TextBox).Text = "secret"
-        Handler.Invoke(Login, New Object() {Nothing, EventArgs.Empty})
+        Invoke(Login, "btnLogin_Click", Nothing, EventArgs.Empty)
         Assert.Equal(User.ID, Authenticated.ID)
         Assert.True(Authenticated.AlterYN)
     End Sub
 
     <Fact>
     Public Sub FindPicksTheCustomerFoundByNameInTheCustomerScreen()
-        UseTables()
         Dim Customer As New Tempus.hCustomers
         Customer.Info_Name = "Trouvé " & Guid.NewGuid.ToString("N").Substring(0, 8)
         Customer.Info_Town = "Québec"
@@ -190,8 +144,7 @@ Public Class ShellTests
 
     <Fact>
     Public Sub SelectorAsksWhileUndefinedThenOpensTheSavedType()
-        UseTables()
-        Dim Settings As New cLocalSettings(SettingsFolder())
+        Dim Settings As New cLocalSettings(TestDatabase.SettingsFolder())
         Settings.LoadSettings()
         Settings.AppType = cLocalSettings.ApplicationType.Undefined
         Settings.SaveSettings()

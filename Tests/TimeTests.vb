@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports Elrovo.DLL
 
 ''' <summary>
@@ -8,53 +7,9 @@ Imports Elrovo.DLL
 ''' </summary>
 Public Class TimeTests
 
-    Private Shared mTablesReady As Boolean = False
-
-    ''' <summary>
-    ''' Points the program at the test database and makes the tables with frmAttach's own
-    ''' "Exécuter"; the message box that ends its first run is answered by a timer.
-    ''' </summary>
     Public Sub New()
         TestDatabase.Use()
-        If mTablesReady Then Return
-        Dim oAttach As New frmAttach
-        Dim oTimer As New Timer
-        oTimer.Interval = 50
-        AddHandler oTimer.Tick, Sub()
-                                    For Each oForm As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                        If oForm.GetType().Name = "MessageBoxForm" AndAlso oForm.Visible Then oForm.DialogResult = DialogResult.OK
-                                    Next
-                                End Sub
-        GetType(frmAttach).GetMethod("ListScenario", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(oAttach, Nothing)
-        oTimer.Start()
-        GetType(frmAttach).GetMethod("btnRun_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(oAttach, New Object() {Nothing, EventArgs.Empty})
-        oTimer.Dispose()
-        mTablesReady = True
     End Sub
-
-    ''' <summary>
-    ''' cEmployee.Save is behind the licence, so the row is put in directly, as the program's
-    ''' classes write rows, and its new ID is returned. The employee of an earlier run with this
-    ''' badge goes first, with its punches and schedule items.
-    ''' </summary>
-    Private Shared Function PutEmployee(ByVal Badge As String, Optional ByVal HolidayHours As Integer = 0) As Integer
-        Dim oSQL As New cSQL
-        Dim oFields As New List(Of FieldValue)
-        oSQL.AutoConnect()
-        For Each oRow As cDataRow In oSQL.SelectData("cEmployee", Nothing, "WHERE Badge='" & Badge & "'").GridOfData
-            oSQL.Delete("cPunch", "WHERE EmployeeID=" & oRow.GetData("ID").Value.ToString)
-            oSQL.Delete("cScheduleItem", "WHERE EmployeeID=" & oRow.GetData("ID").Value.ToString)
-            oSQL.Delete("cEmployee", CInt(oRow.GetData("ID").Value))
-        Next
-        oFields.Add(New FieldValue("FirstName", FieldValue.FieldTYPEOF.String, "Test"))
-        oFields.Add(New FieldValue("LastName", FieldValue.FieldTYPEOF.String, "Temps" & Badge))
-        oFields.Add(New FieldValue("Badge", FieldValue.FieldTYPEOF.String, Badge))
-        oFields.Add(New FieldValue("Active", FieldValue.FieldTYPEOF.Boolean, True))
-        oFields.Add(New FieldValue("HolidayYN", FieldValue.FieldTYPEOF.Boolean, HolidayHours > 0))
-        oFields.Add(New FieldValue("HolidayHours", FieldValue.FieldTYPEOF.Integer, HolidayHours))
-        oSQL.Insert("cEmployee", oFields)
-        Return oSQL.GetLastID("cEmployee")
-    End Function
 
     ''' <summary>A closed punch entered as a manual entry is (AlterPunch with ID -1).</summary>
     Private Shared Sub PutPunch(ByVal EmployeeID As Integer, ByVal TimeIN As Date, ByVal TimeOUT As Date, Optional ByVal ProjectID As Integer = 0, Optional ByVal MasterID As Integer = 0)
@@ -68,14 +23,6 @@ Public Class TimeTests
         oPunch.Details = ""
         oPunch.AlterPunch()
     End Sub
-
-    Private Shared Function FindControl(ByVal Parent As Control, ByVal Name As String) As Control
-        Return Parent.Controls.Find(Name, True)(0)
-    End Function
-
-    Private Shared Function GetField(ByVal Obj As Object, ByVal Name As String) As Object
-        Return Obj.GetType().GetField(Name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Obj)
-    End Function
 
     <Fact>
     Public Sub HolidaySavedIsReadBackByGetHolidays()
@@ -97,7 +44,7 @@ Public Class TimeTests
 
     <Fact>
     Public Sub PunchInThenOutGivesInThenOutState()
-        Dim lEmp As Integer = PutEmployee("T7201")
+        Dim lEmp As Integer = TestDatabase.PutEmployee(Nothing, "Temps7201")
         Dim oPunch As New cPunch
         Dim oInfo As New cPunch
         Dim oState As cPunch.PunchState
@@ -117,7 +64,7 @@ Public Class TimeTests
 
     <Fact>
     Public Sub PauseReadsInPauseAndTheNextPunchResumes()
-        Dim lEmp As Integer = PutEmployee("T7202")
+        Dim lEmp As Integer = TestDatabase.PutEmployee(Nothing, "Temps7202")
         Dim oPunch As New cPunch
         Dim oInfo As New cPunch
         Dim oState As cPunch.PunchState
@@ -145,7 +92,7 @@ Public Class TimeTests
 
     <Fact>
     Public Sub LoadDataTotalsThePunchesOfTheWeek()
-        Dim lEmp As Integer = PutEmployee("T7101")
+        Dim lEmp As Integer = TestDatabase.PutEmployee(Nothing, "Temps7101")
         PutPunch(lEmp, New Date(2038, 3, 6, 8, 0, 0), New Date(2038, 3, 6, 12, 0, 0))
         PutPunch(lEmp, New Date(2038, 3, 8, 8, 0, 0), New Date(2038, 3, 8, 12, 0, 0))
         PutPunch(lEmp, New Date(2038, 3, 8, 13, 0, 0), New Date(2038, 3, 8, 17, 30, 0))
@@ -157,15 +104,16 @@ Public Class TimeTests
 
         Assert.True(oAnalyse.ContainsData)
         Assert.Equal(3, oAnalyse.GetPunchList.Count)
-        Assert.Equal(3, CType(FindControl(oAnalyse, "dtgTable"), DataGridView).Rows.Count)
-        Assert.Equal("11:30", FindControl(oAnalyse, "lblTimeComp").Text)
-        Assert.Equal("11:30", FindControl(oAnalyse, "lblTimeTotal").Text)
+        Assert.Equal(3, Part(Of DataGridView)(oAnalyse, "dtgTable").Rows.Count)
+        Assert.Equal("11:30", Part(Of Label)(oAnalyse, "lblTimeComp").Text)
+        Assert.Equal("11:30", Part(Of Label)(oAnalyse, "lblTimeTotal").Text)
         Assert.False(oAnalyse.IsPartialReport)
     End Sub
 
     <Fact>
     Public Sub LoadDataPaysTheHolidayAndSplitsTheTimeIntoPeriods()
-        Dim lEmp As Integer = PutEmployee("T7102", 8)
+        Dim lEmp As Integer = TestDatabase.PutEmployee(Nothing, "Temps7102", New FieldValue("HolidayYN", FieldValue.FieldTYPEOF.Boolean, True), _
+                                                        New FieldValue("HolidayHours", FieldValue.FieldTYPEOF.Integer, 8))
         For Each oOld As cWorkPeriod In New cWorkPeriod().LoadList()
             If oOld.Name = "Soir 7102" Then oOld.Delete()
         Next
@@ -184,12 +132,12 @@ Public Class TimeTests
         Dim oAnalyse As usrTimeAnalyse = AnalyseWeek(lEmp, New List(Of cHoliday)(New cHoliday() {oHoliday}))
         oAnalyse.LoadData(cPunch.ShowPaidStatus.All, cPunch.ShowBilledStatus.All)
 
-        Assert.Equal("6:00", FindControl(oAnalyse, "lblTimeComp").Text)
-        Assert.Equal("8:00", FindControl(oAnalyse, "lblTimeHoliday").Text)
-        Assert.Equal("14:00", FindControl(oAnalyse, "lblTimeTotal").Text)
+        Assert.Equal("6:00", Part(Of Label)(oAnalyse, "lblTimeComp").Text)
+        Assert.Equal("8:00", Part(Of Label)(oAnalyse, "lblTimeHoliday").Text)
+        Assert.Equal("14:00", Part(Of Label)(oAnalyse, "lblTimeTotal").Text)
         Dim oEvening As cPeriodTime = Nothing
-        For Each oPeriodTime As cPeriodTime In GetField(oAnalyse, "mPunchPeriodList")
-            For Each oDefault As cWorkPeriod In GetField(oAnalyse, "mDefaultPeriodList")
+        For Each oPeriodTime As cPeriodTime In Part(oAnalyse, "mPunchPeriodList")
+            For Each oDefault As cWorkPeriod In Part(oAnalyse, "mDefaultPeriodList")
                 If oDefault.ID = oPeriodTime.PeriodID And oDefault.Name = "Soir 7102" Then oEvening = oPeriodTime
             Next
         Next
@@ -198,7 +146,7 @@ Public Class TimeTests
 
     <Fact>
     Public Sub LoadDataForAProjectKeepsItsPunchesOnlyAndIsPartial()
-        Dim lEmp As Integer = PutEmployee("T7103")
+        Dim lEmp As Integer = TestDatabase.PutEmployee(Nothing, "Temps7103")
         PutPunch(lEmp, New Date(2038, 3, 8, 8, 0, 0), New Date(2038, 3, 8, 10, 0, 0), 91031, 91030)
         PutPunch(lEmp, New Date(2038, 3, 8, 10, 0, 0), New Date(2038, 3, 8, 11, 0, 0), 0, 0)
         Dim oProject As New cProject
@@ -208,13 +156,13 @@ Public Class TimeTests
         oAnalyse.LoadData(cPunch.ShowPaidStatus.All, cPunch.ShowBilledStatus.All, New List(Of cProject)(New cProject() {oProject}), New List(Of Integer))
 
         Assert.Equal(1, oAnalyse.GetPunchList.Count)
-        Assert.Equal("2:00", FindControl(oAnalyse, "lblTimeComp").Text)
+        Assert.Equal("2:00", Part(Of Label)(oAnalyse, "lblTimeComp").Text)
         Assert.True(oAnalyse.IsPartialReport)
     End Sub
 
     <Fact>
     Public Sub ShowScheduleShowsTheEmployeeItemsInTheMonth()
-        Dim lEmp As Integer = PutEmployee("T7501")
+        Dim lEmp As Integer = TestDatabase.PutEmployee(Nothing, "Temps7501")
         Dim oItem As New cScheduleItem
         oItem.EmployeeID = lEmp
         oItem.DateSch = New Date(2038, 5, 12)
@@ -223,13 +171,13 @@ Public Class TimeTests
         oItem.SaveScheduleItem()
 
         Dim oSchedule As New usrSchedule
-        GetType(usrSchedule).GetMethod("usrSchedule_Load", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(oSchedule, New Object() {oSchedule, EventArgs.Empty})
+        Invoke(oSchedule, "usrSchedule_Load", oSchedule, EventArgs.Empty)
         oSchedule.SetNewEmployee(lEmp)
-        CType(FindControl(oSchedule, "numYear"), NumericUpDown).Value = 2038
-        CType(FindControl(oSchedule, "cmbMonth"), ComboBox).SelectedIndex = 4
+        Part(Of NumericUpDown)(oSchedule, "numYear").Value = 2038
+        Part(Of ComboBox)(oSchedule, "cmbMonth").SelectedIndex = 4
 
         Dim oDays As New List(Of usrScheduleElement)
-        For Each oControl As Control In FindControl(oSchedule, "pnlSchedule").Controls
+        For Each oControl As Control In Part(Of Panel)(oSchedule, "pnlSchedule").Controls
             If TypeOf oControl Is usrScheduleElement Then oDays.Add(oControl)
         Next
         Assert.Equal(31, oDays.Count)
@@ -237,24 +185,22 @@ Public Class TimeTests
         Assert.Single(CType(oDay.SequenceList, List(Of cScheduleItem)))
 
         ' A click on the day brings its sequences into the editing grid (ClickToChange).
-        GetType(usrScheduleElement).GetMethod("usrScheduleElement_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(oDay, New Object() {oDay, EventArgs.Empty})
-        Dim oGrid As DataGridView = FindControl(oSchedule, "dtgInOut")
+        Invoke(oDay, "usrScheduleElement_Click", oDay, EventArgs.Empty)
+        Dim oGrid As DataGridView = Part(oSchedule, "dtgInOut")
         Assert.Equal("08:00", oGrid.Rows(0).Cells(0).Value)
         Assert.Equal("16:30", oGrid.Rows(0).Cells(1).Value)
     End Sub
 
     <Fact>
     Public Sub LoadProjectListsTheProjectTreeWithThePresentEmployee()
-        Dim lEmp As Integer = PutEmployee("T7301")
+        Dim lEmp As Integer = TestDatabase.PutEmployee(Nothing, "Temps7301")
         Dim oType As New cProjectType
-        Dim oSQL As New cSQL
-        oSQL.AutoConnect()
-        oSQL.Delete("cProjectType", "WHERE LevelID=7301")
-        oSQL.Delete("cProject", "WHERE ProjectTypeID=7301")
+        ' The next free LevelID, as the settings screen gives a new project type.
+        Dim lLevelID As Integer = oType.GetLastLevelID + 1
         For Each oLevel As String In New String() {"Projet", "Tâche"}
             oType = New cProjectType
             oType.ID = -1
-            oType.LevelID = 7301
+            oType.LevelID = lLevelID
             oType.Name = oLevel
             oType.Level = If(oLevel = "Projet", 0, 1)
             oType.SaveProjectType(oType)
@@ -263,7 +209,7 @@ Public Class TimeTests
         Dim oMaster As New cProject
         oMaster.Title = "Suivi 7301"
         oMaster.JobNumber = "TM-7301"
-        oMaster.ProjectTypeID = 7301
+        oMaster.ProjectTypeID = lLevelID
         oMaster.TimeStart = Now.AddDays(-1)
         oMaster.DateRequired = Now.AddDays(1)
         oMaster.ID = oMaster.SaveProject(oMaster, True)
@@ -271,7 +217,7 @@ Public Class TimeTests
         oMaster.SaveProject(oMaster, True)
         Dim oTask As New cProject
         oTask.Title = "Découpe"
-        oTask.ProjectTypeID = 7301
+        oTask.ProjectTypeID = lLevelID
         oTask.Level = 1
         oTask.ParentProject = oMaster.ID
         oTask.ProjectMasterID = oMaster.ID
@@ -282,13 +228,13 @@ Public Class TimeTests
         Dim oMonitor As New usrTaskMonitor
         oMonitor.ProjectID = oMaster.ID
 
-        Dim oGrid As DataGridView = FindControl(oMonitor, "dtgProject")
+        Dim oGrid As DataGridView = Part(oMonitor, "dtgProject")
         Assert.Equal(2, oGrid.Rows.Count)
         Assert.Equal(oMaster.ID, oGrid.Rows(0).Tag)
         Assert.Equal(lTaskID, oGrid.Rows(1).Tag)
-        Assert.Equal("Test TempsT7301", oGrid.Rows(1).Cells(3).Value)
+        Assert.Equal("Test Temps7301", oGrid.Rows(1).Cells(3).Value)
         ' The timeline grid has its scale row above the same two rows.
-        Assert.Equal(3, CType(FindControl(oMonitor, "dtgMonitor"), DataGridView).Rows.Count)
+        Assert.Equal(3, Part(Of DataGridView)(oMonitor, "dtgMonitor").Rows.Count)
     End Sub
 
 End Class
