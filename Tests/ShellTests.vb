@@ -149,6 +149,8 @@ Public Class ShellTests
         Settings.AppType = cLocalSettings.ApplicationType.Undefined
         Settings.SaveSettings()
 
+        ' A manager another test left open is not the one the selector opens.
+        Dim Before As List(Of Form) = Application.OpenForms.Cast(Of Form).ToList()
         Dim Selector As New Tempus.frmStartupSelector
         Selector.Show()
         Application.DoEvents()
@@ -160,7 +162,7 @@ Public Class ShellTests
         Settings.LoadSettings()
         Assert.Equal(cLocalSettings.ApplicationType.Manager, Settings.AppType)
         Assert.False(Selector.Visible)
-        Dim Manager As Form = Application.OpenForms.Cast(Of Form).First(Function(Frm) TypeOf Frm Is Tempus.frmManager)
+        Dim Manager As Form = Application.OpenForms.Cast(Of Form).First(Function(Frm) TypeOf Frm Is Tempus.frmManager AndAlso Not Before.Contains(Frm))
         Assert.True(Manager.Visible)
         Manager.Hide()
 
