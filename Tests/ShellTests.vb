@@ -25,7 +25,7 @@ Public Class ShellTests
         Settings.SaveSettings()
         Try
             Dim Attach As Tempus.frmAttach = TestDatabase.RunAttach()
-            For Each Row As DataGridViewRow In CType(Part(Attach, "dtgScenario"), DataGridView).Rows
+            For Each Row As DataGridViewRow In Part(Of DataGridView)(Attach, "dtgScenario").Rows
                 Assert.Equal("Succès", Row.Cells(2).Value)
             Next
             Attach.Dispose()
@@ -64,7 +64,7 @@ Public Class ShellTests
                                                      New String() {"btnTitleProject", "pnlToolBoxProjects", ProjectID}, _
                                                      New String() {"btnTitleCustomers", "pnlToolboxCustomers", CustomerID}}
             Click(Part(Manager, Pair(0)))
-            Assert.Contains(CType(Part(Manager, Pair(1)), Panel).Controls.Cast(Of Control), Function(Btn) CStr(Btn.Tag) = Pair(2))
+            Assert.Contains(Part(Of Panel)(Manager, Pair(1)).Controls.Cast(Of Control), Function(Btn) CStr(Btn.Tag) = Pair(2))
         Next
         Manager.Dispose()
     End Sub
@@ -78,13 +78,13 @@ Public Class ShellTests
         ' The manager as it loads, then its employee toolbox and the employee's button in it.
         Dim Manager As New Tempus.frmManager
         Raise(Manager, "OnLoad", EventArgs.Empty)
-        CType(Part(Manager, "tmrRefresh"), Timer).Enabled = False
+        Part(Of Timer)(Manager, "tmrRefresh").Enabled = False
         Click(Manager, "btnTitleEmployee")
-        Click(CType(Part(Manager, "pnlToolBoxEmployees"), Panel).Controls.Cast(Of Control).Single(Function(Btn) CStr(Btn.Tag) = EmployeeID))
+        Click(Part(Of Panel)(Manager, "pnlToolBoxEmployees").Controls.Cast(Of Control).Single(Function(Btn) CStr(Btn.Tag) = EmployeeID))
 
         Dim Screen As Tempus.usrEmployees = Part(Manager, "mEmployees")
         Dim Editors As Dictionary(Of String, Control) = Part(Screen, "mEditors")
-        Assert.Same(Screen, CType(Part(Manager, "tabInstances"), TabControl).SelectedTab.Controls(0))
+        Assert.Same(Screen, Part(Of TabControl)(Manager, "tabInstances").SelectedTab.Controls(0))
         Assert.Equal("Gagnon", Editors("LastName").Text)
         Assert.Equal("Lévis", Editors("City").Text)
         Assert.True(CType(Editors("HolidayYN"), CheckBox).Checked)
@@ -104,12 +104,12 @@ Public Class ShellTests
         Dim Authenticated As Tempus.cUser = Nothing
         AddHandler Login.Authenticate, Sub(U As Tempus.cUser) Authenticated = U
 
-        CType(Part(Login, "txtUserName"), TextBox).Text = User.UserName
-        CType(Part(Login, "txtPassword"), TextBox).Text = "wrong"
+        Part(Of TextBox)(Login, "txtUserName").Text = User.UserName
+        Part(Of TextBox)(Login, "txtPassword").Text = "wrong"
         Invoke(Login, "btnLogin_Click", Nothing, EventArgs.Empty)
         Assert.Null(Authenticated)
 
-        CType(Part(Login, "txtPassword"), TextBox).Text = "secret"
+        Part(Of TextBox)(Login, "txtPassword").Text = "secret"
         Invoke(Login, "btnLogin_Click", Nothing, EventArgs.Empty)
         Assert.Equal(User.ID, Authenticated.ID)
         Assert.True(Authenticated.AlterYN)
@@ -131,15 +131,15 @@ Public Class ShellTests
                                  Dim Find As Tempus.usrFind = Part(Customers, "lCtl")
                                  If Find.Parent Is Nothing OrElse Not Find.Visible Then Exit Sub
                                  Tmr.Stop()
-                                 CType(Part(Find, "txtFind"), TextBox).Text = Customer.Info_Name
-                                 CType(Part(Find, "btnSelect"), Button).PerformClick()
+                                 Part(Of TextBox)(Find, "txtFind").Text = Customer.Info_Name
+                                 Part(Of Button)(Find, "btnSelect").PerformClick()
                              End Sub
         Tmr.Start()
-        CType(Part(Customers, "btnFind"), Button).PerformClick()
+        Part(Of Button)(Customers, "btnFind").PerformClick()
         Tmr.Dispose()
 
-        Assert.Equal(CustomerID, CType(Part(Customers, "lCtl"), Tempus.usrFind).SelectedID)
-        Assert.Equal(Customer.Info_Town, CType(Part(Customers, "txtClientTown"), TextBox).Text)
+        Assert.Equal(CustomerID, Part(Of Tempus.usrFind)(Customers, "lCtl").SelectedID)
+        Assert.Equal(Customer.Info_Town, Part(Of TextBox)(Customers, "txtClientTown").Text)
     End Sub
 
     <Fact>
@@ -158,7 +158,7 @@ Public Class ShellTests
         Assert.DoesNotContain(Application.OpenForms.Cast(Of Form), Function(Frm) TypeOf Frm Is Tempus.frmManager AndAlso Frm.Visible)
 
         ' Choosing the manager saves the type and opens it.
-        AnswerMessageBoxes(Sub() CType(Part(Selector, "btnManager"), Button).PerformClick())
+        AnswerMessageBoxes(Sub() Part(Of Button)(Selector, "btnManager").PerformClick())
         Settings.LoadSettings()
         Assert.Equal(cLocalSettings.ApplicationType.Manager, Settings.AppType)
         Assert.False(Selector.Visible)
@@ -175,7 +175,7 @@ Public Class ShellTests
         Assert.False(Second.Visible)
         Assert.True(Manager.Visible)
 
-        CType(Part(Manager, "tmrRefresh"), Timer).Enabled = False
+        Part(Of Timer)(Manager, "tmrRefresh").Enabled = False
         Manager.Hide()
         Selector.Dispose()
         Second.Dispose()
