@@ -2,8 +2,8 @@ Imports Elrovo.DLL
 
 ''' <summary>
 ''' The company and business settings. They are kept in row 1 of the Settings table that frmAttach
-''' creates: the properties serialized in the Settings column, the logo in Logo and the time of the
-''' last save in DateSet (the terminals reload when it changes).
+''' creates: the settings screen's values by name in the Settings column, the logo in Logo and the
+''' time of the last save in DateSet (the terminals reload when it changes).
 ''' </summary>
 Public Class cSettings
     Private mCompanyName As String
@@ -170,7 +170,8 @@ Public Class cSettings
         Dim lFields As New List(Of String)
         Dim lRow As cDataRow
         Dim lXml As New cXml
-        Dim lStored As Object = New cSettings
+        Dim lStored As Object = New List(Of String)
+        Dim lValues As New Dictionary(Of String, String)
 
         lFields.Add("Settings")
         lFields.Add("DateSet")
@@ -180,31 +181,19 @@ Public Class cSettings
         ' frmAttach inserts row 1 with an empty Settings text, which leaves the defaults.
         If lRow.GetData("Settings").Value & "" <> "" Then
             lXml.Deserialize(lRow.GetData("Settings").Value, lStored)
-            For Each pInfo As Reflection.PropertyInfo In GetType(cSettings).GetProperties()
-                pInfo.SetValue(Me, pInfo.GetValue(lStored, Nothing), Nothing)
+            For Each lPair As String In lStored
+                lValues(lPair.Substring(0, lPair.IndexOf("="))) = lPair.Substring(lPair.IndexOf("=") + 1)
             Next
+            ApplyValues(lValues)
         End If
         If IsDate(lRow.GetData("DateSet").Value) Then mDateSet = lRow.GetData("DateSet").Value
 
         If SettingsControl IsNot Nothing Then
-            With SettingsControl
-                .txtCompanyName.Text = mCompanyName
-                .txtAddress.Text = mAddress
-                .txtTown.Text = mTown
-                .txtState.Text = mState
-                .txtZip.Text = mZip
-                .txtCountry.Text = mCountry
-                .txtPhone.Text = mPhone
-                .txtFax.Text = mFax
-                .txtWebSite.Text = mWebsite
-                .txtCodeClient.Text = mCodeClient
-                .txtSecurityCode.Text = mCodeSecurity
-                .txtOvertimeWeekHour.Text = mOvertimeWeekHour
-                .chkINfromSch.Checked = mINfromSch
-                .chkOUTfromSch.Checked = mOUTfromSch
-                .chkOverflowAutoOut.Checked = mOverflowAutoOut
-                .txtRemLate.Text = mRemLate
-            End With
+            For Each lControl As Object In ScreenControls(SettingsControl)
+                If lValues.ContainsKey(lControl.Name) Then
+                    If TypeOf lControl Is TextBox Then lControl.Text = lValues(lControl.Name) Else lControl.Checked = CBool(lValues(lControl.Name))
+                End If
+            Next
         End If
     End Sub
 
@@ -216,32 +205,60 @@ Public Class cSettings
         Dim lSQL As New cSQL(cSQL.ServerType.SQLServer)
         Dim lFields As New List(Of FieldValue)
         Dim lXml As New cXml
+        Dim lStored As New List(Of String)
+        Dim lValues As New Dictionary(Of String, String)
 
-        With SettingsControl
-            mCompanyName = .txtCompanyName.Text
-            mAddress = .txtAddress.Text
-            mTown = .txtTown.Text
-            mState = .txtState.Text
-            mZip = .txtZip.Text
-            mCountry = .txtCountry.Text
-            mPhone = .txtPhone.Text
-            mFax = .txtFax.Text
-            mWebsite = .txtWebSite.Text
-            mCodeClient = .txtCodeClient.Text
-            mCodeSecurity = .txtSecurityCode.Text
-            ' Val reads an empty or non-numeric box as 0.
-            mOvertimeWeekHour = Val(.txtOvertimeWeekHour.Text)
-            mINfromSch = .chkINfromSch.Checked
-            mOUTfromSch = .chkOUTfromSch.Checked
-            mOverflowAutoOut = .chkOverflowAutoOut.Checked
-            mRemLate = Val(.txtRemLate.Text)
-        End With
+        For Each lControl As Object In ScreenControls(SettingsControl)
+            If TypeOf lControl Is TextBox Then lValues(lControl.Name) = lControl.Text Else lValues(lControl.Name) = lControl.Checked.ToString
+            lStored.Add(lControl.Name & "=" & lValues(lControl.Name))
+        Next
+        ApplyValues(lValues)
         mDateSet = Now
 
-        lFields.Add(New FieldValue("Settings", FieldValue.FieldTYPEOF.StringType, lXml.Serialize(Me), 4000))
+        lFields.Add(New FieldValue("Settings", FieldValue.FieldTYPEOF.StringType, lXml.Serialize(lStored), 4000))
         lFields.Add(New FieldValue("DateSet", FieldValue.FieldTYPEOF.DateType, mDateSet))
         lSQL.AutoConnect()
         lSQL.Update("Settings", lFields, New FieldValue("ID", FieldValue.FieldTYPEOF.IntegerType, 1))
+    End Sub
+
+    ''' <summary>
+    ''' The settings are the screen's public boxes, check boxes and option buttons, kept by name.
+    ''' </summary>
+    Private Function ScreenControls(ByVal SettingsControl As usrSettings) As List(Of Control)
+        Dim lControls As New List(Of Control)
+
+        For Each pInfo As Reflection.PropertyInfo In GetType(usrSettings).GetProperties()
+            If pInfo.PropertyType Is GetType(TextBox) Or pInfo.PropertyType Is GetType(CheckBox) Or pInfo.PropertyType Is GetType(RadioButton) Then
+                lControls.Add(pInfo.GetValue(SettingsControl, Nothing))
+            End If
+        Next
+        Return lControls
+    End Function
+
+    ''' <summary>
+    ''' The properties the program reads, from the screen's values by name.
+    ''' </summary>
+    Private Sub ApplyValues(ByVal Values As Dictionary(Of String, String))
+        For Each lName As String In Values.Keys
+            Select Case lName
+                Case "txtCompanyName" : mCompanyName = Values(lName)
+                Case "txtAddress" : mAddress = Values(lName)
+                Case "txtTown" : mTown = Values(lName)
+                Case "txtState" : mState = Values(lName)
+                Case "txtZip" : mZip = Values(lName)
+                Case "txtCountry" : mCountry = Values(lName)
+                Case "txtPhone" : mPhone = Values(lName)
+                Case "txtFax" : mFax = Values(lName)
+                Case "txtWebSite" : mWebsite = Values(lName)
+                Case "txtCodeClient" : mCodeClient = Values(lName)
+                Case "txtSecurityCode" : mCodeSecurity = Values(lName)
+                Case "txtOvertimeWeekHour" : mOvertimeWeekHour = Val(Values(lName))
+                Case "chkINfromSch" : mINfromSch = CBool(Values(lName))
+                Case "chkOUTfromSch" : mOUTfromSch = CBool(Values(lName))
+                Case "chkOverflowAutoOut" : mOverflowAutoOut = CBool(Values(lName))
+                Case "txtRemLate" : mRemLate = Val(Values(lName))
+            End Select
+        Next
     End Sub
 
     ''' <summary>
