@@ -157,6 +157,8 @@ Public Class SettingsTests
         lScreen.chkOUTfromSch.Checked = False
         lScreen.txtCodeClient.Text = "C-1"
         lScreen.txtSecurityCode.Text = "S-2"
+        lScreen.txtEmail.Text = "paie@exemple.qc.ca"
+        lScreen.chkPausePaid.Checked = True
         SaveScreen(lScreen)
 
         lScreen = OpenScreen()
@@ -166,6 +168,8 @@ Public Class SettingsTests
         Assert.True(lScreen.chkINfromSch.Checked)
         Assert.False(lScreen.chkOUTfromSch.Checked)
         Assert.Equal("S-2", lScreen.txtSecurityCode.Text)
+        Assert.Equal("paie@exemple.qc.ca", lScreen.txtEmail.Text)
+        Assert.True(lScreen.chkPausePaid.Checked)
         Assert.NotNull(lScreen.picLogo.Image)
 
         Dim lSettings As New cSettings
