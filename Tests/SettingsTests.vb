@@ -74,15 +74,15 @@ Public Class SettingsTests
         lRow.Cells(2).Value = "8h30"
         lRow.Cells(3).Value = "16.45"
         SaveScreen(lScreen)
+        SaveScreen(lScreen)
 
         Dim lSaved As cWorkPeriod = New cWorkPeriod().LoadList().Single(Function(w) w.Name = lName)
         Assert.Equal(2, lSaved.Day)
         Assert.Equal(New TimeSpan(8, 30, 0), lSaved.TimeStart.TimeOfDay)
         Assert.Equal(New TimeSpan(16, 45, 0), lSaved.TimeEnd.TimeOfDay)
 
-        ' Deleted through a fresh screen: the row is blanked and the next save removes it.
-        lScreen = OpenScreen()
-        lGrid = Part(Of DataGridView)(lScreen, "dtgWorkPeriod")
+        ' Saved twice and deleted on the same screen: the grid holds the stored rows after a save,
+        ' so the row blanked there is removed by the next save.
         lGrid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(0).Value) = lName).Cells(0).Selected = True
         Click(lScreen, "btnDelete")
         SaveScreen(lScreen)
@@ -180,25 +180,32 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
-    Public Sub ProjectEditorSavesANewElementWithItsSaveButton()
+    Public Sub ProjectEditorKeepsItsCustomerSavesAnElementAndNumbersTheNextProject()
         Dim lType As New cProjectType
         lType.ID = -1
         lType.LevelID = lType.GetLastLevelID + 1
         lType.Name = "Projet"
         lType.DefaultLevel = ""
         lType.SaveProjectType(lType)
+        lType.SavePrefix(lType.LevelID, "CUI-")
         lType.Level = 1
         lType.Name = "Lot"
         lType.DefaultLevel = Nothing
         lType.SaveProjectType(lType)
+        Dim lCustomer As New hCustomers
+        lCustomer.Info_Name = "Tremblay"
+        Dim lCustomerID As Integer = lCustomer.SaveCustomerInfo()
 
+        ' Opened on a customer, as the customer screen's "Ajouter un projet" does.
         Dim lEditor As New usrProject
+        lEditor.CustomerID = lCustomerID
         Raise(lEditor, "OnLoad", EventArgs.Empty)
         Dim lTypes As ComboBox = Part(Of ComboBox)(lEditor, "cboTypeProject")
         lTypes.SelectedIndex = lTypes.Items.Count - 1
         Click(lEditor, "btnCreateProject")
         Part(Of TextBox)(lEditor, "txtProjectTitle").Text = "Cuisine Tremblay"
         Click(lEditor, "btnMainSave")
+        Assert.Equal(lCustomerID, Part(Of cProject)(lEditor, "mProject").CustomerID)
 
         Dim lTree As TreeView = Part(Of TreeView)(lEditor, "treProjectContent")
         lTree.SelectedNode = lTree.Nodes(0)
@@ -208,6 +215,12 @@ Public Class SettingsTests
         Click(lEditor, "btnSaveProject")
 
         Assert.Equal("Armoires", lTree.Nodes(0).Nodes.Cast(Of TreeNode).Single().Text)
+
+        ' The next new project's number carries the type's prefix once.
+        lEditor.SelectProject(-1)
+        Click(lEditor, "btnCreateProject")
+        Click(lEditor, "btnGetJobNumber")
+        Assert.Matches("^CUI-\d{4}$", Part(Of TextBox)(lEditor, "txtJobNumber").Text)
     End Sub
 
     <Fact>

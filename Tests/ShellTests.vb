@@ -66,6 +66,10 @@ Public Class ShellTests
             Click(Part(Manager, Pair(0)))
             Assert.Contains(Part(Of Panel)(Manager, Pair(1)).Controls.Cast(Of Control), Function(Btn) CStr(Btn.Tag) = Pair(2))
         Next
+        ' Projets › Affichage › Année dernière: a year with no punch lists no project, only the
+        ' add button.
+        Invoke(Manager, "AnnéeDernièreToolStripMenuItem_Click", Nothing, EventArgs.Empty)
+        Assert.Single(Part(Of Panel)(Manager, "pnlToolBoxProjects").Controls)
         Manager.Dispose()
     End Sub
 
@@ -73,7 +77,8 @@ Public Class ShellTests
     Public Sub EmployeeButtonOpensTheEmployeeScreenWithTheStoredEmployee()
         Dim EmployeeID As Integer = TestDatabase.PutEmployee(Nothing, "Gagnon", New FieldValue("City", FieldValue.FieldTYPEOF.Text, "Lévis"), _
                                                              New FieldValue("HolidayYN", FieldValue.FieldTYPEOF.Boolean, True), _
-                                                             New FieldValue("HolidayHours", FieldValue.FieldTYPEOF.Integer, 7))
+                                                             New FieldValue("HolidayHours", FieldValue.FieldTYPEOF.Integer, 7), _
+                                                             New FieldValue("Email", FieldValue.FieldTYPEOF.Text, "gagnon@exemple.ca"))
 
         ' The manager as it loads, then its employee toolbox and the employee's button in it.
         Dim Manager As New Tempus.frmManager
@@ -89,7 +94,31 @@ Public Class ShellTests
         Assert.Equal("Lévis", Editors("City").Text)
         Assert.True(CType(Editors("HolidayYN"), CheckBox).Checked)
         Assert.Equal(7D, CType(Editors("HolidayHours"), NumericUpDown).Value)
+        Assert.Equal("gagnon@exemple.ca", Editors("Email").Text)
         Manager.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub PreferencesAreKeptAcrossALoginWithTheToolbarHidden()
+        Dim User As New Tempus.cUser
+        User.UserName = "u" & Guid.NewGuid.ToString("N").Substring(0, 8)
+        User.UIShowToolbarYN = False
+        User.UIListEmployeesYN = True
+        User.UIListProjectsYN = True
+        User.ID = User.SaveData()
+
+        Dim Manager As New Tempus.frmManager
+        Raise(Manager, "OnLoad", EventArgs.Empty)
+        Part(Of Timer)(Manager, "tmrRefresh").Enabled = False
+        Invoke(Manager, "ApplyUser", User)
+        Invoke(Manager, "SaveUserPreferences")
+        Manager.Dispose()
+
+        Dim Stored As New Tempus.cUser
+        Stored.LoadData(User.ID)
+        Assert.False(Stored.UIShowToolbarYN)
+        Assert.True(Stored.UIListEmployeesYN)
+        Assert.True(Stored.UIListProjectsYN)
     End Sub
 
     <Fact>

@@ -192,6 +192,32 @@ Public Class TimeTests
     End Sub
 
     <Fact>
+    Public Sub ScheduleDaySavedTwiceKeepsOneSequenceAndDecemberLeadsToJanuaryOfNextYear()
+        Dim lEmp As Integer = TestDatabase.PutEmployee(Nothing, "Temps7601")
+        Dim oSchedule As New usrSchedule
+        Invoke(oSchedule, "usrSchedule_Load", oSchedule, EventArgs.Empty)
+        oSchedule.SetNewEmployee(lEmp)
+        Dim oYear As NumericUpDown = Part(oSchedule, "numYear")
+        Dim oMonth As ComboBox = Part(oSchedule, "cmbMonth")
+        oYear.Value = 2039
+        oMonth.SelectedIndex = 11
+
+        Dim oDay As usrScheduleElement = Part(Of Panel)(oSchedule, "pnlSchedule").Controls.OfType(Of usrScheduleElement).Single(Function(d) d.DateSch = New Date(2039, 12, 6))
+        Invoke(oDay, "usrScheduleElement_Click", oDay, EventArgs.Empty)
+        Click(oSchedule, "btnAdd")
+        Dim oGrid As DataGridView = Part(oSchedule, "dtgInOut")
+        oGrid.Rows(0).Cells(0).Value = "8h00"
+        oGrid.Rows(0).Cells(1).Value = "12h00"
+        Click(oSchedule, "btnSave")
+        Click(oSchedule, "btnSave")
+        Assert.Single(New cScheduleItem().LoadScheduleItems(lEmp, New Date(2039, 12, 6), New Date(2039, 12, 6)))
+
+        Invoke(oSchedule, "lnkNextMonth_LinkClicked", Nothing, Nothing)
+        Assert.Equal(0, oMonth.SelectedIndex)
+        Assert.Equal(2040D, oYear.Value)
+    End Sub
+
+    <Fact>
     Public Sub LoadProjectListsTheProjectTreeWithThePresentEmployee()
         Dim lEmp As Integer = TestDatabase.PutEmployee(Nothing, "Temps7301")
         Dim oType As New cProjectType

@@ -887,6 +887,24 @@ Public Class cEmployee
         Value = Row.GetData("ShowMenuOut")
         ShowMenuOut = Value.Value
 
+        Value = Row.GetData("Email")
+        Email = Value.Value
+
+        Value = Row.GetData("FaxNumber")
+        FaxNumber = Value.Value
+
+        Value = Row.GetData("EmergencyContactName")
+        EmergencyContactName = Value.Value
+
+        Value = Row.GetData("EmergencyPhoneNumber")
+        EmergencyPhoneNumber = Value.Value
+
+        Value = Row.GetData("EmergencyContactTypeID")
+        EmergencyContactTypeID = Value.Value
+
+        Value = Row.GetData("ScheduleRulesID")
+        ScheduleRulesID = Value.Value
+
         If RetrieveDataFromSystem Then
             If BankSysDefault Then
                 Settings = New cSettings

@@ -457,6 +457,7 @@ Partial Public Class frmManager
     End Sub
 
     Private Sub ShowCustomerPanel()
+        mCustomers.Visible = True
         FindControlInTabControl(mCustomers, "Gestion des clients")
     End Sub
 

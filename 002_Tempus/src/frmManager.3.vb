@@ -67,6 +67,7 @@ Partial Public Class frmManager
             ' Par défaut - actif
             lProject = lproject1.GetListProjects(cProject.ProjectActive.Active, False, False, startDate, EndDate, Nothing, Nothing)
         End If
+        If lProject Is Nothing Then lProject = New List(Of cProject)
 
         '------------------------------------------------------------------
         'Au début, mettre le bouton Nouveau Projet

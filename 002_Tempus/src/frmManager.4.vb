@@ -265,12 +265,12 @@ Partial Public Class frmManager
 
     ' The employee and project lists load only when the toolbar is shown and the matching
     ' preference is set.
+    tstUIShowEmployees.Checked = mUser.UIListEmployeesYN
+    tstUIShowProjects.Checked = mUser.UIListProjectsYN
     If mUser.UIShowToolbarYN = False Then
       HideToolbar()
     Else
       ShowToolbar()
-      tstUIShowEmployees.Checked = mUser.UIListEmployeesYN
-      tstUIShowProjects.Checked = mUser.UIListProjectsYN
       If mUser.UIListEmployeesYN Then LoadEmployeesList()
       If mUser.UIListProjectsYN Then LoadProjectList()
     End If
@@ -643,7 +643,8 @@ Partial Public Class frmManager
     If ValueRecup = "" Then
       Exit Sub
     Else
-      Employee.LoadEmployee(Employee.GetIDofRFID(ValueRecup, False), True)
+      Employee.ID = Employee.GetIDofRFID(ValueRecup, False)
+      If Employee.ID > 0 Then Employee.LoadEmployee(Employee.ID, True)
 
       ' An ID of zero or less means no employee holds this key.
       If Employee.ID <= 0 Then

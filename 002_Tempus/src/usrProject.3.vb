@@ -32,6 +32,8 @@ Partial Public Class usrProject
     Private Sub btnCreateProject_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCreateProject.Click
         mProject = New cProject
         mProject.ID = -1
+        ' The customer shown (preset from the customer screen) stays the project's own.
+        mProject.CustomerID = mCustomerInfo.ID
         grpElement.Enabled = False
         grpProjectContain.Enabled = False
         grpProjectInfo.Enabled = True
@@ -679,9 +681,8 @@ Partial Public Class usrProject
     End Sub
 
     Private Sub btnGetJobNumber_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGetJobNumber.Click
-        ' The prefix comes from mProjectType, which SelectProject sets to the first level of the
-        ' project's type.
-        txtJobNumber.Text = mProjectType.Prefix & mProjectType.GetNextJobNumber(mProject.ProjectTypeID)
+        ' GetNextJobNumber gives the number with the prefix of the project's own type.
+        txtJobNumber.Text = mProjectType.GetNextJobNumber(mProject.ProjectTypeID)
         lblProjectNumber.Text = "Projet # : " & txtJobNumber.Text
         btnGetJobNumber.Enabled = False
     End Sub

@@ -265,6 +265,7 @@ Public Class usrSchedule
                 End If
 
             End If
+            ShowSequence(mInstance.SequenceList)
 
         Catch ex As Exception
             ' A parse failure stops the loop, so rows before it stay saved and the element's list
@@ -541,8 +542,11 @@ Public Class usrSchedule
 
     Private Sub NavigateMonths()
         ' These assignments raise the month and year change handlers attached in New.
+        ' The month handler's redraw resets mCurrentMonthView with the old year, so the year is
+        ' read before the month is set.
+        Dim lYear As Integer = mCurrentMonthView.Year
         cmbMonth.SelectedIndex = mCurrentMonthView.Month - 1
-        numYear.Value = mCurrentMonthView.Year
+        numYear.Value = lYear
     End Sub
 
     Private Sub CopierLesSéquencesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopierLesSéquencesToolStripMenuItem.Click

@@ -469,6 +469,7 @@ Partial Public Class usrSettings
 
       End If
     Next
+    LoadWorkPeriod()
 
   End Sub
   Private Sub LoadWorkPeriod()
