@@ -457,7 +457,6 @@ Partial Public Class frmManager
     End Sub
 
     Private Sub ShowCustomerPanel()
-        mCustomers.Visible = True
         FindControlInTabControl(mCustomers, "Gestion des clients")
     End Sub
 

@@ -29,7 +29,6 @@ Partial Public Class frmManager
   End Sub
 
   Private Sub Selectproject()
-    mCustomers.Visible = False
     ' Only a positive customer ID is carried over to the project panel.
     If mCustomers.CustomerID > 0 Then mProject.CustomerID = mCustomers.CustomerID
     Selectproject(mCustomers.ProjectID, Nothing)
