@@ -191,7 +191,7 @@ Public Class cTimeBank
                     'Récupère le solde réel de la banque d'heure
                     oSQL.SelectDataObject("cTransaction", oFieldValue, "Where EmployeeID=" & EmployeeID.ToString & " ORDER BY ID DESC")
                     mIsBalanceTaken = True
-                    mSimulBalance = Timespan.Parse(oFieldValue.Value)
+                    If oFieldValue.Value IsNot Nothing Then mSimulBalance = Timespan.Parse(oFieldValue.Value)
                 End If
                 oFieldValue.Value = mSimulBalance
             Else
