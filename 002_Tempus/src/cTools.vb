@@ -126,7 +126,7 @@ Public Class cTools
 
     End Sub
 
-    Public Function ConvTimeToLong(ByVal Tspan As TimeSpan) As Long
+    Public Function ConvTimeToLong(ByVal Tspan As TimeSpan) As Double
         Dim h As Integer = (Tspan.Days * 24 + Tspan.Hours)
         Dim m As Integer = Tspan.Minutes
         Return Math.Round(h + m * 100 / 6000, 2)
