@@ -286,7 +286,7 @@ Public Class cWeekTime
             If mDate.Year = 1 Then
                 mDate = New Date(wp.uDate.Year, wp.uDate.Month, wp.uDate.Day)
             ElseIf mDate.Day + 1 >= wp.uDate.Day Then
-                mTimeCumul = New TimeSpan(wp.TimeCumul.Hours, wp.TimeCumul.Minutes, wp.TimeCumul.Seconds)
+                mTimeCumul = New TimeSpan(wp.TimeCumul.Days, wp.TimeCumul.Hours, wp.TimeCumul.Minutes, wp.TimeCumul.Seconds)
                 mCostCumul = wp.CostCumul
             Else
                 While mDate.Day + 1 < wp.uDate.Day
@@ -295,7 +295,7 @@ Public Class cWeekTime
                 End While
             End If
             mListWeekTime.Add(wp)
-            mTimeCumul = New TimeSpan(wp.TimeCumul.Hours, wp.TimeCumul.Minutes, wp.TimeCumul.Seconds)
+            mTimeCumul = New TimeSpan(wp.TimeCumul.Days, wp.TimeCumul.Hours, wp.TimeCumul.Minutes, wp.TimeCumul.Seconds)
             mCostCumul = wp.CostCumul
             mDate = New Date(wp.uDate.Year, wp.uDate.Month, wp.uDate.Day)
         Next
