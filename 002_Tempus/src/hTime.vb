@@ -132,7 +132,7 @@ Public Class hTime
     End Function
 
     Public Function GetProjectHistoryTrig(ByVal DateFrom As Date, ByVal DateTo As Date, ByVal ProjectID As Integer, ByVal ListEmployees As List(Of Integer), ByVal ListProjects As List(Of Integer)) As List(Of cPunch)
-        Return GetPunchHistory(-1, DateFrom, DateTo, ProjectID, ListEmployees, Nothing, Nothing, ListProjects)
+        Return GetPunchHistory(-1, DateFrom, DateTo, ProjectID, Nothing, ListEmployees, Nothing, ListProjects)
     End Function
 
 
