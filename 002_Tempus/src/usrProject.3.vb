@@ -639,7 +639,7 @@ Partial Public Class usrProject
 
             ' mProject is replaced by the master project, loaded with the date range and the
             ' checked nodes, so the report covers the whole project tree.
-            mProject = mProject.GetProject(mProject.ProjectMasterID, True, dtpAnlStart.Value, dtpAnlEnd.Value, Nothing, chkTimeOnOnly.Checked, mNodes)
+            mProject = mProject.GetProject(mProject.ProjectMasterID, True, dtpAnlStart.Value, dtpAnlEnd.Value, LEmployees, chkTimeOnOnly.Checked, mNodes)
 
         Else
             If mNodes Is Nothing = False Then
