@@ -27,6 +27,34 @@ Public Class ReportTests
     End Sub
 
     <Fact>
+    Public Sub ActivityReportGivesTheDecimalTimeWithItsHundredths()
+        Dim uHtml As String = New Tempus.cActivityReport().GetHtmlCompiledGrid(New Date(2038, 3, 7), New Date(2038, 3, 13), New TimeSpan(34, 30, 0))
+
+        Assert.Matches(">34:30<[\s\S]*Temps decimal:[\s\S]*>34\.5<", uHtml)
+    End Sub
+
+    <Fact>
+    Public Sub BudgetReportCarriesWholeDaysIntoThePaddedDays()
+        TestDatabase.Use()
+        Dim uEmployee As Integer = TestDatabase.PutEmployee(Nothing, "Rapport7601")
+        Dim uPunches As New List(Of Tempus.cPunch)
+        ' Sunday to Tuesday 12:00, 12:00 and 10:30: 34:30 by Tuesday.
+        For Each uHours As Double In {12, 12, 10.5}
+            Dim uPunch As New Tempus.cPunch
+            uPunch.EmployeeID = uEmployee
+            uPunch.TimeIN = New Date(2038, 3, 7 + uPunches.Count, 8, 0, 0)
+            uPunch.TimeOUT = uPunch.TimeIN.AddHours(uHours)
+            uPunches.Add(uPunch)
+        Next
+
+        Dim uReport As New Tempus.cPrintBudgetReport
+        uReport.AddPunchList(uPunches, New Date(2038, 3, 7))
+
+        Dim uWeek As List(Of Tempus.cWeekTime) = uReport.ListDept(0).ListSummaryElement(0).ListWeekTime
+        Assert.Equal({"12:00", "24:00", "34:30", "34:30", "34:30", "34:30", "34:30"}, uWeek.Select(Function(w) w.TimeCumulToString))
+    End Sub
+
+    <Fact>
     Public Sub TwoPagesPrintToThePdfPrinterWithTheirNumbers()
         Dim uBefore As List(Of String) = PdfFiles()
         Dim uDocument As New cDocumentToPrint(New PrinterSettings)

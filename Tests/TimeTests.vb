@@ -161,6 +161,23 @@ Public Class TimeTests
     End Sub
 
     <Fact>
+    Public Sub LoadDataBanksTheFirstWeekOverBankWeekMax()
+        ' No cTransaction row yet: the simulated bank starts from zero.
+        Dim lEmp As Integer = TestDatabase.PutEmployee(Nothing, "Temps7104", New FieldValue("BankWeekYN", FieldValue.FieldTYPEOF.Boolean, True), _
+                                                        New FieldValue("BankWeekMax", FieldValue.FieldTYPEOF.Integer, 35))
+        For lDay As Integer = 8 To 10
+            PutPunch(lEmp, New Date(2038, 3, lDay, 8, 0, 0), New Date(2038, 3, lDay, 21, 0, 0))
+        Next
+
+        Dim oAnalyse As usrTimeAnalyse = AnalyseWeek(lEmp, New List(Of cHoliday))
+        oAnalyse.LoadData(cPunch.ShowPaidStatus.All, cPunch.ShowBilledStatus.All)
+
+        Assert.Equal("39:00", Part(Of Label)(oAnalyse, "lblTimeComp").Text)
+        Assert.Equal("4:00", Part(Of Label)(oAnalyse, "lblTimeBank").Text)
+        Assert.Equal("35:00", Part(Of Label)(oAnalyse, "lblTimeTotal").Text)
+    End Sub
+
+    <Fact>
     Public Sub ShowScheduleShowsTheEmployeeItemsInTheMonth()
         Dim lEmp As Integer = TestDatabase.PutEmployee(Nothing, "Temps7501")
         Dim oItem As New cScheduleItem
@@ -191,9 +208,8 @@ Public Class TimeTests
         Assert.Equal("16:30", oGrid.Rows(0).Cells(1).Value)
     End Sub
 
-    <Fact>
-    Public Sub LoadProjectListsTheProjectTreeWithThePresentEmployee()
-        Dim lEmp As Integer = TestDatabase.PutEmployee(Nothing, "Temps7301")
+    ''' <summary>A two-level project type (Projet, Tâche) and a master project "Suivi N" with one task; TaskID gets the task.</summary>
+    Private Shared Function PutProjectWithTask(ByVal Number As String, ByRef TaskID As Integer) As cProject
         Dim oType As New cProjectType
         ' The next free LevelID, as the settings screen gives a new project type.
         Dim lLevelID As Integer = oType.GetLastLevelID + 1
@@ -207,8 +223,8 @@ Public Class TimeTests
         Next
 
         Dim oMaster As New cProject
-        oMaster.Title = "Suivi 7301"
-        oMaster.JobNumber = "TM-7301"
+        oMaster.Title = "Suivi " & Number
+        oMaster.JobNumber = "TM-" & Number
         oMaster.ProjectTypeID = lLevelID
         oMaster.TimeStart = Now.AddDays(-1)
         oMaster.DateRequired = Now.AddDays(1)
@@ -221,7 +237,15 @@ Public Class TimeTests
         oTask.Level = 1
         oTask.ParentProject = oMaster.ID
         oTask.ProjectMasterID = oMaster.ID
-        Dim lTaskID As Integer = oTask.SaveProject(oTask, True)
+        TaskID = oTask.SaveProject(oTask, True)
+        Return oMaster
+    End Function
+
+    <Fact>
+    Public Sub LoadProjectListsTheProjectTreeWithThePresentEmployee()
+        Dim lEmp As Integer = TestDatabase.PutEmployee(Nothing, "Temps7301")
+        Dim lTaskID As Integer
+        Dim oMaster As cProject = PutProjectWithTask("7301", lTaskID)
         Dim oPunch As New cPunch
         oPunch.Punch(lEmp, Now.AddHours(-1), lTaskID, oMaster.ID, False)
 
@@ -235,6 +259,38 @@ Public Class TimeTests
         Assert.Equal("Test Temps7301", oGrid.Rows(1).Cells(3).Value)
         ' The timeline grid has its scale row above the same two rows.
         Assert.Equal(3, Part(Of DataGridView)(oMonitor, "dtgMonitor").Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub ProjectAnalysisKeepsTheCheckedEmployeeInBothModes()
+        Dim lEmpA As Integer = TestDatabase.PutEmployee(Nothing, "Temps7302")
+        Dim lEmpB As Integer = TestDatabase.PutEmployee(Nothing, "Temps7303")
+        Dim lTaskID As Integer
+        Dim oMaster As cProject = PutProjectWithTask("7302", lTaskID)
+        PutPunch(lEmpA, New Date(2038, 4, 5, 8, 0, 0), New Date(2038, 4, 5, 11, 0, 0), lTaskID, oMaster.ID)
+        PutPunch(lEmpB, New Date(2038, 4, 6, 8, 0, 0), New Date(2038, 4, 6, 9, 0, 0), lTaskID, oMaster.ID)
+
+        Dim oScreen As New usrProject
+        Raise(oScreen, "OnLoad", EventArgs.Empty)
+        oScreen.ProjectID = oMaster.ID
+        ' Tab Analyse: the task selected lists its employees, and checked.
+        Dim oTask As TreeNode = Part(Of TreeView)(oScreen, "treAnlProjectContent").Nodes(0).Nodes(0)
+        Part(Of TreeView)(oScreen, "treAnlProjectContent").SelectedNode = oTask
+        Invoke(oScreen, "treAnlProjectContent_AfterSelect", oScreen, New TreeViewEventArgs(oTask))
+        oTask.Checked = True
+        Dim oEmployees As CheckedListBox = Part(oScreen, "cklAnlEmployees")
+        Dim lIndexA As Integer = oEmployees.FindString("Test Temps7302")
+
+        ' Whole time with A checked, then "Période spécifique" with B checked.
+        oEmployees.SetItemChecked(lIndexA, True)
+        Invoke(oScreen, "GenerateAnalysis", False, False)
+        Assert.Equal(New TimeSpan(3, 0, 0), Part(Of cProject)(oScreen, "mProject").TimeWorked)
+
+        Part(Of RadioButton)(oScreen, "optTimeTrigged").Checked = True
+        oEmployees.SetItemChecked(lIndexA, False)
+        oEmployees.SetItemChecked(oEmployees.FindString("Test Temps7303"), True)
+        Invoke(oScreen, "GenerateAnalysis", False, False)
+        Assert.Equal(New TimeSpan(1, 0, 0), Part(Of cProject)(oScreen, "mProject").TimeWorked)
     End Sub
 
 End Class
