@@ -67,35 +67,97 @@ Public Class TerminalTests
         Assert.NotEqual(Nothing, New cPunch().GetLastPunchInfo(nID).TimeOUT)
     End Sub
 
-    <Fact>
-    Public Sub ProjectPickerPunchesInOnTheJobTyped()
-        Dim oKiosk As usrTerminal = NewKiosk()
-        Dim sBadge As String = Badge()
-        Dim nID As Integer = TestDatabase.PutEmployee(sBadge, "Tremblay", New FieldValue("SISO", FieldValue.FieldTYPEOF.Boolean, False))
+    ''' <summary>
+    ''' A new one-level project: its type takes the next free LevelID, as the settings screen gives
+    ''' a new project type, and its job number is made from it, so that no earlier project holds it.
+    ''' </summary>
+    Private Shared Function NewProject() As cProject
         Dim oType As New cProjectType
         Dim oProject As New cProject
 
-        ' The next free LevelID, as the settings screen gives a new project type; the job number
-        ' is made from it, so that no earlier project holds it.
         oType.ID = -1
         oType.LevelID = oType.GetLastLevelID + 1
         oType.Name = "Projet"
         oType.DefaultLevel = ""
         oType.SaveProjectType(oType)
-        Dim sJob As String = (900000 + oType.LevelID).ToString
         oProject.ID = -1
-        oProject.JobNumber = sJob
-        oProject.Title = "Projet " & sJob
+        oProject.JobNumber = (900000 + oType.LevelID).ToString
+        oProject.Title = "Projet " & oProject.JobNumber
         oProject.TimeStart = Today
         oProject.ProjectTypeID = oType.LevelID
         oProject.ID = oProject.SaveProject(oProject, True)
+        Return oProject
+    End Function
+
+    ''' <summary>
+    ''' The job number typed in the project picker, then Enter.
+    ''' </summary>
+    Private Shared Sub PickJob(ByVal Kiosk As usrTerminal, ByVal Project As cProject)
+        KeyIn(Part(Kiosk, "txtProject"), Project.JobNumber, Keys.NumPad0)
+        KeyIn(Part(Kiosk, "txtProject"), "", Keys.Enter)
+    End Sub
+
+    <Fact>
+    Public Sub ProjectPickerPunchesInOnTheJobTyped()
+        Dim oKiosk As usrTerminal = NewKiosk()
+        Dim sBadge As String = Badge()
+        Dim nID As Integer = TestDatabase.PutEmployee(sBadge, "Tremblay", New FieldValue("SISO", FieldValue.FieldTYPEOF.Boolean, False))
+        Dim oProject As cProject = NewProject()
 
         KeyIn(Part(oKiosk, "txtMat"), sBadge, Keys.Enter)
         Assert.True(Part(Of Panel)(oKiosk, "pnlMAINproject").Visible)
 
-        KeyIn(Part(oKiosk, "txtProject"), sJob, Keys.NumPad0)
-        KeyIn(Part(oKiosk, "txtProject"), "", Keys.Enter)
+        PickJob(oKiosk, oProject)
         Assert.Equal(oProject.ID, New cPunch().GetLastPunchInfo(nID).ProjectID)
+    End Sub
+
+    ''' <summary>
+    ''' Two employees in turn: A on job 1, B on job 1 then paused, A changes to job 2 ("3" on the
+    ''' menu), B resumes; then A's change given up in the picker and B's punch-out. Each punch row
+    ''' holds its own employee's job and the time of its punch, and each step ends on a message.
+    ''' </summary>
+    <Fact>
+    Public Sub ProjectChangePauseAndResumeKeepEachEmployeesJobAndTime()
+        Dim oKiosk As usrTerminal = NewKiosk()
+        Dim oMenu As New FieldValue("ShowMenuOut", FieldValue.FieldTYPEOF.Boolean, True)
+        Dim sBadgeA As String = Badge()
+        Dim nA As Integer = TestDatabase.PutEmployee(sBadgeA, "Tremblay", oMenu)
+        Dim sBadgeB As String = Badge()
+        Dim nB As Integer = TestDatabase.PutEmployee(sBadgeB, "Gagnon", oMenu)
+        Dim oJob1 As cProject = NewProject()
+        Dim oJob2 As cProject = NewProject()
+        Dim oLast As cPunch
+
+        KeyIn(Part(oKiosk, "txtMat"), sBadgeA, Keys.Enter)
+        PickJob(oKiosk, oJob1)
+        KeyIn(Part(oKiosk, "txtMatSISO"), sBadgeB, Keys.Enter)
+        PickJob(oKiosk, oJob1)
+        KeyIn(Part(oKiosk, "txtMatSISO"), sBadgeB, Keys.Enter)
+        KeyIn(Part(oKiosk, "txtMat"), "", Keys.D2)
+        Assert.Equal("En Pause", Part(Of Label)(oKiosk, "lblMessageIN").Text)
+
+        KeyIn(Part(oKiosk, "txtMatSISO"), sBadgeA, Keys.Enter)
+        KeyIn(Part(oKiosk, "txtMat"), "", Keys.D3)
+        PickJob(oKiosk, oJob2)
+        oLast = New cPunch().GetLastPunchInfo(nA)
+        Assert.Equal(oJob2.ID, oLast.ProjectID)
+        Assert.InRange(oLast.TimeIN, Now.AddMinutes(-1), Now)
+
+        KeyIn(Part(oKiosk, "txtMatSISO"), sBadgeB, Keys.Enter)
+        Assert.Equal("Bienvenue", Part(Of Label)(oKiosk, "lblMessageIN").Text)
+        oLast = New cPunch().GetLastPunchInfo(nB)
+        Assert.Equal(oJob1.ID, oLast.ProjectID)
+        Assert.InRange(oLast.TimeIN, Now.AddMinutes(-1), Now)
+
+        ' A's change given up in the picker ("*"), then B's punch-out from the menu's button.
+        KeyIn(Part(oKiosk, "txtMatSISO"), sBadgeA, Keys.Enter)
+        Click(oKiosk, "btnProjectAlt")
+        KeyIn(Part(oKiosk, "txtProject"), "", Keys.Multiply)
+        Assert.True(Part(Of Panel)(oKiosk, "pnlMAINHome").Visible)
+        KeyIn(Part(oKiosk, "txtMat"), sBadgeB, Keys.Enter)
+        Click(oKiosk, "btnOut")
+        Assert.Equal("Au Revoir", Part(Of Label)(oKiosk, "lblMessageIN").Text)
+        Assert.True(Part(Of Panel)(oKiosk, "pnlMAINmsg").Visible)
     End Sub
 
     <Fact>

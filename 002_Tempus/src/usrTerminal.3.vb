@@ -103,6 +103,7 @@ Partial Public Class usrTerminal
         If mProjectSwitch Then
 
             PunchOut()
+            mProjectSwitch = False
 
             mPunchInfo = mPunchInfo.GetLastPunchInfo(mEmployee.ID)
 
@@ -579,6 +580,7 @@ Partial Public Class usrTerminal
 
                         ElseIf PunchState = cPunch.PunchState._InPause Then
 
+                            mProject = Nothing
                             PunchIn()
 
                         ElseIf PunchState = cPunch.PunchState._Out Or PunchState = cPunch.PunchState._NoPunch Then
@@ -645,6 +647,7 @@ Partial Public Class usrTerminal
         If mProject.ID <= 0 Then
 
             pnlMAINproject.Visible = False
+            mProjectSwitch = False
 
             txtMat.Text = ""
             ShowPanel(pnlMAINHome)
