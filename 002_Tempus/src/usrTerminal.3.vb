@@ -446,13 +446,22 @@ Partial Public Class usrTerminal
 
     End Sub
 
-    Private Sub txtMat_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtMat.KeyDown, txtMatSISO.KeyDown, txtPassword.KeyDown
+    Private Sub txtMat_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtMat.KeyDown, txtMatSISO.KeyDown
 
         mInnerDelay = 0
         If Me.pnlMAINHome.Visible = False Then
             txtMat.Text = ""
             Application.DoEvents()
         End If
+        If e.KeyCode = Keys.Enter Then
+            e.SuppressKeyPress = True
+        End If
+
+    End Sub
+
+    Private Sub txtPassword_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtPassword.KeyDown
+
+        mInnerDelay = 0
         If e.KeyCode = Keys.Enter Then
             e.SuppressKeyPress = True
         End If
