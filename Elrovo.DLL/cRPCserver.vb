@@ -29,9 +29,21 @@ Public Class cRPCserver
         mThread.Start()
     End Sub
 
+    ''' <summary>
+    ''' Stops listening and frees the port at once, so that a new instance can listen on it.
+    ''' </summary>
+    Public Sub StopServer()
+        mListener.Stop()
+    End Sub
+
     Private Sub AcceptClients()
         Do
-            Dim mClient As TcpClient = mListener.AcceptTcpClient()
+            Dim mClient As TcpClient
+            Try
+                mClient = mListener.AcceptTcpClient()
+            Catch ex As Exception
+                Exit Sub ' StopServer closed the listener
+            End Try
             Dim mThread As New Thread(AddressOf ServeClient)
             mThread.IsBackground = True
             mThread.Start(mClient)

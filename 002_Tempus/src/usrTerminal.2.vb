@@ -605,6 +605,8 @@ Partial Public Class usrTerminal
         ' Meanwhile the answer leaves for the manager.
         Sleep(1000)
 
+        ' The port is freed first: a restarted kiosk listens on it at once.
+        mRpcRemote.StopServer()
         If Restart Then Application.Restart()
         End
 
