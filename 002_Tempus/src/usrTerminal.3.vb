@@ -103,6 +103,7 @@ Partial Public Class usrTerminal
         If mProjectSwitch Then
 
             PunchOut()
+            mProjectSwitch = False
 
             mPunchInfo = mPunchInfo.GetLastPunchInfo(mEmployee.ID)
 
@@ -445,13 +446,22 @@ Partial Public Class usrTerminal
 
     End Sub
 
-    Private Sub txtMat_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtMat.KeyDown, txtMatSISO.KeyDown, txtPassword.KeyDown
+    Private Sub txtMat_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtMat.KeyDown, txtMatSISO.KeyDown
 
         mInnerDelay = 0
         If Me.pnlMAINHome.Visible = False Then
             txtMat.Text = ""
             Application.DoEvents()
         End If
+        If e.KeyCode = Keys.Enter Then
+            e.SuppressKeyPress = True
+        End If
+
+    End Sub
+
+    Private Sub txtPassword_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtPassword.KeyDown
+
+        mInnerDelay = 0
         If e.KeyCode = Keys.Enter Then
             e.SuppressKeyPress = True
         End If
@@ -579,6 +589,7 @@ Partial Public Class usrTerminal
 
                         ElseIf PunchState = cPunch.PunchState._InPause Then
 
+                            mProject = Nothing
                             PunchIn()
 
                         ElseIf PunchState = cPunch.PunchState._Out Or PunchState = cPunch.PunchState._NoPunch Then
@@ -645,6 +656,7 @@ Partial Public Class usrTerminal
         If mProject.ID <= 0 Then
 
             pnlMAINproject.Visible = False
+            mProjectSwitch = False
 
             txtMat.Text = ""
             ShowPanel(pnlMAINHome)
