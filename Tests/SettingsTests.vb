@@ -231,6 +231,15 @@ Public Class SettingsTests
         Assert.Equal(New Size(180, 45), lScreen.picLogo.Image.Size)
     End Sub
 
+    <Fact>
+    Public Sub LockedScreenKeepsOnlyTheLocalSettingsTab()
+        Dim lScreen As New usrSettings
+        lScreen.IsLockedForTerminal = True
+        Raise(lScreen, "OnLoad", EventArgs.Empty)
+
+        Assert.Equal({"tabLocalSettings"}, Part(Of TabControl)(lScreen, "tabSettings").TabPages.Cast(Of TabPage).Select(Function(t) t.Name))
+    End Sub
+
     ' ---- helpers
 
     ''' <summary>

@@ -6,6 +6,8 @@ Public Class frmAbout
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
 
+        ' Closed first so the window that opened this dialog is enabled again (Mono).
+        Me.Close()
         Me.Dispose()
 
     End Sub

@@ -70,8 +70,8 @@ Partial Public Class usrSettings
         MsgBox(ex.Message)
       End Try
     End If
-    ' Hiding the modal browser form ends the ShowDialog call in Button4_Click.
-    mFrmPicBrowser.Visible = False
+    ' Setting its DialogResult ends the ShowDialog call in Button4_Click and enables the owner again.
+    mFrmPicBrowser.DialogResult = DialogResult.OK
   End Sub
   Private Sub TestConnexion(ByVal ServerType As cSQL.ServerType, ByVal Server As String, ByVal Catalog As String, ByVal Username As String, ByVal Password As String)
     'SQL Server
@@ -234,7 +234,8 @@ Partial Public Class usrSettings
 
     ' On a terminal only the local settings tab is meant to remain.
     If mLocked = True Then
-      For Each tab As TabPage In Me.tabSettings.TabPages
+      ' Over a copy: the collection changes as tabs are removed.
+      For Each tab As TabPage In Me.tabSettings.TabPages.Cast(Of TabPage).ToArray()
         If tab IsNot tabLocalSettings Then
           tab.Enabled = False
           Me.tabSettings.TabPages.Remove(tab)
