@@ -9,6 +9,8 @@ exe=002_Tempus/src/bin/Debug/net48/Tempus.exe
 if [ ! -f "$exe" ] || [ -n "$(find 001_elrovopowerpacksvs Elrovo.DLL 002_Tempus/src -path '*/obj' -prune -o -path '*/bin' -prune -o -type f -newer "$exe" -print -quit)" ]; then
   dotnet build Tempus.slnx -nologo -v q && touch "$exe"
 fi
+# With no sound device, sounds play into the null device of stubs/alsa-null.conf.
+aplay -l 2>/dev/null | grep -q '^card' || export ALSA_CONFIG_PATH=$PWD/stubs/alsa-null.conf
 cd "$(dirname "$exe")"
 export MONO_IOMAP=all
 if [ -n "${DISPLAY:-}" ]; then exec mono Tempus.exe "$@"; else exec xvfb-run -a mono Tempus.exe "$@"; fi
