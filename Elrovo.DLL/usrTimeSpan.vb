@@ -3,6 +3,7 @@
 ''' </summary>
 Public Class usrTimeSpan
     Inherits UserControl
+    Implements IMessageFilter
 
     Private WithEvents numHours As New NumericUpDown
     Private lblSeparator As New Label
@@ -42,5 +43,30 @@ Public Class usrTimeSpan
         numHours.Left = 0
         numHours.Width = Math.Max(0, lblSeparator.Left)
     End Sub
+
+    ' Under Mono a double-click in a field's text box runs the text box's word selection, which can
+    ' throw (IndexOutOfRange) and end the program. While the control has a window, a double-click
+    ' there selects the field's whole number instead and goes no further.
+    Private Sub WatchDoubleClicks(ByVal sender As Object, ByVal e As EventArgs) Handles Me.HandleCreated
+        Application.AddMessageFilter(Me)
+    End Sub
+
+    Private Sub StopWatchingDoubleClicks(ByVal sender As Object, ByVal e As EventArgs) Handles Me.HandleDestroyed
+        Application.RemoveMessageFilter(Me)
+    End Sub
+
+    Private Function PreFilterMessage(ByRef m As Message) As Boolean Implements IMessageFilter.PreFilterMessage
+        Const WM_LBUTTONDBLCLK As Integer = &H203
+        If m.Msg <> WM_LBUTTONDBLCLK Then Return False
+        For Each lField As NumericUpDown In New NumericUpDown() {numHours, numMinutes}
+            For Each lBox As Control In lField.Controls
+                If TypeOf lBox Is TextBox AndAlso lBox.IsHandleCreated AndAlso lBox.Handle = m.HWnd Then
+                    lField.Select(0, lField.Text.Length)
+                    Return True
+                End If
+            Next
+        Next
+        Return False
+    End Function
 
 End Class
