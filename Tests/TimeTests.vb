@@ -237,4 +237,40 @@ Public Class TimeTests
         Assert.Equal(3, Part(Of DataGridView)(oMonitor, "dtgMonitor").Rows.Count)
     End Sub
 
+    ''' <summary>
+    ''' Fichier › Conversion on an old folder of badge.dat, badge.bmp and YYYY/MM/DD/badge.log:
+    ''' the photo is read and the new employee stops at the licence; for an employee with that
+    ''' badge, each pair of the log becomes a punch in and out.
+    ''' </summary>
+    <Fact>
+    Public Sub ConverterReadsThePhotoAndImportsTheLogPairs()
+        Dim lBadge As String = New cEmployee().GetNextBadge.ToString
+        Dim lOld As String = IO.Path.Combine(IO.Path.GetTempPath(), "tempus-old-" & lBadge)
+        Dim lDay As String = IO.Path.Combine(lOld, "2012", "03", "05")
+        IO.Directory.CreateDirectory(lDay)
+        IO.File.WriteAllText(IO.Path.Combine(lOld, lBadge & ".dat"), """Jean Roy"",""1""" & vbCrLf)
+        Using lPhoto As New Bitmap(4, 4)
+            lPhoto.Save(IO.Path.Combine(lOld, lBadge & ".bmp"), Imaging.ImageFormat.Bmp)
+        End Using
+        IO.File.WriteAllText(IO.Path.Combine(lDay, lBadge & ".log"), _
+            """2012-03-05 08:00:00"",""2012-03-05 12:00:00""" & vbCrLf & """2012-03-05 13:00:00"",""2012-03-05 17:30:00""" & vbCrLf)
+
+        Dim lConverter As New usrConverter(New Form)
+        Part(Of TextBox)(lConverter, "txtOldPath").Text = lOld
+        Invoke(lConverter, "CheckPath", lOld)
+        Part(Of CheckedListBox)(lConverter, "cklEmployees").SetItemChecked(0, True)
+        Dim lShown As List(Of String()) = AnswerMessageBoxes(Sub() Click(lConverter, "btnConvertEmpoyees"))
+        Assert.Equal("Aucun certificat existant", lShown.Single()(1))
+
+        Dim lEmp As Integer = TestDatabase.PutEmployee(lBadge, "Conversion")
+        Part(Of CheckedListBox)(lConverter, "cklYears").SetItemChecked(0, True)
+        Click(lConverter, "btnImportPunch")
+
+        Dim lSQL As New cSQL
+        lSQL.AutoConnect()
+        Dim lRows As List(Of cDataRow) = lSQL.SelectData("cPunch", Nothing, "WHERE EmployeeID=" & lEmp & " ORDER BY ID").GridOfData
+        Assert.Equal({New Date(2012, 3, 5, 8, 0, 0), New Date(2012, 3, 5, 13, 0, 0)}, lRows.Select(Function(r) CDate(r.GetData("TimeIN").Value)))
+        Assert.Equal({New Date(2012, 3, 5, 12, 0, 0), New Date(2012, 3, 5, 17, 30, 0)}, lRows.Select(Function(r) CDate(r.GetData("TimeOUT").Value)))
+    End Sub
+
 End Class

@@ -118,7 +118,7 @@ Public Class usrConverter
                         ' they were.
                         NewEmpoyee.Photo = New Bitmap(txtOldPath.Text & emp & ".bmp")
                     Else
-                        NewEmpoyee.Photo = New Bitmap(txtOldPath.Text & "\" & emp & ".bmp")
+                        NewEmpoyee.Photo = New Bitmap(Path.Combine(txtOldPath.Text, emp & ".bmp"))
                     End If
 
                     NewEmpoyee.Save(NewEmpoyee)
@@ -196,7 +196,7 @@ Public Class usrConverter
         For Each Dir As String In Dirs
 
             ' Only the file name without ".log" is kept, and it is used as the badge.
-            Dir = Dir.Replace(".log", "").Replace(Path & Year & "\" & Month & "\" & Day & "\", "")
+            Dir = IO.Path.GetFileNameWithoutExtension(Dir)
             ExtractPunches(Path, Year, Month, Day, Dir)
         Next
     End Sub
