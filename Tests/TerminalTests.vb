@@ -186,4 +186,44 @@ Public Class TerminalTests
         Assert.False(oAnswer.IsLocked)
     End Sub
 
+    ''' <summary>
+    ''' Starts the program in a process of its own, with its single-instance channel in Folder.
+    ''' </summary>
+    Private Shared Function StartProgram(ByVal Folder As String, ByVal RestartedFrom As String) As Process
+        Dim oStart As New ProcessStartInfo(GetType(usrTerminal).Assembly.Location)
+        oStart.UseShellExecute = False
+        oStart.EnvironmentVariables("TMPDIR") = Folder
+        If RestartedFrom IsNot Nothing Then oStart.EnvironmentVariables("TEMPUS_RESTARTED_FROM") = RestartedFrom
+        Return Process.Start(oStart)
+    End Function
+
+    ''' <summary>
+    ''' A kiosk restarted on command (EndTerminal) is started while the old one still holds the
+    ''' single-instance channel: it must wait for the old one's end instead of handing it its
+    ''' command line and ending, then run.
+    ''' </summary>
+    <Fact>
+    Public Sub RestartedProgramWaitsForTheOldOneToEndThenRuns()
+        Dim sFolder As String = IO.Path.Combine(IO.Path.GetTempPath, "restart" & Guid.NewGuid.ToString("N"))
+        IO.Directory.CreateDirectory(sFolder)
+        Dim oOld As Process = StartProgram(sFolder, Nothing)
+        Dim oNew As Process = Nothing
+
+        Try
+            ' Under Mono, the channel is a socket file in the program's TMPDIR.
+            For i As Integer = 1 To 300
+                If IO.Directory.GetFiles(sFolder).Length > 0 Then Exit For
+                Threading.Thread.Sleep(100)
+            Next
+            oNew = StartProgram(sFolder, oOld.Id.ToString)
+            Assert.False(oNew.WaitForExit(3000))
+            oOld.Kill()
+            oOld.WaitForExit()
+            Assert.False(oNew.WaitForExit(3000))
+        Finally
+            If Not oOld.HasExited Then oOld.Kill()
+            If oNew IsNot Nothing AndAlso Not oNew.HasExited Then oNew.Kill()
+        End Try
+    End Sub
+
 End Class

@@ -607,7 +607,11 @@ Partial Public Class usrTerminal
 
         ' The port is freed first: a restarted kiosk listens on it at once.
         mRpcRemote.StopServer()
-        If Restart Then Application.Restart()
+        If Restart Then
+            ' The new kiosk waits for this one's end before its single-instance check (My.MyApplication).
+            Environment.SetEnvironmentVariable("TEMPUS_RESTARTED_FROM", Process.GetCurrentProcess.Id.ToString)
+            Application.Restart()
+        End If
         End
 
     End Sub
