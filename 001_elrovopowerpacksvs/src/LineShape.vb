@@ -187,7 +187,7 @@ Public Class LineShape
         ' Nothing is drawn when the width is zero or the dash style is Custom.
         If mBorderWidth > 0 And mBorderStyle <> Drawing2D.DashStyle.Custom Then
 
-            Dim pen = New System.Drawing.Pen(mBorderColor)
+            Using pen As New System.Drawing.Pen(mBorderColor)
             pen.DashStyle = mBorderStyle
             pen.Width = mBorderWidth
 
@@ -243,6 +243,7 @@ Public Class LineShape
                     e.Graphics.DrawLine(pen, 1, ymid, 1, MyBase.Height - 2)
 
             End Select
+            End Using
 
         End If
 
