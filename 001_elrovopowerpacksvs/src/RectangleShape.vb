@@ -222,17 +222,21 @@ Public Class RectangleShape
 
     Private Sub RectangleShape_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         If BackColor <> Color.Transparent Then
-            Dim pen = New System.Drawing.Pen(BackColor)
-            e.Graphics.FillRectangle(New SolidBrush(BackColor), 0, 0, Width, Height)
+            Using pen = New System.Drawing.Pen(BackColor)
+                Using brush = New SolidBrush(BackColor)
+                    e.Graphics.FillRectangle(brush, 0, 0, Width, Height)
+                End Using
+            End Using
         End If
 
         If BorderWidth > 0 Then
-            Dim pen = New System.Drawing.Pen(mBorderColor)
-            pen.Width = mBorderWidth
-            pen.DashStyle = mBorderStyle
-            ' The pen is centred on the path, so the box is inset by the width. For example, width
-            ' 3 on a 74 by 74 box draws at (2, 2, 70, 70).
-            e.Graphics.DrawRectangle(pen, New Rectangle(1 + mBorderWidth / 3, 1 + mBorderWidth / 3, Width - 1 - mBorderWidth, Height - 1 - mBorderWidth))
+            Using pen = New System.Drawing.Pen(mBorderColor)
+                pen.Width = mBorderWidth
+                pen.DashStyle = mBorderStyle
+                ' The pen is centred on the path, so the box is inset by the width. For example, width
+                ' 3 on a 74 by 74 box draws at (2, 2, 70, 70).
+                e.Graphics.DrawRectangle(pen, New Rectangle(1 + mBorderWidth / 3, 1 + mBorderWidth / 3, Width - 1 - mBorderWidth, Height - 1 - mBorderWidth))
+            End Using
         End If
     End Sub
 
