@@ -171,8 +171,8 @@ Public Class cHoliday
         Dim uGrid As New cDataGrid
         Try
             uSql.AutoConnect()
-            ' Any exception is swallowed, so a failed connection or query returns the rows
-            ' read so far, possibly none.
+            ' Any exception is passed on to the caller, so a failed connection or query
+            ' returns no partial list.
             uGrid = uSql.SelectData("cHoliday", Nothing, "WHERE YEAR=" & Year.ToString() & " or YEAR=" & YearBefore.ToString & " or YEAR=" & YearAfter.ToString, False)
             For Each cRow As cDataRow In uGrid.GridOfData
                 Dim uHoliday As New cHoliday
@@ -185,13 +185,13 @@ Public Class cHoliday
                 uListHoliday.Add(uHoliday)
             Next
         Catch ex As Exception
-
+            Throw
         End Try
         Return uListHoliday
     End Function
     ''' <summary>
-    ''' Returns the first matching row only, and Nothing when no row matches or the query
-    ''' throws.
+    ''' Returns the first matching row only, and Nothing when no row matches; a failed query
+    ''' throws to the caller.
     ''' </summary>
     Public Function GetHoliday(ByVal Year As Integer, ByVal Month As Integer, ByVal Day As Integer) As cHoliday
         Dim uSql As New cSQL
@@ -209,17 +209,17 @@ Public Class cHoliday
                 Return uHoliday
             Next
         Catch ex As Exception
-
+            Throw
         End Try
         Return Nothing
     End Function
     Public Sub GetTimeHolidays(ByVal uEmployee As cEmployee, ByVal DateFrom As DateTime, ByVal DateTo As DateTime, ByVal ListHoliday As List(Of cHoliday), ByRef TimeHolidays As TimeSpan, ByRef HolidayDetails As String)
 
         ' The day is advanced before it is checked, so DateFrom itself is skipped and DateTo
-        ' is counted. DateTo must lie a whole number of days after DateFrom, with the same
-        ' time of day, for the loop to reach it.
+        ' is counted. Days are compared by calendar date, and nothing is counted when DateTo
+        ' is not after DateFrom.
         Dim uDateWork As Date = DateFrom
-        Do While uDateWork <> DateTo
+        Do While uDateWork.Date < DateTo.Date
             uDateWork = uDateWork.AddDays(1)
             For Each uHoliday As cHoliday In ListHoliday
                 If uHoliday.Year = uDateWork.Year And uHoliday.Month = uDateWork.Month And uHoliday.Day = uDateWork.Day Then
