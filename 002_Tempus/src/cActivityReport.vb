@@ -270,8 +270,8 @@ Public Class cActivityReport
             Cell.CellWidth = 65
             Row.AddColumn(Cell)
 
-            ' Hours, then minutes padded to two digits, so 1 h 5 min shows as 1:05.
-            Element = New cHtmlText(objPunch.TimeWorked.Hours.ToString & ":" & objPunch.TimeWorked.Minutes.ToString.PadLeft(2, "0"c), New System.Drawing.Font("Arial", 10, Drawing.FontStyle.Regular, Drawing.GraphicsUnit.Point), cHtmlText.ObjAlignement.Center)
+            ' Whole hours, then minutes padded to two digits, so 1 h 5 min shows as 1:05.
+            Element = New cHtmlText((objPunch.TimeWorked.Days * 24 + objPunch.TimeWorked.Hours).ToString & ":" & objPunch.TimeWorked.Minutes.ToString.PadLeft(2, "0"c), New System.Drawing.Font("Arial", 10, Drawing.FontStyle.Regular, Drawing.GraphicsUnit.Point), cHtmlText.ObjAlignement.Center)
             Cell = New cHtmlTableCell(Color.Black, Color.White, 1, cHtmlTableCell.BorderStyle.bsPlain)
             Cell.AddElement(Element)
             Cell.CellWidth = 15
@@ -471,8 +471,8 @@ Public Class cActivityReport
             Page.AddElementRectangle(1, 20, iPosY, 760, 17 * RecordLines.Count + 17, True, Color.Black, Brushes.White)
             Page.AddElementString("Description: ", 25, iPosY + 2, mArial10B, Brushes.Black)
             Offset = Common.GetTextWidth(BizPlusImage, "Description: ", mArial10B)
-            For Each strLine As String In RecordLines
-                Page.AddElementString(strLine, 25 + Offset, iPosY + 2 + 20 * RecordLines.IndexOf(strLine), mArial10, Brushes.Black)
+            For iLine As Integer = 0 To RecordLines.Count - 1
+                Page.AddElementString(RecordLines(iLine), 25 + Offset, iPosY + 2 + 17 * iLine, mArial10, Brushes.Black)
             Next
             iPosY += 17 * (RecordLines.Count + 1)
         Next
@@ -539,8 +539,8 @@ Public Class cActivityReport
                 Page = New cPage
             End If
             Page.AddElementRectangle(1, 205, iPosY, 400, ItemHeight, True, Color.Black, Brushes.White)
-            For Each strLine As String In RecordLines
-                Page.AddElementString(strLine, 210, 2 + iPosY + RecordLines.IndexOf(strLine) * 20, mArial10, Brushes.Black)
+            For iLine As Integer = 0 To RecordLines.Count - 1
+                Page.AddElementString(RecordLines(iLine), 210, 2 + iPosY + iLine * 20, mArial10, Brushes.Black)
             Next
 
             Page.AddElementRectangle(1, 20, iPosY, 185, ItemHeight, True, Color.Black, Brushes.White)
@@ -548,7 +548,7 @@ Public Class cActivityReport
             Page.AddElementString(objPunch.TimeOUT.ToShortDateString & " " & objPunch.TimeOUT.ToShortTimeString, 20, iPosY + 22, mArial10, Brushes.Black)
 
             Page.AddElementRectangle(1, 605, iPosY, 175, ItemHeight, True, Color.Black, Brushes.White)
-            Page.AddElementStringCenter(objPunch.TimeWorked.Hours.ToString & "h" & objPunch.TimeWorked.Minutes.ToString.PadLeft(2, "0"c), 605, iPosY, 175, 25, mArial12B, Brushes.Black)
+            Page.AddElementStringCenter((objPunch.TimeWorked.Days * 24 + objPunch.TimeWorked.Hours).ToString & "h" & objPunch.TimeWorked.Minutes.ToString.PadLeft(2, "0"c), 605, iPosY, 175, 25, mArial12B, Brushes.Black)
 
             iPosY += ItemHeight
         Next
