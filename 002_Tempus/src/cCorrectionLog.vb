@@ -150,6 +150,9 @@ Public Class cCorrectionLog
 
         ' Only the date part of StartDate is used, so matching starts at midnight of that day.
         strWhere = "WHERE LogDate >= CONVERT(DATETIME, '" & StartDate.Year & "-" & StartDate.Month.ToString.PadLeft(2, "0") & "-" & StartDate.Day.ToString.PadLeft(2, "0") & "' , 120)"
+        ' Only the date part of EndDate is used, so the whole of that day is included.
+        Dim NextDay As Date = EndDate.Date.AddDays(1)
+        strWhere = strWhere & " and LogDate < CONVERT(DATETIME, '" & NextDay.Year & "-" & NextDay.Month.ToString.PadLeft(2, "0") & "-" & NextDay.Day.ToString.PadLeft(2, "0") & "' , 120)"
         ' Zero and negative UserID both mean any user.
         If UserID > 0 Then
             strWhere = strWhere & " and UserID=" & UserID.ToString
