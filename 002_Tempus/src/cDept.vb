@@ -27,12 +27,13 @@ Public Class cDept
             result = sql.SelectData("cDept", Nothing, "WHERE ID=" & ID.ToString(), True)
             Dim row As New Elrovo.DLL.cDataRow
             row = result.GetRow(0)
+            If row Is Nothing Then Exit Sub
 
             mID = CInt(row.GetData("ID").Value)
             mName = CStr(row.GetData("Name").Value)
 
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
     Public Sub SaveDept()
@@ -88,10 +89,10 @@ Public Class cDept
             Next
 
         Catch ex As Exception
-
+            Throw
         End Try
 
-        ' If a step throws, any departments read before the failure are still returned.
+        ' If a step throws, the error passes to the caller and no partial list is returned.
         Return result
     End Function
 End Class
