@@ -657,7 +657,7 @@ Public Class cEmployee
 
         If WhereSyntax = "" Then
             WhereSyntax = sActive
-        Else
+        ElseIf sActive <> "" Then
             WhereSyntax = WhereSyntax & " AND" & sActive
         End If
 
@@ -980,7 +980,7 @@ Public Class cEmployee
         Dim PrintD As New PrintDialog
 
 
-        PrintD.ShowDialog()
+        If PrintD.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
         mBatchOf9Badges.Clear()
         mBatchOf9Badges.Add(EmployeeID)
         mBadgePrinter.PrinterSettings = PrintD.PrinterSettings
@@ -993,7 +993,7 @@ Public Class cEmployee
 
         Dim i As Integer
 
-        PrintD.ShowDialog()
+        If PrintD.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
         mBadgePrinter.PrinterSettings = PrintD.PrinterSettings
 
         If Layout = PrintBadgeLayout.Cascade Then
@@ -1005,14 +1005,14 @@ Public Class cEmployee
         Else
 
             i = 0
-            Do
+            Do While BatchID.Count <> i
                 If i > 0 And i Mod 9 = 0 Then
                     mBadgePrinter.Print()
                     mBatchOf9Badges.Clear()
                 End If
                 mBatchOf9Badges.Add(BatchID(i))
                 i += 1
-            Loop While BatchID.Count <> i
+            Loop
 
             If mBatchOf9Badges.Count > 0 Then
                 mBadgePrinter.Print()
@@ -1094,6 +1094,7 @@ Public Class cEmployee
 
                 pLocation = New Point(X + ((UsingPicture.Width / 2) - (PictureRes.Width / 2)), Y + 78)
                 e.Graphics.DrawImage(mPhoto, pLocation)
+                PictureRes.Dispose()
             End If
 
 
@@ -1116,13 +1117,14 @@ Public Class cEmployee
             pLocation = New Point(X + ((UsingPicture.Width / 2) - (mBarCode.Width / 2)), Y + 248)
             e.Graphics.FillRectangle(Brushes.White, New RectangleF(pLocation.X - 6, pLocation.Y, mBarCode.Width + 18, 70))
             e.Graphics.DrawImage(Picture, pLocation)
+            Picture.Dispose()
 
             FontSize = 13
             '//Changes the size of the Function
             Do
                 FontSize -= 1
                 fontprofil = New Font("Arial", FontSize, FontStyle.Regular)
-                SizeF = g.MeasureString(FirstName, fontprofil)
+                SizeF = g.MeasureString(mFunction, fontprofil)
             Loop While Not (UsingPicture.Width > SizeF.Width)
 
             '//FUNCTONS
@@ -1160,6 +1162,7 @@ Public Class cEmployee
             End If
 
             e.Graphics.DrawImage(CoLogo, New Point(CInt(X + (UsingPicture.Width / 2) - (CoLogo.Width / 2)), Y + 210))
+            g.Dispose()
 
             X = X + 220
 
