@@ -197,6 +197,7 @@ Public Class cFlowElement
             mForceTerminalID = Row.GetData("ForceTerminalID").Value
             mContentType = Row.GetData("ContentType").Value
         Catch ex As Exception
+            Throw
 
         End Try
     End Sub
@@ -229,6 +230,7 @@ Public Class cFlowElement
 
         Catch ex As Exception
 
+            Throw
         End Try
         Return aPan
     End Function
