@@ -60,7 +60,7 @@ Public Class cFlowPan
             mName = Row.GetData("Name").Value
             mBackColor = Row.GetData("BackColor").Value
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
     Public Function GetList() As List(Of cFlowPan)
@@ -82,7 +82,7 @@ Public Class cFlowPan
             Next
 
         Catch ex As Exception
-
+            Throw
         End Try
         Return aPan
     End Function
