@@ -89,6 +89,7 @@ Public Class cPrintBudgetReport
             Next
         Next
 
+        mGlobal.Clear()
         For Each dptsmr As cSummaryDept In mListSummaryDept
             ' The department subtotal is the cumulation of all its employees' week times.
             dptsmr.SummaryElement.ListWeekTime = smr.GetCumul(dptsmr.ListSummaryElement)
@@ -134,7 +135,7 @@ Public Class cPrintBudgetReport
         Page.AddElementRectangle(1, 740, 30, 302, 50, True, Drawing.Color.Black, Brushes.Black) 'Rectangle Titre et date
         Page.AddElementStringRight("Rapport budgétaire", 1040, 40, New Font("Arial", 20, FontStyle.Bold), Brushes.White)
         Page.AddElementRectangle(1, 740, 82, 302, 38, False, Drawing.Color.Black, Brushes.White) 'Rectangle Titre et date
-        Page.AddElementString("Rapport du: " & DateStart.ToShortDateString & " au: " & DateStart.AddDays(7).ToShortDateString, 750, 90, New Font("Arial", 11, FontStyle.Bold), Brushes.Black)
+        Page.AddElementString("Rapport du: " & DateStart.ToShortDateString & " au: " & DateStart.AddDays(6).ToShortDateString, 750, 90, New Font("Arial", 11, FontStyle.Bold), Brushes.Black)
 
         ' 130 is just below the lowest header rectangle, which ends at 82 + 38 = 120.
         Y = 130
@@ -151,7 +152,7 @@ Public Class cPrintBudgetReport
         ' 1045.
         For I As Integer = 0 To 6
             Page.AddElementRectangle(0, 205 + (I * 120), Y, 119, 30, True, Drawing.Color.White, Brushes.Black)
-            Page.AddElementStringCenter(WeekdayName(Weekday(DateStart.AddDays(I).Date, FirstDayOfWeek.Sunday), False, FirstDayOfWeek.System), 204 + (I * 120), Y, 120, 16, New Font("Arial", 9, FontStyle.Bold), Brushes.White) 'Les jours de la semaine
+            Page.AddElementStringCenter(WeekdayName(Weekday(DateStart.AddDays(I).Date, FirstDayOfWeek.Sunday), False, FirstDayOfWeek.Sunday), 204 + (I * 120), Y, 120, 16, New Font("Arial", 9, FontStyle.Bold), Brushes.White) 'Les jours de la semaine
             Page.AddElementStringCenter(DateStart.AddDays(I).Date.Day.ToString, 204 + (I * 120), Y + 16, 120, 16, New Font("Arial", 9, FontStyle.Bold), Brushes.White)
         Next
 
@@ -164,7 +165,7 @@ Public Class cPrintBudgetReport
             For Each wtime In dpmt.ListSummaryElement
                 ' Each summary element is printed as its own employee row, and the department
                 ' subtotal row follows it.
-                AddGridToDocument(DocumentToPrint, Page, Y, wtime.ListWeekTime, wtime.ListWeekTime(dpmt.ListSummaryElement.IndexOf(wtime)).Employee, Nothing)
+                AddGridToDocument(DocumentToPrint, Page, Y, wtime.ListWeekTime, wtime.ListWeekTime(0).Employee, Nothing)
             Next
             AddGridToDocument(DocumentToPrint, Page, Y, dpmt.SummaryElement.ListWeekTime, Nothing, dpmt)
         Next
