@@ -57,8 +57,8 @@ Public Class cPrintCondenseTimeReport
         oPage.AddElementRectangle(0, 432, 30, 302, 50, True, Color.Black, Brushes.Black)
         oPage.AddElementStringRight("Sommaire condensé", 730, 40, New Font("Arial", 20, FontStyle.Bold), Brushes.White)
         oPage.AddElementRectangle(0, 432, 82, 302, 38, False, Color.Black, Brushes.White)
-        ' The end date is start + 7 days; a week starting on the 1st prints "au" the 8th.
-        oPage.AddElementString("Rapport du: " & oDateStart.ToShortDateString & " au: " & oDateStart.AddDays(7).ToShortDateString, 440, 90, New Font("Arial", 11, FontStyle.Bold), Brushes.Black)
+        ' The end date is start + 6 days, the last printed day; a week starting on the 1st prints "au" the 7th.
+        oPage.AddElementString("Rapport du: " & oDateStart.ToShortDateString & " au: " & oDateStart.AddDays(6).ToShortDateString, 440, 90, New Font("Arial", 11, FontStyle.Bold), Brushes.Black)
 
 
         'Section week of each day on dan section chaque jour de la semaine
@@ -70,15 +70,15 @@ Public Class cPrintCondenseTimeReport
             ' Day columns start at x = 250 and step 68, so day 6 sits at 658 and ends at 725,
             ' inside the 30..734 header width.
             oPage.AddElementRectangle(0, 250 + (oDayInWeek * 68), 150, 67, 30, True, Color.White, Brushes.Black)
-            oPage.AddElementStringCenter(WeekdayName(Weekday(oDateStart.AddDays(oDayInWeek).Date, FirstDayOfWeek.Sunday), False, FirstDayOfWeek.System), 250 + (oDayInWeek * 68), 150, 68, 16, New Font("Arial", 9, FontStyle.Bold), Brushes.White)
+            oPage.AddElementStringCenter(WeekdayName(Weekday(oDateStart.AddDays(oDayInWeek).Date, FirstDayOfWeek.Sunday), False, FirstDayOfWeek.Sunday), 250 + (oDayInWeek * 68), 150, 68, 16, New Font("Arial", 9, FontStyle.Bold), Brushes.White)
             oPage.AddElementStringCenter(oDateStart.AddDays(oDayInWeek).Date.Day.ToString, 250 + (oDayInWeek * 68), 166, 68, 16, New Font("Arial", 9, FontStyle.Bold), Brushes.White)
         Next
 
         ' Each row is 62 high (a 60 box plus a 2 gap), so the first row lands at 182, just below
         ' the day header at 150..180.
         Dim oRow As Integer = 120
-        ' Appending the cumulative element makes it print as the last row. It stays in
-        ' ListElements after Print returns.
+        ' Appending the cumulative element makes it print as the last row. It is removed from
+        ' ListElements once the rows are built.
         mListElements.Add(oResumeElement)
         For Each oListElement As cSummaryElement In mListElements
             oRow += 62
@@ -126,6 +126,7 @@ Public Class cPrintCondenseTimeReport
                 oPage.AddElementString("Suite du Sommaire condensé", 440, 20, New Font("Arial", 11, FontStyle.Bold), Brushes.Black)
             End If
         Next
+        mListElements.Remove(oResumeElement)
 
         'print document
         oDocToPrint.AddPage(oPage)
