@@ -71,7 +71,7 @@ Public Class cPrintProjectReport
             Page.AddElementImage(mIconList.Images(mLevels(oSubProject.Level).IconIndex), 20 + ((oSubProject.Level - 1) * 30), CurrentY)
             If oSubProject.SubProjects.Count = 0 Then
                 ' PrintEmployees and PrintLastLevel draw their rows at index*20 below CurrentY.
-                ' They don't advance CurrentY or check for a page break.
+                ' They then advance CurrentY past those rows through CurrentYinc.
                 PrintEmployees(Document, Page, 25 + (oSubProject.Level * 30), CurrentY, oSubProject)
             Else
                 Page.AddElementRectangle(1, 25 + ((oSubProject.Level - 1) * 30) + 28, CurrentY - 3, mSpliter.GetTextWidth(mImage, oSubProject.Title, mArial10B) + 5, 24, True, Color.Black, Brushes.LightGray)
@@ -104,6 +104,7 @@ Public Class cPrintProjectReport
             Page.AddElementRectangle(1, GridX, CurrentY + (Project.EmployeesDetails.IndexOf(oEmpTime) * 20), mCommon.GetTextWidth(mImage, oEmpTime.EmployeeID.ToString, mArial8), 20, True, Color.Black, Brushes.White)
             Page.AddElementString(oEmpTime.EmployeeID.ToString, GridX, CurrentY + (Project.EmployeesDetails.IndexOf(oEmpTime) * 20), mArial8, Brushes.Black)
         Next
+        CurrentYinc(CurrentY, Math.Max(0, Project.EmployeesDetails.Count - 1) * 20, Page, Document)
     End Sub
     Private Sub PrintLastLevel(ByRef Document As cDocumentToPrint, ByRef Page As cPage, ByRef CurrentY As Integer, ByVal Project As cProject, ByVal GridX As Integer)
 
@@ -114,6 +115,7 @@ Public Class cPrintProjectReport
             Page.AddElementRectangle(1, GridX, CurrentY + (Project.EmployeesDetails.IndexOf(oEmpTime) * 20), mCommon.GetTextWidth(mImage, oEmpTime.TimeShortToString, mArial8), 20, True, Color.Black, Brushes.White)
             Page.AddElementStringCenter(oEmpTime.TimeShortToString, GridX, CurrentY + (Project.EmployeesDetails.IndexOf(oEmpTime) * 20), mCommon.GetTextWidth(mImage, oEmpTime.TimeShortToString, mArial8), 20, mArial8, Brushes.Black)
         Next
+        CurrentYinc(CurrentY, Project.EmployeesDetails.Count * 20, Page, Document)
 
     End Sub
     ''' <summary>
