@@ -83,8 +83,8 @@ Public Class cPrintWorkOrder
         Page.AddElementRectangle(1, 20, VerticalY, 760, 17 * (mStringList.Count) + 17, True, Color.Black, Brushes.White)
         Page.AddElementString("Description: ", 25, VerticalY + 2, mArial10B, Brushes.Black)
         mTextWidth = mSpliter.GetTextWidth(mImage, "Description: ", mArial10B)
-        For Each j As String In mStringList
-            Page.AddElementString(j, 25 + mTextWidth, (VerticalY + 2) + (20 * mStringList.IndexOf(j)), mArial10, Brushes.Black)
+        For i As Integer = 0 To mStringList.Count - 1
+            Page.AddElementString(mStringList(i), 25 + mTextWidth, (VerticalY + 2) + (17 * i), mArial10, Brushes.Black)
         Next
         VerticalY = VerticalY + (17 * (mStringList.Count + 1))
         Page.AddElementRectangle(1, 20, VerticalY, 253, 23, False, Color.Black, Brushes.White)
