@@ -432,9 +432,9 @@ Public Class cProject
         If ListProjects IsNot Nothing Then
             If ListProjects.Count > 0 Then
                 StrProject = String.Empty
-                ' For example, IDs 4 and 7 give "AND ID IN (4,7)". The comma is left off after the
+                ' For example, IDs 4 and 7 give " AND ID IN (4,7)". The comma is left off after the
                 ' item at the last index.
-                StrProject = "AND ID IN ("
+                StrProject = " AND ID IN ("
                 For Each projectID As Integer In ListProjects
                     StrProject = StrProject & projectID.ToString
                     If ListProjects.IndexOf(projectID) <> ListProjects.Count - 1 Then
@@ -561,7 +561,7 @@ Public Class cProject
     Private Sub GetTimeReqFromChildProjects(ByRef Project As cProject)
         Project.TimeReq = New TimeSpan(0, 0, 0)
         For Each ChildProject As cProject In Project.SubProjects
-            Project.TimeReq = Project.TimeReq.Add(ChildProject.TimeReq)
+            Project.mTimeReq = Project.mTimeReq.Add(ChildProject.TimeReq)
         Next
 
     End Sub
@@ -816,7 +816,7 @@ Public Class cProject
         Else
             SQL.Insert("cProject", fld)
             If Project.Level > 0 And Not SkipSubProjects Then
-                Project.ParentProject = SQL.GetLastID("cProject")
+                Project.ID = SQL.GetLastID("cProject")
             End If
             Return SQL.GetLastID("cProject")
         End If
@@ -997,7 +997,7 @@ Public Class cProject
             If IncludeAllLevels Then
                 ListSubProject = New List(Of cProject)
                 ListSubProject = GetSubProjectsList(MyProject, DateStart, DateEnd, Nothing)
-                MyProject.PopulateSubProjects(MyProject, ListSubProject, Nothing, IncludeTime, DateStart, DateEnd, ListEmployees)
+                MyProject.PopulateSubProjects(MyProject, ListSubProject, GetListPunch(MyProject, DateStart, DateEnd, ListEmployees), IncludeTime, DateStart, DateEnd, ListEmployees)
             End If
             ListProjet.Add(MyProject)
             MyProject = Nothing
