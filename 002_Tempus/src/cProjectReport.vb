@@ -46,8 +46,8 @@ Public Class cProjectReport
 #Region "Members"
     ''' <summary>
     ''' Employee IDs in column order. It is filled by the first HtmlGenerateAxisX call while empty,
-    ''' and every later row lays out its cells in this order. It is never cleared, so a second
-    ''' report on the same instance reuses the first report's columns.
+    ''' and every later row lays out its cells in this order. It is cleared at the start of each
+    ''' GetHtmlTable call, so each report builds its own columns.
     ''' </summary>
     Private mFlagPattern As New ArrayList
     ''' <summary>
@@ -61,8 +61,6 @@ Public Class cProjectReport
 
     Public Function GetHtmlReport(ByVal Project As cProject, ByVal ID As Integer) As String
 
-        Dim x As New Elrovo.DLL.cXml
-        x.SerializeToFile(Project, "C:\Project.txt", False)
         Dim doc As New Elrovo.DLL.cHtmlDocument("")
         Dim Table As Elrovo.DLL.cHtmlTable = Me.GetHtmlTable(Project)
         doc.AddElement(Table)
@@ -74,6 +72,8 @@ Public Class cProjectReport
     Public Function GetHtmlTable(ByVal Project As cProject) As Elrovo.DLL.cHtmlTable
 
         Dim RTable As New Elrovo.DLL.cHtmlTable
+        Me.mFlagPattern.Clear()
+        Me.mFlagRate.Clear()
         ' The shared pattern and rate lists are passed down so that every row, including those
         ' from nested reports, uses the same column order.
         HtmlGenerateContentRows(RTable, Project, Me.mFlagPattern, Me.mFlagRate)
@@ -127,6 +127,8 @@ Public Class cProjectReport
             If UsingProject.EmployeesDetails.Count > 0 Then
                 ' Without sub-projects, the header row above is added alone, and the project's own
                 ' figures go on a separate Total row.
+                RefTable.AddRow(row)
+                row = New Elrovo.DLL.cHtmlTableRow
                 TagTotal(row, UsingProject)
                 HtmlGenerateAxisX(row, UsingProject, FlagPattern, FlagRate)
             End If
