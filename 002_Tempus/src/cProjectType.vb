@@ -318,7 +318,7 @@ Public Class cProjectType
         FieldList.Add(New FieldValue("LevelID", FieldValue.FieldTYPEOF.INT1, ParentProjectType.LevelID))
         FieldList.Add(New FieldValue("Name", FieldValue.FieldTYPEOF.VARCHAR, ParentProjectType.Name, 20))
         FieldList.Add(New FieldValue("Level", FieldValue.FieldTYPEOF.INT1, ParentProjectType.Level))
-        FieldList.Add(New FieldValue("DefaultLevel", FieldValue.FieldTYPEOF.INT1, ChildProjectType.Name))
+        FieldList.Add(New FieldValue("DefaultLevel", FieldValue.FieldTYPEOF.VARCHAR, ChildProjectType.Name, 20))
         FieldList.Add(New FieldValue("PcTime", FieldValue.FieldTYPEOF.INT1, ChildProjectType.PcTime))
         FieldList.Add(New FieldValue("Auto", FieldValue.FieldTYPEOF.INT1, ChildProjectType.Auto))
         FieldList.Add(New FieldValue("IconIndex", FieldValue.FieldTYPEOF.INT1, ChildProjectType.IconIndex))
@@ -443,8 +443,8 @@ Public Class cProjectType
         Dim JobNumberOb As New FieldValue("JobNumber", FieldValue.FieldTYPEOF.INT1, 0)
         Dim PrefixOb As New FieldValue("Prefix", FieldValue.FieldTYPEOF.VARCHAR, 0)
         cSQL.AutoConnect()
-        cSQL.SelectDataObject("cProjectType", JobNumberOb, "WHERE LevelID=" & LevelID.ToString & " and Level=" & Level.ToString & " and DefaultLevel like ''")
-        cSQL.SelectDataObject("cProjectType", PrefixOb, "WHERE LevelID=" & LevelID.ToString & " and Level=" & Level.ToString & " and DefaultLevel like ''")
+        cSQL.SelectDataObject("cProjectType", JobNumberOb, "WHERE LevelID=" & LevelID.ToString & " and Level=0 and DefaultLevel like ''")
+        cSQL.SelectDataObject("cProjectType", PrefixOb, "WHERE LevelID=" & LevelID.ToString & " and Level=0 and DefaultLevel like ''")
         ' A missing counter value is treated as 0, so the first number handed out for a hierarchy
         ' is 0001.
         If JobNumberOb.Value Is Nothing Then JobNumberOb.Value = 0
