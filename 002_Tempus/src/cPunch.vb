@@ -551,6 +551,7 @@ Public Class cPunch
             SavingIN.Add(Desc)
             SavingIN.Add(MasterProject)
             SavingIN.Add(Customer)
+            SavingIN.Add(PeriodID)
             SavingIN.Add(Paused)
             SavingIN.Add(TerminalID1)
 
