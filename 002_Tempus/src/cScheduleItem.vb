@@ -245,7 +245,7 @@ Public Class cScheduleItem
 
         End If
         ' The department and employee ordering is appended only when some filter exists.
-        strOrderBy = " ORDER BY DeptID, EmployeeID ASC"
+        If strOrderBy = String.Empty Then strOrderBy = " ORDER BY DeptID, EmployeeID ASC"
         If strEmployeeID <> String.Empty Then
             If strWhere <> String.Empty Then
                 strWhere = strWhere & " and " & strEmployeeID
