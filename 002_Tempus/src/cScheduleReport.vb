@@ -126,9 +126,9 @@ Public Class cScheduleReport
                 mCell.BorderSize = 1
                 mCell.Style = Elrovo.DLL.cHtmlElement.BorderStyle.Solid
                 mCell.CellWidth = mdayHeader
-                ' WeekdayName is called without a first-day argument, so header names follow
-                ' the system's first day of week, not the Sunday used for dates.
-                mCell.AddElement(New Elrovo.DLL.cHtmlText(WeekdayName(x + 1).ToUpper, New Drawing.Font("Arial", 14, Drawing.FontStyle.Bold, Drawing.GraphicsUnit.Point), Elrovo.DLL.cHtmlElement.ObjAlignement.Center))
+                ' WeekdayName is given Sunday as first day, so header names match the Sunday
+                ' used for dates.
+                mCell.AddElement(New Elrovo.DLL.cHtmlText(WeekdayName(x + 1, False, FirstDayOfWeek.Sunday).ToUpper, New Drawing.Font("Arial", 14, Drawing.FontStyle.Bold, Drawing.GraphicsUnit.Point), Elrovo.DLL.cHtmlElement.ObjAlignement.Center))
 
                 Dim mSchList As List(Of cScheduleItem)
                 If mEmployee Is Nothing Then
@@ -170,22 +170,22 @@ Public Class cScheduleReport
                 mCell.BorderSize = 1
                 mCell.Style = Elrovo.DLL.cHtmlElement.BorderStyle.Solid
                 mCell.CellWidth = mdayHeader
-                mCell.AddElement(New Elrovo.DLL.cHtmlText(WeekdayName(x).ToUpper, New Drawing.Font("Arial", 14, Drawing.FontStyle.Bold, Drawing.GraphicsUnit.Point), Elrovo.DLL.cHtmlElement.ObjAlignement.Center))
+                mCell.AddElement(New Elrovo.DLL.cHtmlText(WeekdayName(x, False, FirstDayOfWeek.Sunday).ToUpper, New Drawing.Font("Arial", 14, Drawing.FontStyle.Bold, Drawing.GraphicsUnit.Point), Elrovo.DLL.cHtmlElement.ObjAlignement.Center))
                 mRowDays.AddColumn(mCell)
             Next
             mTable.AddRow(mRowDays)
 
             Dim mSchList As List(Of cScheduleItem)
             If mEmployee Is Nothing Then
-                ' The load window runs from 6 days before the grid's first Sunday to 36 days
-                ' after it, which covers all 35 cells.
-                mSchList = mHeader.LoadScheduleItems(-1, mStartDate.AddDays(-6), mStartDate.AddDays(36))
+                ' The load window runs from 6 days before the grid's first Sunday to 43 days
+                ' after it, which covers all 42 cells of a six-row grid.
+                mSchList = mHeader.LoadScheduleItems(-1, mStartDate.AddDays(-6), mStartDate.AddDays(43))
             Else
-                mSchList = mHeader.LoadScheduleItems(mEmployee.ID, mStartDate.AddDays(-6), mStartDate.AddDays(36))
+                mSchList = mHeader.LoadScheduleItems(mEmployee.ID, mStartDate.AddDays(-6), mStartDate.AddDays(43))
             End If
 
-            ' mWeekCount runs 0 to 4, so the calendar always has five week rows, 35 days from
-            ' that Sunday.
+            ' mWeekCount runs 0 to at least 4, so the calendar has five week rows, or six when
+            ' the month reaches past them, from that Sunday.
             Do
                 mWeekCount = mWeekCount + 1
                 mRowDays = New Elrovo.DLL.cHtmlTableRow
@@ -203,7 +203,7 @@ Public Class cScheduleReport
                     mCell.Style = Elrovo.DLL.cHtmlElement.BorderStyle.Solid
                     mCell.vAlign = Elrovo.DLL.cHtmlElement.ObjVerticalAlignement.Top
 
-                    ' Only the month is compared. Within 35 days no month repeats, so leading
+                    ' Only the month is compared. Within 42 days no month repeats, so leading
                     ' and trailing days from other months get the smaller regular font.
                     If mStartDate.Month = mDateMonth.Month Then
                         mCell.AddElement(New Elrovo.DLL.cHtmlText(mStartDate.Day.ToString, New Drawing.Font("Arial", 14, Drawing.FontStyle.Bold, Drawing.GraphicsUnit.Point), Elrovo.DLL.cHtmlElement.ObjAlignement.Center))
@@ -225,10 +225,10 @@ Public Class cScheduleReport
                         End If
                     Next
 
-                    ' Only Hours and Minutes are printed, so the total is right only below 24
-                    ' hours. Example: 8h30 prints as " *8h30".
+                    ' Whole hours and Minutes are printed, so totals of 24 hours or more keep
+                    ' all their hours. Example: 8h30 prints as " *8h30".
                     If totalDayTicks.Ticks > 0 Then
-                        mCell.AddElement(New Elrovo.DLL.cHtmlText(" *" & totalDayTicks.Hours.ToString & "h" & totalDayTicks.Minutes.ToString.PadLeft(2, "0"), New Drawing.Font("Tahoma", 8, Drawing.FontStyle.Regular, Drawing.GraphicsUnit.Point), Elrovo.DLL.cHtmlElement.ObjAlignement.Left))
+                        mCell.AddElement(New Elrovo.DLL.cHtmlText(" *" & CInt(Math.Floor(totalDayTicks.TotalHours)).ToString & "h" & totalDayTicks.Minutes.ToString.PadLeft(2, "0"), New Drawing.Font("Tahoma", 8, Drawing.FontStyle.Regular, Drawing.GraphicsUnit.Point), Elrovo.DLL.cHtmlElement.ObjAlignement.Left))
                     End If
 
                     mRowDays.AddColumn(mCell)
@@ -237,7 +237,7 @@ Public Class cScheduleReport
                 ' Moves from Saturday to the next Sunday for the following row.
                 mStartDate = mStartDate.AddDays(1)
                 mRowDays = New Elrovo.DLL.cHtmlTableRow
-            Loop While mWeekCount <> 4
+            Loop While mWeekCount < 4 OrElse mStartDate.Month = mDateMonth.Month
 
         End If
 
@@ -285,15 +285,21 @@ Public Class cScheduleReport
 
         'Load the HTML to the window
         mWeb.DocumentText = GetHtmlHeader(mSettings) & GetScheduleBody()
-        ' DocumentText loads asynchronously. Pumping messages lets the page render before the
-        ' print dialog reads it.
+        ' DocumentText loads asynchronously. Pumping messages lets the page render; before the
+        ' print dialog reads it they are pumped until it completes, at most 5 seconds, since a
+        ' browser without an engine never completes.
         Application.DoEvents()
         If uPrint Then
+            Dim uUntil As Date = Now.AddSeconds(5)
+            Do While mWeb.ReadyState <> WebBrowserReadyState.Complete AndAlso Now < uUntil
+                Application.DoEvents()
+            Loop
             ' When printing, the form is never shown; the browser prints from its loaded
             ' document.
             mWeb.ShowPrintDialog()
         Else
             mF.ShowDialog()
+            mF.Dispose()
         End If
 
         Exit Sub
