@@ -233,7 +233,7 @@ Public Class cScheduleReportGlobal
             mHeaderTableCell = New cHtmlTableCell(Color.Black, Color.White, 1, cHtmlElement.BorderStyle.Solid)
             mHeaderTableCell.CellWidth = 10
 
-            mHeaderTableCell.AddElement(New cHtmlText(WeekdayName(Weekday(mDateAux, FirstDayOfWeek.Sunday), False, FirstDayOfWeek.System), New Font("Arial", 11, FontStyle.Bold, GraphicsUnit.Point), cHtmlElement.ObjAlignement.alCenter))
+            mHeaderTableCell.AddElement(New cHtmlText(WeekdayName(Weekday(mDateAux, FirstDayOfWeek.Sunday), False, FirstDayOfWeek.Sunday), New Font("Arial", 11, FontStyle.Bold, GraphicsUnit.Point), cHtmlElement.ObjAlignement.alCenter))
 
             mHeaderTableRow.AddColumn(mHeaderTableCell)
             mDateAux = mDateAux.AddDays(1)
@@ -327,12 +327,19 @@ Public Class cScheduleReportGlobal
         BW.Visible = True
         BW.DocumentText = GetSchedule_HTML()
         ' Setting DocumentText loads the page asynchronously, and DoEvents lets the browser
-        ' process it before the print dialog opens. In print mode the form itself is never shown.
+        ' process it. Before the print dialog opens, events are pumped until the browser has
+        ' finished loading it, at most 5 seconds, since a browser without an engine never
+        ' completes. In print mode the form itself is never shown.
         Application.DoEvents()
         If Print Then
+            Dim uUntil As Date = Now.AddSeconds(5)
+            Do While BW.ReadyState <> WebBrowserReadyState.Complete AndAlso Now < uUntil
+                Application.DoEvents()
+            Loop
             BW.ShowPrintDialog()
         Else
             WF.ShowDialog()
+            WF.Dispose()
         End If
     End Sub
 
