@@ -109,6 +109,7 @@ Public Class cTerminal
         objectFieldValue.Add(New FieldValue("IP", FieldValue.FieldTYPEOF.String, mIP, 20, False))
         objectFieldValue.Add(New FieldValue("Details", FieldValue.FieldTYPEOF.String, mDetails, 20, False))
         objectFieldValue.Add(New FieldValue("TaskToPost", FieldValue.FieldTYPEOF.NumericField, mTaskToPost, 0, False))
+        objectFieldValue.Add(New FieldValue("TaskValue", FieldValue.FieldTYPEOF.String, mTaskValue, 20, False))
 
         db.AutoConnect(cSQL.SettingsSelector.Default, "")
         Dim LastID As Integer
@@ -176,7 +177,7 @@ Public Class cTerminal
         Dim query As String = String.Empty
 
         ' With TerminalOnly False there is no filter, so every row is returned.
-        If TerminalOnly = True Then query = "WHERE IsTerminal=True"
+        If TerminalOnly = True Then query = "WHERE IsTerminal=1"
 
         ' On failure the rows added so far are returned. The result is never Nothing and may be
         ' empty.
@@ -261,11 +262,11 @@ Public Class cTerminal
             ' The loopback has no address (Linux lists it first).
             If nic.NetworkInterfaceType = System.Net.NetworkInformation.NetworkInterfaceType.Loopback Then Continue For
             macAddress = nic.GetPhysicalAddress().ToString()
-            Do
+            Do While (i < macAddress.Length)
                 macAddresses += macAddress(i)
                 i += 1
                 If ((i Mod 2) = 0) And (i < macAddress.Length) Then macAddresses += "-"
-            Loop Until (i = macAddress.Length)
+            Loop
             ' Only the first interface returned is read.
             Exit For
         Next
