@@ -17,6 +17,7 @@ Public Class cTools
         Dim TextSize As New SizeF
         TextSize = e.Graphics.MeasureString(txt, Fnt)
         e.Graphics.DrawString(txt, Fnt, Fontbrush, New PointF(X, Y))
+        Fnt.Dispose()
     End Sub
 
     ''' <summary>
