@@ -167,7 +167,7 @@ Public Class frmAttach
         End If
 
         ' An exception that escapes a step ends all the remaining steps. Rows not reached keep
-        ' their "Prévu" status and no message box is shown.
+        ' their "Prévu" status and a message box shows the error.
         Try
             Dim oSQL As New cSQL(mSettings.DatabaseServerType)
             oSQL.AutoConnect()
@@ -214,7 +214,7 @@ Public Class frmAttach
             MsgBox("La mise en route tu système a été effectué", MsgBoxStyle.Information, "Mise en route")
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Mise en route")
         End Try
 
     End Sub
@@ -223,6 +223,8 @@ Public Class frmAttach
         Try
             Dim oSQL As New cSQL(mSettings.DatabaseServerType)
             oSQL.CreateNewDatabase(mSettings.SQLCEFilename, cSQL.ServerType.Express)
+            dtgScenario.Rows(0).Cells(0).Value = My.Resources.ResShared.imgGreenDot
+            dtgScenario.Rows(0).Cells(2).Value = "Succès"
 
         Catch ex As Exception
             ' Row 0 is the database row only when mCreateDatabaseCE is True, which is the only
@@ -334,6 +336,7 @@ Public Class frmAttach
 
     Private Sub btnRun_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRun.Click
 
+        btnRun.Enabled = False
         LaunchScenario()
         ' This runs only after LaunchScenario returns. Statuses in the grid then stay as they are,
         ' and a new run needs the window to be opened again.
