@@ -74,12 +74,13 @@ Partial Public Class frmManager
 
 
         ' If loading fails, the settings dialog opens, and it reruns Form1_Load when closed; this
-        ' outer call then carries on below with the settings object it already has.
+        ' outer call then stops.
         Try
             Settings.LoadSettings()
         Catch ex As Exception
             mNotConnected = True
             Me.LaunchSettings()
+            Exit Sub
         End Try
 
         '---TESTING CONNECTION STATUS---
@@ -167,6 +168,7 @@ Partial Public Class frmManager
         ' The enum is written as its name, e.g. "Maximized", which is the string
         ' GetInfoFromRegistry compares against.
         srk.SetValue("WindowState", Me.WindowState)
+        srk.Close()
 
     End Sub
 
@@ -181,10 +183,10 @@ Partial Public Class frmManager
         'Separate the testing from the rest
 
         If uSettings.DatabaseServerType = cSQL.ServerType.Database Then
-            tstConnectionStatus.Text = "Connecté à '" & uSettings.SQLDatabaseSource & "'"
+            RefreshConnectionStatus("Connecté à '" & uSettings.SQLDatabaseSource & "'", False)
         ElseIf uSettings.DatabaseServerType = cSQL.ServerType.CompactDatabase Then
             If System.IO.File.Exists(uSettings.SQLCEFilename) Then
-                tstConnectionStatus.Text = "Accès à '" & uSettings.SQLCEFilename & "'"
+                RefreshConnectionStatus("Accès à '" & uSettings.SQLCEFilename & "'", False)
             End If
         Else
             tstStatus.Text = ""
