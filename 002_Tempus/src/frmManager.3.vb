@@ -22,7 +22,7 @@ Partial Public Class frmManager
         '------------------------------------------------------------------
         'Effacer tous les boutons
         '------------------------------------------------------------------
-        pnlToolBoxProjects.Controls.Clear()
+        DisposeToolBoxButtons(pnlToolBoxProjects)
         ' The panel is reset to the toolbox gray because the add button's border copies this color
         ' below.
         pnlToolBoxProjects.BackColor = Color.FromArgb(223, 223, 223)
@@ -193,7 +193,7 @@ Partial Public Class frmManager
             '------------------------------------------------------------------
             'Effacer tous les boutons
             '------------------------------------------------------------------
-            pnlToolBoxEmployees.Controls.Clear()
+            DisposeToolBoxButtons(pnlToolBoxEmployees)
             ' Set before the add button is built, since its border takes this color.
             pnlToolBoxEmployees.BackColor = Color.FromArgb(223, 223, 223)
 
@@ -209,12 +209,12 @@ Partial Public Class frmManager
             Else
                 lstrOrderBy = "ID"
             End If
-            ' A load failure is dropped here. lListEmployees stays the empty list created above,
+            ' A load failure is reported here. lListEmployees stays the empty list created above,
             ' and only the add button is drawn.
             Try
                 lListEmployees = lCurrentEmployee.LoadEmployees(TousToolStripMenuItem.Checked, ActifsToolStripMenuItem.Checked, InactifsToolStripMenuItem.Checked, "", lstrOrderBy)
             Catch ex As Exception
-
+                MessageBox.Show("Impossible de charger la liste des employés." & Environment.NewLine & ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
             '------------------------------------------------------------------
@@ -352,7 +352,7 @@ Partial Public Class frmManager
         '------------------------------------------------------------------ 
         'Effacer tous les boutons
         '------------------------------------------------------------------ 
-        pnlToolboxCustomers.Controls.Clear()
+        DisposeToolBoxButtons(pnlToolboxCustomers)
         ' Same gray as the other toolbox panels; the add customer border copies it.
         pnlToolboxCustomers.BackColor = Color.FromArgb(223, 223, 223)
 
@@ -661,5 +661,20 @@ Partial Public Class frmManager
 
         End If
     End Function
+
+    Private Sub DisposeToolBoxButtons(ByVal rPanel As Control)
+        Dim lOldControls As New List(Of Control)
+        For Each lOld As Control In rPanel.Controls
+            lOldControls.Add(lOld)
+        Next
+        rPanel.Controls.Clear()
+        For Each lOld As Control In lOldControls
+            Dim lOldButton As Button = TryCast(lOld, Button)
+            Dim lOldImage As Image = Nothing
+            If lOldButton IsNot Nothing Then lOldImage = lOldButton.Image
+            lOld.Dispose()
+            If lOldImage IsNot Nothing Then lOldImage.Dispose()
+        Next
+    End Sub
 
 End Class
