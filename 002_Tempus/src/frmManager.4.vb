@@ -244,6 +244,7 @@ Partial Public Class frmManager
       CorrectionsToolStripMenuItem.Enabled = True
       GestionDesClientsToolStripMenuItem.Enabled = True
       GérerLesBanqueDheuresToolStripMenuItem.Enabled = True
+      CorrectionsToolStripMenuItem1.Enabled = True
       UserLevel = "Administrateur"
     End If
     ' Non-admin users get each menu from their own permission flags. Items enabled earlier in this
@@ -336,6 +337,7 @@ Partial Public Class frmManager
     frm.FormBorderStyle = FormBorderStyle.FixedDialog
     frm.Text = "Certificat"
     frm.ShowDialog()
+    frm.Dispose()
     LoadCertificate()
   End Sub
 
