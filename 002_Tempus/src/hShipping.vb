@@ -183,10 +183,9 @@ Public Class hShipping
             Dim LastID As Integer = Sql.GetLastID("hShipping")
 
             If LastID = 0 Then
-                Sql.Insert("hShipping", D)
-                Sql.Delete("hShipping")
+                Dim LastGr As cDataGrid = Sql.SelectData("hShipping", , "ORDER BY ID DESC")
 
-                LastID = Sql.GetLastID("hShipping")
+                LastID = LastGr.GetRow(0).GetData("ID").Value
             End If
 
             Return LastID
