@@ -139,12 +139,19 @@ Public Class usrConverter
         ' Close is disabled because Application.DoEvents in ExtractPunches lets clicks through
         ' while the import runs.
         btnEnd.Enabled = False
-        For Each year As Object In cklYears.CheckedItems
+        btnImportPunch.Enabled = False
+        Try
+            For Each year As Object In cklYears.CheckedItems
 
-            ExtractYear(txtOldPath.Text, year.ToString)
-        Next
-        btnEnd.Enabled = True
-        lblWarning.Text = "Opération terminée"
+                ExtractYear(txtOldPath.Text, year.ToString)
+            Next
+            lblWarning.Text = "Opération terminée"
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        Finally
+            btnEnd.Enabled = True
+            btnImportPunch.Enabled = True
+        End Try
     End Sub
 
     Private Sub ExtractYear(ByVal Path As String, ByVal Year As String)
@@ -213,6 +220,7 @@ Public Class usrConverter
         End If
         If IO.File.Exists(Path & Year & "\" & Month & "\" & Day & "\" & Badge & ".log") Then
             FileOpen(1, Path & Year & "\" & Month & "\" & Day & "\" & Badge & ".log", OpenMode.Input)
+            Try
             Do Until EOF(1)
 
                 ' Each pass reads two fields as a pair of punches. Each field is cut to 19
@@ -227,7 +235,9 @@ Public Class usrConverter
                 lblWarning.Text = "Conversion en cours :" & Year & "-" & Month & "-" & Day
                 Application.DoEvents()
             Loop
-            FileClose(1)
+            Finally
+                FileClose(1)
+            End Try
         End If
 
 
