@@ -13,8 +13,8 @@ Public Class usrCorrectionLog
         End Get
         Set(ByVal value As Integer)
             mEmployeeID = value
-            ' Setting the ID reloads at once; if set before Load fills mListUsers, user names stay
-            ' blank.
+            ' Setting the ID reloads at once; if set before Load fills mListUsers, Load reloads
+            ' again.
             RefreshData()
         End Set
     End Property
@@ -32,6 +32,7 @@ Public Class usrCorrectionLog
     Private Sub usrCorrectionLog_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'Permet de pouvoir retourner le nom d'Usagé au lieu de l'id
         mListUsers = mUser.GetList
+        If mEmployee IsNot Nothing Then RefreshData()
     End Sub
 
     Private Function GetUserName(ByVal userID As Integer) As String
