@@ -116,6 +116,10 @@ Public Class usrCustomers
 
         ' A new finder is built each time, and the shared lFrm is cleared first so only one finder
         ' is ever hosted.
+        If lCtl IsNot Nothing Then
+            RemoveHandler lCtl.CloseCtl, AddressOf CloseCustomerFinder
+            lCtl.Dispose()
+        End If
         lCtl = New usrFind
         AddHandler lCtl.CloseCtl, AddressOf CloseCustomerFinder
         lCtl.Table = "hCustomers"
@@ -204,6 +208,7 @@ Public Class usrCustomers
 
         ' Cells 0, 1 and 2 follow the column order colJobNumber, colTitle, colDate.
         dtgProjects.Rows.Clear()
+        Me.ProjectID = 0
 
         Dim oPunch As New cPunch
 
