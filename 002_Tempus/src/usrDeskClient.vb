@@ -72,7 +72,7 @@ Public Class usrDeskClient
 
         'FILL THE MONTHS
         For i As Integer = 1 To 12
-            cmbMonths.Items.Add(MonthName(i).Replace(MonthName(i).Substring(0, 1), MonthName(i).Substring(0, 1).ToUpper))
+            cmbMonths.Items.Add(MonthName(i).Substring(0, 1).ToUpper + MonthName(i).Substring(1))
         Next
 
         For i As Integer = 0 To 2
@@ -144,7 +144,7 @@ Public Class usrDeskClient
                 mEmployee.LoadEmployee(ID, True)
                 If Me.txtPsw.Text <> mEmployee.Password Then
                     strMessage = "Le mot de passe est invalide"
-                    Me.txtPsw.SelectedText = Me.txtPsw.Text
+                    Me.txtPsw.SelectAll()
                     Me.txtPsw.Focus()
                 End If
 
@@ -180,6 +180,7 @@ Public Class usrDeskClient
         Dim MyKey As Microsoft.Win32.RegistryKey
         MyKey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Tempus")
         MyKey.SetValue("User", Me.txtMat.Text)
+        MyKey.Close()
 
     End Sub
 
@@ -509,7 +510,8 @@ Public Class usrDeskClient
                 Return False
             End If
         Catch ex As Exception
-
+            Me.ErrorDb()
+            Return True
         End Try
     End Function
 
@@ -522,7 +524,7 @@ Public Class usrDeskClient
             End If
             Me.btnSaveDetails.Enabled = False
         Catch ex As Exception
-
+            MsgBox("Erreur survenue. La modification demandée n'a pas pu être apportée. Message: " + ex.Message, MsgBoxStyle.Critical, "Erreur")
         End Try
     End Sub
 
@@ -689,7 +691,7 @@ Public Class usrDeskClient
             dtgRegister.Rows.Clear()
             For Each uPunch As cPunch In mHistory
                 dtgRegister.Rows.Add()
-                tmpDay = WeekdayName(Weekday(uPunch.TimeIN, FirstDayOfWeek.Sunday), False, FirstDayOfWeek.System)
+                tmpDay = WeekdayName(Weekday(uPunch.TimeIN, FirstDayOfWeek.Sunday), False, FirstDayOfWeek.Sunday)
 
                 Me.dtgRegister.Rows(Me.dtgRegister.Rows.Count - 1).Cells(0).Value = tmpDay.Replace(tmpDay.Substring(0, 1), tmpDay.Substring(0, 1).ToUpper) + " " + CStr(uPunch.TimeIN.Day) + " " + MonthName(uPunch.TimeIN.Month, False).Substring(0, 3)
                 Me.dtgRegister.Rows(Me.dtgRegister.Rows.Count - 1).Cells(1).Value = uPunch.TimeIN.ToShortTimeString
