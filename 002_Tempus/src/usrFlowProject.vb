@@ -145,7 +145,7 @@ Public Class usrFlowProject
             End If
             ' With no planned time the division gives infinity or NaN rather than an exception, so
             ' the TotalMinutes test is what sends it to the worked-time branch.
-            If timReqWorked * Me.Width / timReq > 100 And aProject.TimeReq.TotalMinutes > 0 Then
+            If timReqWorked * 100 / timReq > 100 And aProject.TimeReq.TotalMinutes > 0 Then
                 lblProgress.Width = Me.Width
                 lblProgress.Text = "Retard"
                 lblProgress.BackColor = Color.Red
@@ -211,7 +211,7 @@ Public Class usrFlowProject
         ' mParentProject is set only when a sub-task was assigned; otherwise the master job's ID
         ' is reported.
         If mParentProject Is Nothing Then
-            RaiseEvent ShowDetails(Me, Me.mMasterProject.ID)
+            If mMasterProject IsNot Nothing Then RaiseEvent ShowDetails(Me, Me.mMasterProject.ID)
         Else
             RaiseEvent ShowDetails(Me, mParentProject.ID)
         End If
