@@ -28,11 +28,14 @@ Public Class usrFlowProjectDetails
             If Me.Controls(i) Is lblJobNumber Or Me.Controls(i) Is lblOverallProgress Then
 
             Else
+                Dim oldControl As Windows.Forms.Control = Me.Controls(i)
                 Me.Controls.RemoveAt(i)
+                oldControl.Dispose()
             End If
         Next
 
         Dim aLabelInfo, aLabelProgress As Windows.Forms.Label
+        Me.Height = lblJobNumber.Height
         Dim totalTime, progress As Double
         For Each aProject In mProject.SubProjects
 
