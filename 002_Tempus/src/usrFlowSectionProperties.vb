@@ -10,6 +10,7 @@ Public Class usrFlowSectionProperties
     Private mTerminal As New cTerminal
     Private mTerminals As New List(Of cTerminal)
     Private mListHeritances As New List(Of String)
+    Private mSectionType As usrFlowSection.Type_Content
     Private mForceTerminal As cTerminal
     Private mObject As usrFlowSection
 #End Region
@@ -49,17 +50,24 @@ Public Class usrFlowSectionProperties
     Public Property SectionType() As usrFlowSection.Type_Content
         Get
             If Me.lstTypeSection.SelectedIndex < 0 Then
-                Return usrFlowSection.Type_Content.Jobs
+                Return mSectionType
             Else
                 ' The combo index is cast straight to Type_Content, so the item order in
-                ' ListSectionTypes must match the enum order. With no selection, Jobs is returned.
+                ' ListSectionTypes must match the enum order. With no selection, the type last set
+                ' is returned.
                 Return CType(Me.lstTypeSection.SelectedIndex, usrFlowSection.Type_Content)
             End If
         End Get
 
         Set(ByVal value As usrFlowSection.Type_Content)
-            ' The items are only added on Load, and Load clears and refills the list.
-            Me.lstTypeSection.SelectedIndex = value
+            ' The items are only added on Load, and Load clears and refills the list. A type with
+            ' no item in the combo leaves it unselected, so OK keeps the section's own type.
+            mSectionType = value
+            If value >= 0 AndAlso value < Me.lstTypeSection.Items.Count Then
+                Me.lstTypeSection.SelectedIndex = value
+            Else
+                Me.lstTypeSection.SelectedIndex = -1
+            End If
 
 
             Me.RefreshLstType()
