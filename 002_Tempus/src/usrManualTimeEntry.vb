@@ -90,7 +90,8 @@ Public Class usrManualTimeEntry
         Dim mRenName As String = String.Empty
         Dim mDays As Integer = 0
 
-        Dim mAddDays As Integer = Integer.Parse(txtAddDays.Text)
+        Dim mAddDays As Integer = 0
+        Integer.TryParse(txtAddDays.Text, mAddDays)
 
         txtOutHH.BackColor = Color.White
         txtOutHH.ForeColor = Color.Black
@@ -190,11 +191,11 @@ Public Class usrManualTimeEntry
 
             End While
 
+            grpAlter.Enabled = False
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Information, "Erreur")
         End Try
-        grpAlter.Enabled = False
     End Sub
 
     Private Sub treProjectContent_AfterCheck(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles treProjectContent.AfterCheck
