@@ -112,6 +112,7 @@ Public Class usrProductionFlow
         End If
 
         ' This needs a pan measured by an earlier run-mode LoadPan at zoom 1.
+        If mPanWidth <= 0 Or mPanHeight <= 0 Then Return
         dRatioX = Me.Width / mPanWidth
         dRatioY = Me.Height / mPanHeight
 
@@ -456,7 +457,9 @@ Public Class usrProductionFlow
         For i = Me.Controls.Count - 1 To 0 Step -1
             Application.DoEvents()
             If TypeOf Me.Controls(i) Is usrFlowPlanComponent Or TypeOf Me.Controls(i) Is usrFlowSection Or TypeOf Me.Controls(i) Is usrFlowTerminal Or TypeOf Me.Controls(i) Is usrFlowProject Or TypeOf Me.Controls(i) Is Windows.Forms.LinkLabel Or TypeOf Me.Controls(i) Is usrFlowEmployee Or TypeOf Me.Controls(i) Is usrFlowProject Or TypeOf Me.Controls(i) Is usrFlowEmployee Then
+                mControl = Me.Controls(i)
                 Me.Controls.RemoveAt(i)
+                mControl.Dispose()
             End If
         Next
 
@@ -908,6 +911,10 @@ Public Class usrProductionFlow
 
         mCommitRefresh = False
         'Efface tous les projets de la section
+        For Each uProject In mListUsrProjects
+            Me.Controls.Remove(uProject)
+            uProject.Dispose()
+        Next
         mListUsrProjects.Clear()
 
         ' One tile is made for every active project in every JobsToDo section. With two such
