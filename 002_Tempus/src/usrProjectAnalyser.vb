@@ -157,6 +157,9 @@ Public Class usrProjectAnalyser
 
         ' The panel is reused, so its controls are cleared first to avoid stacking a browser and
         ' button on each click.
+        Do While mPanel.Controls.Count > 0
+            mPanel.Controls(0).Dispose()
+        Loop
         mPanel.Controls.Clear()
         mPanel.Controls.Add(btnClose)
         AddHandler btnClose.Click, AddressOf ClosePanel
