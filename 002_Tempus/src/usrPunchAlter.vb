@@ -272,9 +272,13 @@ Public Class usrPunchAlter
             If e.RowIndex < 0 Then
                 Exit Sub
             End If
-            ' The row index maps straight to mListPunch because LoadPunchList adds one row per
-            ' punch in list order.
-            mPunch = mListPunch(e.RowIndex)
+            ' The row Tag holds the punch ID, so the punch is found even after the grid is sorted.
+            Dim RowID As Integer = CInt(dtgPunchList.Rows(e.RowIndex).Tag)
+            Dim Found As cPunch = mListPunch.Find(Function(p) p.ID = RowID)
+            If Found Is Nothing Then
+                Exit Sub
+            End If
+            mPunch = Found
         End If
 
         If mPunch IsNot Nothing Then
@@ -589,6 +593,8 @@ Public Class usrPunchAlter
 
         If Answer = MsgBoxResult.Yes Then
             mPunch.Delete(mPunch)
+            mListPunch.Clear()
+            LoadPunchList(False)
         End If
     End Sub
 
@@ -679,7 +685,7 @@ Public Class usrPunchAlter
                 LoadPunchList(True)
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Information, "Erreur")
         End Try
 
     End Sub
