@@ -73,6 +73,11 @@ Public Class usrSchedule
             End If
         Next
 
+        ' With no match, the employee still shown in the combo stays selected.
+        If mEmployee Is Nothing And cmbEmployee.SelectedIndex >= 0 Then
+            mEmployee = mListEmp(cmbEmployee.SelectedIndex)
+        End If
+
     End Sub
 
     Private Sub cmbEmployee_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbEmployee.SelectedIndexChanged
