@@ -99,6 +99,7 @@ Public Class usrScheduleElement
         End Set
     End Property
     Private mRegBackcolor As Color
+    Private mElementFonts As New List(Of System.Drawing.Font)
 
     Public Sub New(ByVal uDateSch As Date, ByVal uSequenceList As List(Of cScheduleItem), Optional ByRef uHolidays As List(Of cHoliday) = Nothing)
 
@@ -149,6 +150,13 @@ Public Class usrScheduleElement
         Dim TopPos As Integer
         Dim TotalTime As TimeSpan = New TimeSpan
         LB = Me.lblDate
+        For I As Integer = Me.Controls.Count - 1 To 0 Step -1
+            If Me.Controls(I) IsNot LB Then Me.Controls(I).Dispose()
+        Next I
+        For Each F As System.Drawing.Font In mElementFonts
+            F.Dispose()
+        Next F
+        mElementFonts.Clear()
         Me.Controls.Clear()
         Application.DoEvents()
         lblDate = New Label
@@ -178,8 +186,8 @@ Public Class usrScheduleElement
                     AddHandler LB2.MouseDown, AddressOf HandleClick
                     Me.Controls.Add(LB2)
                     TopPos += LB2.Height
+                    TotalTime = TotalTime.Add(New TimeSpan(A.TimeOut.Ticks - A.TimeIN.Ticks))
                 End If
-                TotalTime = TotalTime.Add(New TimeSpan(A.TimeOut.Ticks - A.TimeIN.Ticks))
             Next A
         End If
         If TotalTime.Ticks > 0 Then
@@ -195,6 +203,7 @@ Public Class usrScheduleElement
             LBT.Left = 1
             LBT.ForeColor = Color.Gray
             LBT.Font = New System.Drawing.Font("Tahoma", 8, FontStyle.Bold, GraphicsUnit.Point)
+            mElementFonts.Add(LBT.Font)
             LBT.Text = "Total=" & TotalTime.Hours.ToString & "h" & TotalTime.Minutes.ToString.PadLeft(2, "0"c)
             AddHandler LBT.MouseDown, AddressOf HandleClick
             Me.Controls.Add(LBT)
@@ -210,6 +219,7 @@ Public Class usrScheduleElement
             LBHoliday.TextAlign = ContentAlignment.BottomRight
             LBHoliday.Visible = True
             LBHoliday.Font = New System.Drawing.Font("Arial", 8, System.Drawing.FontStyle.Italic, GraphicsUnit.Point)
+            mElementFonts.Add(LBHoliday.Font)
             LBHoliday.Text = "*" & mHoliday.Details
             AddHandler LBHoliday.MouseDown, AddressOf HandleClick
             Me.Controls.Add(LBHoliday)
@@ -222,7 +232,7 @@ Public Class usrScheduleElement
 
     Private Sub ShowDateDay()
         If mIsDefault Then
-            lblDate.Text = WeekdayName(WeekDayInt).ToUpper
+            lblDate.Text = WeekdayName(WeekDayInt, False, FirstDayOfWeek.Sunday).ToUpper
             If mWeekDay = 1 Or mWeekDay = 7 Then
                 lblDate.BackColor = Color.Gray
             End If
@@ -271,6 +281,9 @@ Public Class usrScheduleElement
             mHoliday.Month = AHoliday.Month
             mHoliday.Day = AHoliday.Day
             mHoliday.Details = AHoliday.Details
+        Else
+            mIsHoliday = False
+            mHoliday = New cHoliday
         End If
     End Sub
 
