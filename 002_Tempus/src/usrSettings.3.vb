@@ -292,15 +292,13 @@ Partial Public Class usrSettings
     Dim dlgSQLCE As New OpenFileDialog
 
     dlgSQLCE.Filter = "Fichier de base données SQLCE (*.sdf)|*.sdf"
-    dlgSQLCE.ShowDialog()
-    txtSQLCEfilename.Text = dlgSQLCE.FileName
+    If dlgSQLCE.ShowDialog() = DialogResult.OK Then txtSQLCEfilename.Text = dlgSQLCE.FileName
   End Sub
   Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
     Dim dlgSQLCE As New OpenFileDialog
 
     dlgSQLCE.Filter = "Base de données Microsoft Access (*.mdb)|*.mdb"
-    dlgSQLCE.ShowDialog()
-    txtOLEdatabase.Text = dlgSQLCE.FileName
+    If dlgSQLCE.ShowDialog() = DialogResult.OK Then txtOLEdatabase.Text = dlgSQLCE.FileName
   End Sub
   Private Sub btnSQLTest_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSQLTest.Click
     TestConnexion(cSQL.ServerType.SQLServer, txtSQLServer.Text, txtSQLCatalog.Text, txtSQLusername.Text, mPasswordSQL)
@@ -450,16 +448,25 @@ Partial Public Class usrSettings
           ' LoadWorkPeriod maps it back with lHeaderCombo.Items(lWP.Day). Reordering those items
           ' shifts every stored day.
           lwp.Day = lHeaderCombo.Items.IndexOf(lCombo.Value)
+          If lwp.Day < 0 Then
+            MsgBox("Veuillez choisir un jour pour la période " & lwp.Name & ".", MsgBoxStyle.Exclamation, "Paramètres")
+            Continue For
+          End If
 
           Dim lT As Date
           ' Dots, "h" and dashes become colons so that "8h30", "8.30" and "8-30" all parse as
           ' 8:30. Only the time of day is kept, on the fixed date 1900-01-01. A value
-          ' DateTime.Parse cannot read throws, and nothing in this method catches it.
-          lT = DateTime.Parse(Replace(Replace(Replace(CType(lRow.Cells(2).Value, String), ".", ":"), "h", ":"), "-", ":"))
-          lwp.TimeStart = New Date(1900, 1, 1, lT.Hour, lT.Minute, lT.Second)
+          ' DateTime.Parse cannot read is reported and its row is skipped.
+          Try
+            lT = DateTime.Parse(Replace(Replace(Replace(CType(lRow.Cells(2).Value, String), ".", ":"), "h", ":"), "-", ":"))
+            lwp.TimeStart = New Date(1900, 1, 1, lT.Hour, lT.Minute, lT.Second)
 
-          lT = DateTime.Parse(Replace(Replace(Replace(CType(lRow.Cells(3).Value, String), ".", ":"), "h", ":"), "-", ":"))
-          lwp.TimeEnd = New Date(1900, 1, 1, lT.Hour, lT.Minute, lT.Second)
+            lT = DateTime.Parse(Replace(Replace(Replace(CType(lRow.Cells(3).Value, String), ".", ":"), "h", ":"), "-", ":"))
+            lwp.TimeEnd = New Date(1900, 1, 1, lT.Hour, lT.Minute, lT.Second)
+          Catch ex As Exception
+            MsgBox("Impossible d'enregistrer la période " & lwp.Name & ". Erreur: " & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, "Paramètres")
+            Continue For
+          End Try
         End If
 
         If lwp.Name = "" Then
