@@ -393,8 +393,8 @@ Partial Public Class usrSettings
 
         Try
 
-            ' Any failure here is swallowed; a year that fails CInt throws before Clear, so the
-            ' grid keeps its previous rows.
+            ' Any failure here is shown and the grid is cleared, so no rows from another year
+            ' remain.
             mHolidayList = mHoliday.GetHolidays(CInt(cmbHolidayYear.Text))
             dtgHolidays.Rows.Clear()
 
@@ -415,6 +415,8 @@ Partial Public Class usrSettings
             Next
 
         Catch ex As Exception
+            dtgHolidays.Rows.Clear()
+            MsgBox(ex.Message, vbExclamation)
         End Try
 
     End Sub
@@ -425,7 +427,7 @@ Partial Public Class usrSettings
         ' whole save with nothing written. Empty day cells are not validated.
         For Each row As DataGridViewRow In dtgHolidays.Rows
             If CStr(row.Cells(0).Value) <> "" Then
-                If CInt(row.Cells(0).Value) > 0 Then
+                If IsNumeric(row.Cells(0).Value) Then
                     If CInt(row.Cells(0).Value) > 31 Then
                         MsgBox("Le jour doit être égal ou inférieur à 31", MsgBoxStyle.Exclamation, "Validation")
                         Exit Sub
@@ -434,6 +436,9 @@ Partial Public Class usrSettings
                         MsgBox("Le jour doit être égal ou supérieur à 1", MsgBoxStyle.Exclamation, "Validation")
                         Exit Sub
                     End If
+                Else
+                    MsgBox("Le jour doit être un nombre", MsgBoxStyle.Exclamation, "Validation")
+                    Exit Sub
                 End If
             End If
         Next
@@ -496,7 +501,7 @@ Partial Public Class usrSettings
 
     Private Sub tabAdmin_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tabAdmin.SelectedIndexChanged
 
-        If Me.tabAdmin.TabIndex = 1 Then LoadHolidays()
+        If Me.tabAdmin.SelectedTab Is Me.tabAdminSettingsHolidays AndAlso cmbHolidayYear.SelectedIndex >= 0 Then LoadHolidays()
 
     End Sub
 
@@ -686,12 +691,13 @@ Partial Public Class usrSettings
     End Sub
 
     Private Sub txtSQLPassword_Keyup(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtSQLPassword.KeyUp
-        ' The stored password is refreshed on KeyUp only, not on TextChanged.
+        ' The stored password is refreshed on KeyUp and on TextChanged.
         mPasswordSQL = Me.txtSQLPassword.Text
     End Sub
 
     Private Sub txtSQLPassword_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtSQLPassword.TextChanged
-
+        ' The "EncryptedPassword" placeholder that LoadBasicSettings shows is not a password.
+        If Me.txtSQLPassword.Text <> "EncryptedPassword" Then mPasswordSQL = Me.txtSQLPassword.Text
     End Sub
 
     Private Sub txtSQLCEpassword_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtSQLCEpassword.KeyPress
@@ -699,8 +705,12 @@ Partial Public Class usrSettings
     End Sub
 
     Private Sub txtSQLCEpassword_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtSQLCEpassword.KeyUp
-        ' As with the SQL password, mPasswordCE is refreshed on KeyUp only.
+        ' As with the SQL password, mPasswordCE is refreshed on KeyUp and on TextChanged.
         mPasswordCE = Me.txtSQLCEpassword.Text
+    End Sub
+
+    Private Sub txtSQLCEpassword_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtSQLCEpassword.TextChanged
+        If Me.txtSQLCEpassword.Text <> "EncryptedPassword" Then mPasswordCE = Me.txtSQLCEpassword.Text
     End Sub
 
     Private Sub usrSettings_LoadPanels(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
