@@ -436,6 +436,7 @@ Public Class usrTaskMonitor
         Else
             g.DrawString(Text, mFontArial8Reg, Brushes.LightGray, cBitMap.Width / 2 - g.MeasureString(Text, mFontArial8Reg).Width / 2, 5)
         End If
+        g.Dispose()
         Return cBitMap
     End Function
 
@@ -453,6 +454,7 @@ Public Class usrTaskMonitor
         ElseIf Project.Completed Then
             g.DrawString("Terminé", mFontArial8Reg, Brushes.Black, cBitMap.Width / 2 - g.MeasureString("Terminé", mFontArial8Reg).Width / 2, 5)
         End If
+        g.Dispose()
         Return cBitMap
     End Function
 
@@ -590,6 +592,8 @@ Public Class usrTaskMonitor
                 End If
             Next
         End If
+        fntArialBold7.Dispose()
+        g.Dispose()
         Return cBitMap
     End Function
 
@@ -620,6 +624,7 @@ Public Class usrTaskMonitor
         End If
         g.DrawString(Project.Title, New Font("Tahoma", 8, mFontStyle, GraphicsUnit.Point), Brushes.Black, 25 + Project.Level * 24, 4)
         cBitMap.MakeTransparent(Color.White)
+        g.Dispose()
         Return cBitMap
     End Function
 
@@ -640,6 +645,7 @@ Public Class usrTaskMonitor
         If ColumnIndex = 0 Then g.FillRectangle(New SolidBrush(Color.FromArgb(172, 168, 153)), 1, 1, 1, cBitMap.Height)
 
         g.DrawString(Text, uDatagridControl.ColumnHeadersDefaultCellStyle.Font, Brushes.Black, cBitMap.Width / 2 - g.MeasureString(Text, uDatagridControl.ColumnHeadersDefaultCellStyle.Font).Width / 2, 16 - g.MeasureString(Text, uDatagridControl.ColumnHeadersDefaultCellStyle.Font).Height / 2)
+        g.Dispose()
         Return cBitMap
     End Function
 
@@ -663,6 +669,7 @@ Public Class usrTaskMonitor
         End If
         g.DrawString(uEmployee.FirstName & " " & uEmployee.LastName, New Font("Tahoma", 8, mFontStyle, GraphicsUnit.Point), Brushes.Black, 25 + Level * 24, 4)
         cBitMap.MakeTransparent(Color.White)
+        g.Dispose()
         Return cBitMap
     End Function
 
@@ -709,6 +716,7 @@ Public Class usrTaskMonitor
 
         g.DrawString(iGradient.ToString & " %", mFontArial8Reg, Brushes.Black, iWidthMax / 2 - g.MeasureString(iGradient.ToString & " %", mFontArial8Reg).Width / 2, 5)
         g.DrawRectangle(Pens.DarkGray, 1, 3, iWidthMax, 17)
+        g.Dispose()
         Return cBitMap
     End Function
 
@@ -731,11 +739,11 @@ Public Class usrTaskMonitor
         ' one.
         If e.RowIndex >= 0 AndAlso e.RowIndex < dtgProject.Rows.Count - 1 Then
             ' If the next row is showing, this click collapses; otherwise it expands.
-            If dtgProject.Rows.Item(e.RowIndex + 1).Cells.Item(e.ColumnIndex).Visible = True Then iExpand = True
+            If dtgProject.Rows.Item(e.RowIndex + 1).Cells.Item(0).Visible = True Then iExpand = True
             For Each dgvRow As DataGridViewRow In dtgProject.Rows
                 ' Every row in the grid deeper than the clicked row is toggled, not only the
                 ' clicked row's own descendants.
-                If dgvRow.Cells(0).Tag > dtgProject.Rows.Item(e.RowIndex).Cells.Item(e.ColumnIndex).Tag Then
+                If dgvRow.Cells(0).Tag > dtgProject.Rows.Item(e.RowIndex).Cells.Item(0).Tag Then
                     dgvRow.Visible = Not iExpand
                 End If
             Next
@@ -1147,6 +1155,7 @@ Public Class usrTaskMonitor
         Next
         If uBrowser IsNot Nothing Then
             SplitContainer1.Panel2.Controls.Remove(uBrowser)
+            uBrowser.Dispose()
         End If
     End Sub
 
@@ -1192,9 +1201,10 @@ Public Class usrTaskMonitor
         Dim str As String = String.Empty
         For Each oTag As cTag In mTagList
 
-            ' A session matches when its tag equals the row's Tag, or when the row is an employee
-            ' row (-3) whose employee ID matches.
-            If oTag.Tag = dtgMonitor.Rows(e.RowIndex).Tag Or (dtgMonitor.Rows(e.RowIndex).Tag = -3 And dtgMonitor.Rows(e.RowIndex).Cells(1).Tag = oTag.EmployeeID) Then
+            ' Over the timeline column, a session matches when its tag equals the row's Tag, or
+            ' when the row is an employee row (-3) whose employee ID matches and whose task row
+            ' above holds the session's tag.
+            If e.ColumnIndex = 2 AndAlso (oTag.Tag = dtgMonitor.Rows(e.RowIndex).Tag Or (dtgMonitor.Rows(e.RowIndex).Tag = -3 And dtgMonitor.Rows(e.RowIndex).Cells(1).Tag = oTag.EmployeeID And oTag.Tag = GetOwnerTaskID(e.RowIndex))) Then
                 ' e.X is compared with the hit box edges X and X2, so the pointer must lie within
                 ' the session's pixel span.
                 If oTag.X <= e.X And oTag.X2 >= e.X Then
@@ -1227,6 +1237,14 @@ Public Class usrTaskMonitor
             pnlTagInfo.Visible = False
         End If
     End Sub
+
+    Private Function GetOwnerTaskID(ByVal RowIndex As Integer) As Integer
+        Dim i As Integer = RowIndex
+        While i > 0 AndAlso CInt(dtgMonitor.Rows(i).Tag) = -3
+            i -= 1
+        End While
+        Return CInt(dtgMonitor.Rows(i).Tag)
+    End Function
 
     Private Sub chkMonitorSpanAuto_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkMonitorSpanAuto.CheckedChanged
         ' "Début" and "Aujourd'hui" exclude each other. Checking one clears the other.
