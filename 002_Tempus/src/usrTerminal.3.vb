@@ -7,7 +7,7 @@ Partial Public Class usrTerminal
         Dim mSchedule As New cSchedule
         Dim StartSunday As Date = Nothing
         lblServiceEmployeeName.Text = mEmployee.FirstName & " " & mEmployee.LastName
-        StartSunday = Now.AddDays(0 - Now.DayOfWeek)
+        StartSunday = Now.Date.AddDays(0 - Now.DayOfWeek)
         mSchedule.LoadSchedule(mEmployee.ID, StartSunday, Now)
         lstPunch = mEmployee.GetPunchHistory(mEmployee.ID, StartSunday, Now, -1, Nothing, Nothing, Nothing, Nothing, cPunch.ShowPaidStatus.All, cPunch.ShowBilledStatus.All, mSchedule)
         dtgRegister.Rows.Clear()
