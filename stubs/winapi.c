@@ -17,7 +17,7 @@
 
 static int numlock_on = 0;
 
-void Sleep(int64_t dwMilliseconds)
+void Sleep(int32_t dwMilliseconds)
 {
     struct timespec ts;
     ts.tv_sec = dwMilliseconds / 1000;
@@ -25,7 +25,7 @@ void Sleep(int64_t dwMilliseconds)
     nanosleep(&ts, NULL);
 }
 
-void keybd_event(uint8_t bVk, uint8_t bScan, int64_t dwFlags, int64_t dwExtraInfo)
+void keybd_event(uint8_t bVk, uint8_t bScan, int32_t dwFlags, intptr_t dwExtraInfo)
 {
     if (bVk == VK_NUMLOCK && !(dwFlags & KEYEVENTF_KEYUP))
         numlock_on = !numlock_on;

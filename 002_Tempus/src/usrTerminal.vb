@@ -4,16 +4,16 @@ Partial Public Class usrTerminal
 
 #Region "Définition Variables Locales"
     ''' <summary>
-    ''' Declared with Long for dwFlags and dwExtraInfo, so the values passed here are 64-bit. Each
+    ''' Declared with Integer for dwFlags and IntPtr for dwExtraInfo, matching the native sizes. Each
     ''' synthesized press needs a second call with KEYEVENTF_KEYUP, or the key stays logically held
     ''' down.
     ''' </summary>
-    Private Declare Sub keybd_event Lib "user32" (ByVal bVk As Byte, ByVal bScan As Byte, ByVal dwFlags As Long, ByVal dwExtraInfo As Long)
+    Private Declare Sub keybd_event Lib "user32" (ByVal bVk As Byte, ByVal bScan As Byte, ByVal dwFlags As Integer, ByVal dwExtraInfo As IntPtr)
     ''' <summary>
     ''' Blocks the calling thread. From this control that is the UI thread, so the screen and
     ''' tmrState stop updating for the whole wait.
     ''' </summary>
-    Private Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Long)
+    Private Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Integer)
 
     Private Const KEYEVENTF_KEYUP As Int32 = &H2
     ''' <summary>
