@@ -262,6 +262,7 @@ Public Class usrTimeAnalyse
         End With
 
         mForm2.ShowDialog()
+        mForm2.Dispose()
 
     End Sub
     Private Sub btnDetailedReport_Click(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -309,18 +310,19 @@ Public Class usrTimeAnalyse
                             Dim mBankCalc As New cTimeBank()
                             mBankCalc.CalculTimeBank(mEmployee, mListPunch, mTimeFrom, mTimeTo, mTimeBank, "", True)
                             'With mHoliday ET (bugID #299 # 287 juillet)
-                            If mHolidayHolidayBANK.Hours > 0 Then
+                            If mHolidayHolidayBANK > TimeSpan.Zero Then
                                 mBankCalc.AddTime(EmployeeID, mHolidayHolidayBANK, "Temps Férié -Payé")
                                 mTimeBank = mTimeBank.Add(mHolidayHolidayBANK)
                             End If
-                            If mHolidayTimeWorkedBANK.Hours > 0 Then
+                            If mHolidayTimeWorkedBANK > TimeSpan.Zero Then
                                 mBankCalc.AddTime(EmployeeID, mHolidayTimeWorkedBANK, "Temps Férié")
                                 mTimeBank = mTimeBank.Add(mHolidayTimeWorkedBANK)
                             End If
                         End If
 
                     Catch ex As Exception
-
+                        MsgBox(ex.Message, MsgBoxStyle.Critical, "Impression de rapports")
+                        Exit Sub
                     End Try
 
                     mApplyPaidYN = cPunch.ApplyPaidYN.Pay
@@ -394,7 +396,7 @@ Public Class usrTimeAnalyse
             If x <> Weekday(seq.TimeIN, FirstDayOfWeek.Sunday) Then
                 x = Weekday(seq.TimeIN, FirstDayOfWeek.Sunday)
                 'Impression nom du jour dans le calendrier Pendant la séquence     
-                mPage.AddElementString(WeekdayName(x, False, FirstDayOfWeek.System), 68, y, New Font("Arial", 10, FontStyle.Bold Or FontStyle.Underline, GraphicsUnit.Point), Brushes.Black)
+                mPage.AddElementString(WeekdayName(x, False, FirstDayOfWeek.Sunday), 68, y, New Font("Arial", 10, FontStyle.Bold Or FontStyle.Underline, GraphicsUnit.Point), Brushes.Black)
                 y += 25
             End If
 
@@ -515,7 +517,7 @@ Public Class usrTimeAnalyse
 
         mPage.AddElementString(mTool.ConvTimeToString(mTimeSpan), 300, 927, New Font("Arial", 10, FontStyle.Regular, GraphicsUnit.Point), Brushes.Black)
         mPage.AddElementString(mTool.ConvTimeToString(mHoliday), 300, 947, New Font("Arial", 10, FontStyle.Regular, GraphicsUnit.Point), Brushes.Black)
-        mPage.AddElementString((mTimeBank.Days * 24 + mTimeBank.Hours).ToString & ":" & (mTimeBank.Minutes).ToString.PadLeft(2, "0"c).Replace("-", ""), 300, 967, New Font("Arial", 10, FontStyle.Regular, GraphicsUnit.Point), Brushes.Black)
+        mPage.AddElementString((mTimeBank.Duration().Days * 24 + mTimeBank.Duration().Hours).ToString & ":" & (mTimeBank.Duration().Minutes).ToString.PadLeft(2, "0"c), 300, 967, New Font("Arial", 10, FontStyle.Regular, GraphicsUnit.Point), Brushes.Black)
         mPage.AddElementString(mTool.ConvTimeToString(mTimeTotal), 300, 987, New Font("Arial", 10, FontStyle.Bold, GraphicsUnit.Point), Brushes.Black)
 
 
@@ -534,7 +536,7 @@ Public Class usrTimeAnalyse
 
         mPage.AddElementString(mTool.TimeInDoubleToString(mTimeSpan), 660, 927, New Font("Arial", 10, FontStyle.Regular, GraphicsUnit.Point), Brushes.Black)
         mPage.AddElementString(mTool.TimeInDoubleToString(mHoliday), 660, 947, New Font("Arial", 10, FontStyle.Regular, GraphicsUnit.Point), Brushes.Black)
-        mPage.AddElementString((mTool.TimeInDoubleToString(mTimeBank)).Replace("-", ""), 660, 967, New Font("Arial", 10, FontStyle.Regular, GraphicsUnit.Point), Brushes.Black)
+        mPage.AddElementString(mTool.TimeInDoubleToString(mTimeBank.Duration()), 660, 967, New Font("Arial", 10, FontStyle.Regular, GraphicsUnit.Point), Brushes.Black)
         mPage.AddElementString(mTool.TimeInDoubleToString(mTimeTotal), 660, 987, New Font("Arial", 10, FontStyle.Bold, GraphicsUnit.Point), Brushes.Black)
 
         ' Générer par logiciel : 
