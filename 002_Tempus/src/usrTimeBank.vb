@@ -4,6 +4,7 @@ Public Class usrTimeBank
     Private mTimeBank As New cTimeBank
     Private mListTranx As New List(Of cTransaction)
     Private mEmployee As cEmployee
+    Private mPrintBrowser As WebBrowser
 
 #Region "Methods"
     Private Sub usrTimeBank_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
@@ -197,6 +198,9 @@ Public Class usrTimeBank
     Private Sub btnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint.Click
         Dim lReport As New cTimeBankReport
         Dim myBrowser As New WebBrowser
+        ' The previous print browser is released here, once its print job has had time to finish.
+        If mPrintBrowser IsNot Nothing Then mPrintBrowser.Dispose()
+        mPrintBrowser = myBrowser
         Dim myHTML As String
         Dim mySettings As New cSettings
         mySettings.LoadSettings(Nothing)
@@ -204,9 +208,13 @@ Public Class usrTimeBank
         myBrowser.Width = 800
         myBrowser.Height = 1000
         myBrowser.DocumentText = myHTML
-        ' DocumentText loads asynchronously; this lets the page render before the print dialog
-        ' opens.
-        System.Windows.Forms.Application.DoEvents()
+        ' DocumentText loads asynchronously; messages are pumped until the page has loaded
+        ' before the print dialog opens, at most 5 seconds, since a browser without an engine
+        ' never completes.
+        Dim myUntil As Date = Now.AddSeconds(5)
+        Do While myBrowser.ReadyState <> WebBrowserReadyState.Complete AndAlso Now < myUntil
+            System.Windows.Forms.Application.DoEvents()
+        Loop
         myBrowser.ShowPrintDialog()
     End Sub
 
@@ -215,11 +223,12 @@ Public Class usrTimeBank
         For Each Employee As cEmployee In mListEmp
             If Employee.ID = ID Then
                 cmbEmployee.SelectedIndex = mListEmp.IndexOf(Employee)
+                mEmployee = Employee
                 tabMain.Enabled = True
             End If
         Next
 
-        ' Selecting the employee above has already set mEmployee through SelectedIndexChanged.
-        If ID > 0 Then ShowSummary()
+        ' mEmployee is set above only when the ID was found in the list.
+        If ID > 0 AndAlso mEmployee IsNot Nothing AndAlso mEmployee.ID = ID Then ShowSummary()
     End Sub
 End Class
