@@ -139,6 +139,7 @@ Public Class usrTimeReport
         Dim pCustomer As New hCustomers
         Dim pCust As hCustomers
         mCustomers = pCustomer.GetList
+        cklCustomers.Items.Clear()
         For Each pCust In mCustomers
             cklCustomers.Items.Add(pCust.Info_Name)
         Next
@@ -148,6 +149,7 @@ Public Class usrTimeReport
         Dim pProject As New cProject
         Dim pProj As cProject
         mProjects = pProject.GetListProjects(cProject.ProjectActive.Active, False, False)
+        cklProjects.Items.Clear()
         For Each pProj In mProjects
             cklProjects.Items.Add("#" & pProj.JobNumber & ", " & pProj.Title)
         Next
@@ -190,7 +192,18 @@ Public Class usrTimeReport
         Else
             pShowBilled = cPunch.ShowBilledStatus.All
         End If
+        Dim pOldPages As New List(Of TabPage)
+        For Each pOldPage As TabPage In tabList.TabPages
+            pOldPages.Add(pOldPage)
+        Next
         tabList.TabPages.Clear()
+        For Each pOldPage As TabPage In pOldPages
+            For Each pOldControl As Control In pOldPage.Controls
+                Dim pOldTime As usrTimeAnalyse = pOldControl
+                RemoveHandler pOldTime.AlterPunchRaiser, AddressOf AlterPunchRaiser
+            Next
+            pOldPage.Dispose()
+        Next
         mProjectList.Clear()
         For Each pProjIndex In cklProjects.CheckedItems
             For Each pProj In mProjects
@@ -217,18 +230,21 @@ Public Class usrTimeReport
         ' build up in the loop and are shown once after it.
         If mCustomerList.Count = 0 And mProjectList.Count > 1 Then
             For Each pProj In mProjectList
-                If pProj.CustomerID > 0 And pProj.CustomerID <> pFirstCustomerId Then
+                If pFirstCustomerId > 0 And pProj.CustomerID > 0 And pProj.CustomerID <> pFirstCustomerId Then
                     If pMessage = "" Then
                         pMessage = "Vous êtes sur le point d'analyser plusieurs projets de clients différents. Veuillez vous assurer de la conformité du rapport pour les fins de facturation. " & vbCrLf & "Projets:" & vbCrLf
                     End If
                     pMessage &= vbCrLf & "   #" & pProj.JobNumber & " " & pProj.Title
-                ElseIf mCustomerList.Count = 0 Or pMessage <> "" Then
+                ElseIf pFirstCustomerId = 0 And pProj.CustomerID > 0 Then
                     pFirstCustomerId = pProj.CustomerID
-                    Dim pNewCust As New hCustomers
-                    pNewCust.LoadCustomerInfo(pFirstCustomerId)
-                    mCustomerList.Add(pNewCust)
                 End If
             Next
+            ' The customer is added, and so filters the punches, only when every project is its.
+            If pFirstCustomerId > 0 And mProjectList.TrueForAll(Function(p) p.CustomerID = pFirstCustomerId) Then
+                Dim pNewCust As New hCustomers
+                pNewCust.LoadCustomerInfo(pFirstCustomerId)
+                mCustomerList.Add(pNewCust)
+            End If
         End If
         If pMessage <> "" Then
             MsgBox(pMessage, MsgBoxStyle.Information, "Rapport d'activités")
@@ -340,11 +356,12 @@ Public Class usrTimeReport
                 ' Each tab page holds exactly one control, a usrTimeAnalyse, added by
                 ' ProcessAnalyse. Any other control placed on a tab would fail this conversion.
                 Dim pTime As usrTimeAnalyse = pControl
-                pMsg = pTime.IsPartialReport
+                pMsg = pMsg OrElse pTime.IsPartialReport
             Next
         Next
         If pMsg = False Then
-            pDialog = MsgBox("Voulez vous inscrire les heures imprimées comme étant 'Traitées' ?", MsgBoxStyle.OkCancel Or MsgBoxStyle.DefaultButton1 Or MsgBoxStyle.AbortRetryIgnore Or MsgBoxStyle.Question, "Impression de rapports")
+            pDialog = MsgBox("Voulez vous inscrire les heures imprimées comme étant 'Traitées' ?", MsgBoxStyle.YesNoCancel Or MsgBoxStyle.DefaultButton1 Or MsgBoxStyle.Question, "Impression de rapports")
+            If pDialog = DialogResult.Cancel Then Exit Sub
         End If
         If (pPrinter Is Nothing) Then
             pPrintResult = pPD.ShowDialog
