@@ -455,6 +455,7 @@ Partial Public Class usrProject
 #Region "FindShipping"
 
     Private Sub btnFind_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFind.Click
+        mCtl.Dispose()
         mCtl = New usrFind
         AddHandler mCtl.CloseCtl, AddressOf CloseCustomerFinder
 
@@ -487,6 +488,7 @@ Partial Public Class usrProject
     End Sub
 
     Private Sub btnShFind_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnShFind.Click
+        mCtl.Dispose()
         mCtl = New usrFind
         AddHandler mCtl.CloseCtl, AddressOf CloseShippingFinder
         mCtl.Title = "Rechercher un emplacement (Livraison)"
