@@ -55,6 +55,26 @@ Public Class ReportTests
     End Sub
 
     <Fact>
+    Public Sub BudgetReportPrintsADepartmentOfEightEmployeesToItsSeventhDay()
+        TestDatabase.Use()
+        Dim uReport As New Tempus.cPrintBudgetReport
+        For i As Integer = 1 To 8
+            Dim uPunch As New Tempus.cPunch
+            uPunch.EmployeeID = TestDatabase.PutEmployee(Nothing, "Budget760" & i)
+            uPunch.TimeIN = New Date(2038, 3, 8, 8, 0, 0)
+            uPunch.TimeOUT = uPunch.TimeIN.AddHours(8)
+            uReport.AddPunchList(New List(Of Tempus.cPunch)({uPunch}), New Date(2038, 3, 7))
+        Next
+        Dim uBefore As List(Of String) = PdfFiles()
+
+        uReport.Print(New PrinterSettings)
+
+        Dim uText As String = RunTool("pdftotext", """" & WaitForPdf(uBefore) & """ -")
+        Assert.Contains("Budget7608", uText)
+        Assert.Contains("au: " & New Date(2038, 3, 13).ToShortDateString, uText)
+    End Sub
+
+    <Fact>
     Public Sub TwoPagesPrintToThePdfPrinterWithTheirNumbers()
         Dim uBefore As List(Of String) = PdfFiles()
         Dim uDocument As New cDocumentToPrint(New PrinterSettings)

@@ -144,6 +144,29 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
+    Public Sub PastedDatabasePasswordIsSavedAndAnUntouchedOneKept()
+        Dim lStored As New cLocalSettings(TestDatabase.SettingsFolder())
+        lStored.LoadSettings()
+        Dim lPassword As String = New cSecurity().DecryptString(lStored.SQLPassword)
+        Try
+            ' Saved untouched, the stored password stays.
+            Assert.Empty(AnswerMessageBoxes(Sub() Click(OpenScreen(), "btnSaveBasicSettings")))
+            lStored.LoadSettings()
+            Assert.Equal(lPassword, New cSecurity().DecryptString(lStored.SQLPassword))
+
+            ' A paste changes the text with no key pressed.
+            Dim lScreen As usrSettings = OpenScreen()
+            Part(Of TextBox)(lScreen, "txtSQLPassword").Text = "colle"
+            AnswerMessageBoxes(Sub() Click(lScreen, "btnSaveBasicSettings"))
+            lStored.LoadSettings()
+            Assert.Equal("colle", New cSecurity().DecryptString(lStored.SQLPassword))
+        Finally
+            lStored.SQLPassword = New cSecurity().EncryptString(lPassword)
+            lStored.SaveSettings()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub CompanySettingsAreSavedFromTheScreenAndLoadedBack()
         Dim lScreen As usrSettings = OpenScreen()
         Dim lCompany As String = "Ébénisterie " & Guid.NewGuid.ToString("N").Substring(0, 6)

@@ -355,4 +355,55 @@ Public Class TimeTests
         Assert.Equal({New Date(2012, 3, 5, 12, 0, 0), New Date(2012, 3, 5, 17, 30, 0)}, lRows.Select(Function(r) CDate(r.GetData("TimeOUT").Value)))
     End Sub
 
+    <Fact>
+    Public Sub PunchEditorOpensTheClickedRowOfASortedGridAndDropsADeletedPunch()
+        Dim lEmp As Integer = TestDatabase.PutEmployee(Nothing, "Correction7801")
+        PutPunch(lEmp, New Date(2036, 5, 5, 8, 0, 0), New Date(2036, 5, 5, 12, 0, 0))
+        PutPunch(lEmp, New Date(2036, 5, 6, 8, 0, 0), New Date(2036, 5, 6, 12, 0, 0))
+        Dim lEditor As New usrPunchAlter
+        Part(Of DateTimePicker)(lEditor, "dtpFrom").Value = New Date(2036, 5, 4)
+        Part(Of DateTimePicker)(lEditor, "dtpTo").Value = New Date(2036, 5, 7)
+        lEditor.EmployeeID = lEmp
+        lEditor.IsExternal = True
+        lEditor.ListPunch = New cPunch().GetPunchHistory(lEmp, New Date(2036, 5, 4), New Date(2036, 5, 7), 0, Nothing, cPunch.ShowPaidStatus.All)
+        Dim lGrid As DataGridView = Part(Of DataGridView)(lEditor, "dtgPunchList")
+
+        ' Sorted latest first, the first row is the punch of the 6th.
+        lGrid.Sort(lGrid.Columns(1), System.ComponentModel.ListSortDirection.Descending)
+        Raise(lGrid, "OnCellClick", New DataGridViewCellEventArgs(1, 0))
+        Assert.Equal("6", Part(Of TextBox)(lEditor, "txtInDay").Text)
+
+        AnswerMessageBoxes(Sub() Click(lEditor, "btnDelete"))
+        Assert.Equal(5, CDate(Assert.Single(lGrid.Rows.Cast(Of DataGridViewRow)).Cells(1).Value).Day)
+    End Sub
+
+    <Fact>
+    Public Sub CorrectionLogKeepsToTheDaysAsked()
+        Dim lEmp As Integer = TestDatabase.PutEmployee(Nothing, "Journal7901")
+        Call New cCorrectionLog().Log(1, lEmp, "Sortie corrigée")
+
+        Assert.Single(New cCorrectionLog().GetLogs(Today, Today, lEmp))
+        Assert.Empty(New cCorrectionLog().GetLogs(Today.AddDays(-3), Today.AddDays(-1), lEmp))
+    End Sub
+
+    <Fact>
+    Public Sub ProjectSavedTwiceWithANewTaskKeepsOneTaskRow()
+        Dim oMaster As New cProject
+        oMaster.Title = "Armoire"
+        oMaster.ID = oMaster.SaveProject(oMaster, True)
+        Dim oTask As New cProject
+        oTask.Title = "Vernis"
+        oTask.Level = 1
+        oTask.ParentProject = oMaster.ID
+        oMaster.SubProjects.Add(oTask)
+
+        oMaster.SaveProject(oMaster, True)
+        oMaster.SaveProject(oMaster, True)
+
+        Dim lSQL As New cSQL
+        lSQL.AutoConnect()
+        Dim lRow As cDataRow = Assert.Single(lSQL.SelectData("cProject", Nothing, "WHERE ParentProject=" & oMaster.ID).GridOfData)
+        Assert.Equal(oTask.ID, CInt(lRow.GetData("ID").Value))
+    End Sub
+
 End Class
