@@ -5,8 +5,8 @@
 set -e
 cd "$(dirname "$0")/.."
 bash scripts/services.sh
-exe=002_Tempus/src/bin/Debug/net48/Tempus.exe
-if [ ! -f "$exe" ] || [ -n "$(find 001_elrovopowerpacksvs Elrovo.DLL 002_Tempus/src -path '*/obj' -prune -o -path '*/bin' -prune -o -type f -newer "$exe" -print -quit)" ]; then
+exe=Tempus/bin/Debug/net48/Tempus.exe
+if [ ! -f "$exe" ] || [ -n "$(find elrovo.powerpacks.vs Elrovo.DLL Tempus -path '*/obj' -prune -o -path '*/bin' -prune -o -type f -newer "$exe" -print -quit)" ]; then
   dotnet build Tempus.slnx -nologo -v q && touch "$exe"
 fi
 # With no sound device, sounds play into the null device of stubs/alsa-null.conf.

@@ -1,5 +1,5 @@
 ' Stand-in for the maker's licensing web service (SOAP contract "SOAP.cLicensingSoap" of
-' 002_Tempus/src/SOAP, namespace http://tempuri.org/), which can't be had. It listens on 127.0.0.1
+' Tempus/SOAP, namespace http://tempuri.org/), which can't be had. It listens on 127.0.0.1
 ' only and ALWAYS refuses: GetCertificate answers no certificate (Success false) and CheckCodeClient
 ' answers a refusal message. scripts/services.sh starts it; the program finds it through the
 ' endpoint address in App.config (Tempus.exe.config).
