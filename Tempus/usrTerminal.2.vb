@@ -14,7 +14,7 @@ Partial Public Class usrTerminal
         ' A key-down then key-up event (flag 2 is key-up) toggles NumLock once. Call this only
         ' when it is known to be off.
         keybd_event(VK_NUMLOCK, 0, 0, 0)
-        keybd_event(VK_NUMLOCK, 0, 2, 0)
+        keybd_event(VK_NUMLOCK, 0, KEYEVENTF_KEYUP, 0)
     End Sub
 
     Private Sub picTitle_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles picTitle.Paint
