@@ -1127,7 +1127,7 @@ Public Class cEmployee
                 SizeF = g.MeasureString(mFunction, fontprofil)
             Loop While Not (UsingPicture.Width > SizeF.Width)
 
-            '//FUNCTONS
+            '//FUNCTIONS
 
             fontprofil = New Font("Arial", FontSize, FontStyle.Bold)
             SizeF = g.MeasureString(mFunction, fontprofil)

@@ -66,14 +66,14 @@ Partial Public Class frmManager
 
     End Sub
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmManager_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         GetInfoFromRegistry()
 
         'Generate the localsettings
         Dim Settings As New cLocalSettings(Replace(System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.CodeBase), "file:\", "") & "\")
 
 
-        ' If loading fails, the settings dialog opens, and it reruns Form1_Load when closed; this
+        ' If loading fails, the settings dialog opens, and it reruns frmManager_Load when closed; this
         ' outer call then stops.
         Try
             Settings.LoadSettings()
@@ -346,7 +346,7 @@ Partial Public Class frmManager
         uFrm.ShowDialog()
         ' Rerunning the whole load after the dialog closes rereads the settings and rebuilds every
         ' sub-control and event binding from scratch.
-        Form1_Load(Nothing, Nothing)
+        frmManager_Load(Nothing, Nothing)
         uFrm.Dispose()
 
 

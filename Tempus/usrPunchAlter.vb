@@ -188,19 +188,19 @@ Public Class usrPunchAlter
 
         dtgPunchList.Rows.Clear()
 
-        For Each Pouch In mListPunch
+        For Each _Punch In mListPunch
             Project = String.Empty
             Customer = String.Empty
 
             For Each _Project In mProjectList
-                If _Project.ID = Pouch.ProjectMasterID Then
+                If _Project.ID = _Punch.ProjectMasterID Then
                     Project = "#" + _Project.JobNumber
                     Exit For
                 End If
             Next
 
             For Each _Customer In mCustomerList
-                If _Customer.ID = Pouch.CustomerID Then
+                If _Customer.ID = _Punch.CustomerID Then
                     Customer = _Customer.Info_Name
                     Exit For
                 End If
@@ -211,15 +211,15 @@ Public Class usrPunchAlter
             ' Cells are addressed by Index in the designer's AddRange order (ID, IN, Out,
             ' Customer, Project, Paid, Billed). Column reordering by the user changes only
             ' DisplayIndex.
-            dtgPunchList.Rows(dtgPunchList.Rows.Count - 1).Cells(0).Value = Pouch.ID
-            dtgPunchList.Rows(dtgPunchList.Rows.Count - 1).Cells(1).Value = Pouch.TimeIN
-            dtgPunchList.Rows(dtgPunchList.Rows.Count - 1).Cells(2).Value = Pouch.TimeOUT
+            dtgPunchList.Rows(dtgPunchList.Rows.Count - 1).Cells(0).Value = _Punch.ID
+            dtgPunchList.Rows(dtgPunchList.Rows.Count - 1).Cells(1).Value = _Punch.TimeIN
+            dtgPunchList.Rows(dtgPunchList.Rows.Count - 1).Cells(2).Value = _Punch.TimeOUT
             dtgPunchList.Rows(dtgPunchList.Rows.Count - 1).Cells(3).Value = Customer
             dtgPunchList.Rows(dtgPunchList.Rows.Count - 1).Cells(4).Value = Project
-            dtgPunchList.Rows(dtgPunchList.Rows.Count - 1).Cells(5).Value = Pouch.PaidYN
-            dtgPunchList.Rows(dtgPunchList.Rows.Count - 1).Cells(6).Value = Pouch.BilledYN
+            dtgPunchList.Rows(dtgPunchList.Rows.Count - 1).Cells(5).Value = _Punch.PaidYN
+            dtgPunchList.Rows(dtgPunchList.Rows.Count - 1).Cells(6).Value = _Punch.BilledYN
 
-            dtgPunchList.Rows(dtgPunchList.Rows.Count - 1).Tag = Pouch.ID
+            dtgPunchList.Rows(dtgPunchList.Rows.Count - 1).Tag = _Punch.ID
         Next
 
         ClearForm()

@@ -128,19 +128,19 @@ Partial Public Class usrSettings
 
   Private Sub SaveBasicSettings(Optional ByVal DoNotLoadSettings As Boolean = False)
     'Save basic settings
-    Dim securyty As New cSecurity
+    Dim security As New cSecurity
     'SQL
     mLocalSettings.SQLDatabaseSource = txtSQLServer.Text
     mLocalSettings.SQLCatalog = txtSQLCatalog.Text
     mLocalSettings.SQLUsername = txtSQLusername.Text
-    mLocalSettings.SQLPassword = securyty.EncryptString(mPasswordSQL)
+    mLocalSettings.SQLPassword = security.EncryptString(mPasswordSQL)
     'CE
     mLocalSettings.SQLCEFilename = txtSQLCEfilename.Text
-    mLocalSettings.SQLCEPassword = securyty.EncryptString(mPasswordCE)
+    mLocalSettings.SQLCEPassword = security.EncryptString(mPasswordCE)
     'OLE
     mLocalSettings.OLEFilename = txtOLEdatabase.Text
     mLocalSettings.OLEUsername = txtOLEusername.Text
-    mLocalSettings.OLEPassword = securyty.EncryptString(txtOLEpassword.Text)
+    mLocalSettings.OLEPassword = security.EncryptString(txtOLEpassword.Text)
 
     ' If no server type is checked, a message is shown but the settings are still saved with the
     ' previous type.
