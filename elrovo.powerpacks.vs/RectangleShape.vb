@@ -222,10 +222,8 @@ Public Class RectangleShape
 
     Private Sub RectangleShape_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         If BackColor <> Color.Transparent Then
-            Using pen = New System.Drawing.Pen(BackColor)
-                Using brush = New SolidBrush(BackColor)
-                    e.Graphics.FillRectangle(brush, 0, 0, Width, Height)
-                End Using
+            Using brush = New SolidBrush(BackColor)
+                e.Graphics.FillRectangle(brush, 0, 0, Width, Height)
             End Using
         End If
 
