@@ -198,7 +198,6 @@ Public Class cFlowElement
             mContentType = Row.GetData("ContentType").Value
         Catch ex As Exception
             Throw
-
         End Try
     End Sub
     Public Function GetList(ByVal PanID As Integer) As List(Of cFlowElement)
@@ -229,7 +228,6 @@ Public Class cFlowElement
             Next
 
         Catch ex As Exception
-
             Throw
         End Try
         Return aPan
