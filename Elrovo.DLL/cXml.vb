@@ -21,15 +21,4 @@ Public Class cXml
         End Using
     End Sub
 
-    ''' <summary>
-    ''' A failed write throws only when ThrowOnError is True.
-    ''' </summary>
-    Public Sub SerializeToFile(ByVal Obj As Object, ByVal FileName As String, ByVal ThrowOnError As Boolean)
-        Try
-            IO.File.WriteAllText(FileName, Serialize(Obj))
-        Catch ex As Exception
-            If ThrowOnError Then Throw
-        End Try
-    End Sub
-
 End Class

@@ -173,11 +173,6 @@ Public Class DataTests
         Dim lRead As New List(Of String)
         oXml.Deserialize(oXml.Serialize(lList), lRead)
         Assert.Equal(lList, lRead)
-
-        ' cProjectReport writes to a file it may not be able to write: only the flag makes it throw.
-        Dim lFile As String = IO.Path.Combine(IO.Path.GetTempPath(), "no-such-folder-" & Guid.NewGuid.ToString("N"), "Project.txt")
-        oXml.SerializeToFile(lList, lFile, False)
-        Assert.ThrowsAny(Of Exception)(Sub() oXml.SerializeToFile(lList, lFile, True))
     End Sub
 
 End Class
