@@ -285,15 +285,11 @@ Public Class cScheduleReport
 
         'Load the HTML to the window
         mWeb.DocumentText = GetHtmlHeader(mSettings) & GetScheduleBody()
-        ' DocumentText loads asynchronously. Pumping messages lets the page render; before the
-        ' print dialog reads it they are pumped until it completes, at most 5 seconds, since a
-        ' browser without an engine never completes.
+        ' DocumentText loads asynchronously. Pumping messages lets the page render; the print
+        ' dialog waits for the whole page.
         Application.DoEvents()
         If uPrint Then
-            Dim uUntil As Date = Now.AddSeconds(5)
-            Do While mWeb.ReadyState <> WebBrowserReadyState.Complete AndAlso Now < uUntil
-                Application.DoEvents()
-            Loop
+            Call New cTools().WaitForDocument(mWeb)
             ' When printing, the form is never shown; the browser prints from its loaded
             ' document.
             mWeb.ShowPrintDialog()

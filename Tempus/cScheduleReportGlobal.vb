@@ -327,15 +327,11 @@ Public Class cScheduleReportGlobal
         BW.Visible = True
         BW.DocumentText = GetSchedule_HTML()
         ' Setting DocumentText loads the page asynchronously, and DoEvents lets the browser
-        ' process it. Before the print dialog opens, events are pumped until the browser has
-        ' finished loading it, at most 5 seconds, since a browser without an engine never
-        ' completes. In print mode the form itself is never shown.
+        ' process it. The print dialog waits for the whole page. In print mode the form itself is
+        ' never shown.
         Application.DoEvents()
         If Print Then
-            Dim uUntil As Date = Now.AddSeconds(5)
-            Do While BW.ReadyState <> WebBrowserReadyState.Complete AndAlso Now < uUntil
-                Application.DoEvents()
-            Loop
+            Call New cTools().WaitForDocument(BW)
             BW.ShowPrintDialog()
         Else
             WF.ShowDialog()

@@ -21,6 +21,17 @@ Public Class cTools
     End Sub
 
     ''' <summary>
+    ''' DocumentText loads asynchronously: messages are pumped until the browser has loaded the
+    ''' page, at most 5 seconds, since a browser without an engine never completes.
+    ''' </summary>
+    Public Sub WaitForDocument(ByVal Browser As WebBrowser)
+        Dim uUntil As Date = Now.AddSeconds(5)
+        Do While Browser.ReadyState <> WebBrowserReadyState.Complete AndAlso Now < uUntil
+            Application.DoEvents()
+        Loop
+    End Sub
+
+    ''' <summary>
     ''' Any exception during the lookup or the getter, including a Nothing object, returns
     ''' defaultValue, as does a missing property.
     ''' </summary>

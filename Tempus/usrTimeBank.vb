@@ -208,13 +208,8 @@ Public Class usrTimeBank
         myBrowser.Width = 800
         myBrowser.Height = 1000
         myBrowser.DocumentText = myHTML
-        ' DocumentText loads asynchronously; messages are pumped until the page has loaded
-        ' before the print dialog opens, at most 5 seconds, since a browser without an engine
-        ' never completes.
-        Dim myUntil As Date = Now.AddSeconds(5)
-        Do While myBrowser.ReadyState <> WebBrowserReadyState.Complete AndAlso Now < myUntil
-            System.Windows.Forms.Application.DoEvents()
-        Loop
+        ' DocumentText loads asynchronously; the print dialog waits for the whole page.
+        Call New cTools().WaitForDocument(myBrowser)
         myBrowser.ShowPrintDialog()
     End Sub
 
