@@ -271,7 +271,7 @@ Public Class cActivityReport
             Row.AddColumn(Cell)
 
             ' Whole hours, then minutes padded to two digits, so 1 h 5 min shows as 1:05.
-            Element = New cHtmlText((objPunch.TimeWorked.Days * 24 + objPunch.TimeWorked.Hours).ToString & ":" & objPunch.TimeWorked.Minutes.ToString.PadLeft(2, "0"c), New System.Drawing.Font("Arial", 10, Drawing.FontStyle.Regular, Drawing.GraphicsUnit.Point), cHtmlText.ObjAlignement.Center)
+            Element = New cHtmlText(mTools.ConvTimeToString(objPunch.TimeWorked), New System.Drawing.Font("Arial", 10, Drawing.FontStyle.Regular, Drawing.GraphicsUnit.Point), cHtmlText.ObjAlignement.Center)
             Cell = New cHtmlTableCell(Color.Black, Color.White, 1, cHtmlTableCell.BorderStyle.bsPlain)
             Cell.AddElement(Element)
             Cell.CellWidth = 15

@@ -517,7 +517,7 @@ Public Class usrTimeAnalyse
 
         mPage.AddElementString(mTool.ConvTimeToString(mTimeSpan), 300, 927, New Font("Arial", 10, FontStyle.Regular, GraphicsUnit.Point), Brushes.Black)
         mPage.AddElementString(mTool.ConvTimeToString(mHoliday), 300, 947, New Font("Arial", 10, FontStyle.Regular, GraphicsUnit.Point), Brushes.Black)
-        mPage.AddElementString((mTimeBank.Duration().Days * 24 + mTimeBank.Duration().Hours).ToString & ":" & (mTimeBank.Duration().Minutes).ToString.PadLeft(2, "0"c), 300, 967, New Font("Arial", 10, FontStyle.Regular, GraphicsUnit.Point), Brushes.Black)
+        mPage.AddElementString(mTool.ConvTimeToString(mTimeBank.Duration()), 300, 967, New Font("Arial", 10, FontStyle.Regular, GraphicsUnit.Point), Brushes.Black)
         mPage.AddElementString(mTool.ConvTimeToString(mTimeTotal), 300, 987, New Font("Arial", 10, FontStyle.Bold, GraphicsUnit.Point), Brushes.Black)
 
 
