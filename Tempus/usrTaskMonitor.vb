@@ -1199,12 +1199,13 @@ Public Class usrTaskMonitor
     Private Sub dtgMonitor_CellMouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles dtgMonitor.CellMouseMove
         Dim oTS As TimeSpan
         Dim str As String = String.Empty
+        Dim oOwnerTaskID As Integer = GetOwnerTaskID(e.RowIndex)
         For Each oTag As cTag In mTagList
 
             ' Over the timeline column, a session matches when its tag equals the row's Tag, or
             ' when the row is an employee row (-3) whose employee ID matches and whose task row
             ' above holds the session's tag.
-            If e.ColumnIndex = 2 AndAlso (oTag.Tag = dtgMonitor.Rows(e.RowIndex).Tag Or (dtgMonitor.Rows(e.RowIndex).Tag = -3 And dtgMonitor.Rows(e.RowIndex).Cells(1).Tag = oTag.EmployeeID And oTag.Tag = GetOwnerTaskID(e.RowIndex))) Then
+            If e.ColumnIndex = 2 AndAlso (oTag.Tag = dtgMonitor.Rows(e.RowIndex).Tag Or (dtgMonitor.Rows(e.RowIndex).Tag = -3 And dtgMonitor.Rows(e.RowIndex).Cells(1).Tag = oTag.EmployeeID And oTag.Tag = oOwnerTaskID)) Then
                 ' e.X is compared with the hit box edges X and X2, so the pointer must lie within
                 ' the session's pixel span.
                 If oTag.X <= e.X And oTag.X2 >= e.X Then
