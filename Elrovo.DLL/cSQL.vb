@@ -204,7 +204,6 @@ Public Class cSQL
         Update(Table, New List(Of FieldValue)({Value}), Where)
     End Sub
 
-
     Public Sub Delete(ByVal Table As String, ByVal ID As Integer)
         Run("DELETE FROM " & Quote(RealTableName(Table)) & " WHERE ID = @p0", New List(Of Object)(New Object() {ID}))
     End Sub

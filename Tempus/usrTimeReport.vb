@@ -198,10 +198,6 @@ Public Class usrTimeReport
         Next
         tabList.TabPages.Clear()
         For Each pOldPage As TabPage In pOldPages
-            For Each pOldControl As Control In pOldPage.Controls
-                Dim pOldTime As usrTimeAnalyse = pOldControl
-                RemoveHandler pOldTime.AlterPunchRaiser, AddressOf AlterPunchRaiser
-            Next
             pOldPage.Dispose()
         Next
         mProjectList.Clear()
