@@ -215,9 +215,12 @@ Public Class cSQL
         Run("DELETE FROM " & Quote(RealTableName(Table)) & " " & Where, Nothing)
     End Sub
 
-    Public Sub ExecuteCommand(ByVal Command As String)
-        Run(Command, Nothing)
-    End Sub
+    ''' <summary>
+    ''' Returns the number of rows the statement matched.
+    ''' </summary>
+    Public Function ExecuteCommand(ByVal Command As String) As Integer
+        Return Run(Command, Nothing)
+    End Function
 
     ''' <summary>
     ''' The highest ID of the table, 0 when it is empty.
@@ -407,12 +410,12 @@ Public Class cSQL
         Return oCommand
     End Function
 
-    Private Sub Run(ByVal Statement As String, ByVal Parameters As List(Of Object))
+    Private Function Run(ByVal Statement As String, ByVal Parameters As List(Of Object)) As Integer
         Using oConnection As New MySqlConnection(mConnectionString)
             oConnection.Open()
-            NewCommand(oConnection, Statement, Parameters).ExecuteNonQuery()
+            Return NewCommand(oConnection, Statement, Parameters).ExecuteNonQuery()
         End Using
-    End Sub
+    End Function
 
     Private Function Query(ByVal Statement As String, ByVal Parameters As List(Of Object)) As cDataGrid
         Dim oGrid As New cDataGrid

@@ -55,7 +55,7 @@ Public Class cCorrectionLog
         End Set
     End Property
     ''' <summary>
-    ''' Any exception is swallowed, so the fields may be left partly loaded or unchanged.
+    ''' An absent ID or a failed query throws to the caller.
     ''' </summary>
     Public Sub GetCorrectionLog(ByVal ID As Integer)
 
@@ -74,7 +74,7 @@ Public Class cCorrectionLog
             mLogDate = DR.GetData("LogDate").Value
             mDetails = DR.GetData("Details").Value
         Catch ex As Exception
-
+            Throw
         End Try
 
     End Sub

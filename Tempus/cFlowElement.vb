@@ -162,6 +162,7 @@ Public Class cFlowElement
         oSQL.AutoConnect(Elrovo.DLL.cSQL.SettingsSelector.Server, "")
         If mID <= 0 Then
             oSQL.Insert("cFlowElement", aFields)
+            mID = oSQL.GetLastID("cFlowElement")
         Else
             oSQL.Update("cFlowElement", aFields, New Elrovo.DLL.FieldValue("ID", Elrovo.DLL.FieldValue.FieldTYPEOF.NumberField, mID, 0, False))
         End If

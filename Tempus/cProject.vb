@@ -1049,8 +1049,8 @@ Public Class cProject
         End If
         If FilterByTime Then
             ' Only the date parts are sent, so the range runs from midnight of DateFrom to
-            ' midnight of DateTo. A punch later in the day of DateTo falls outside it.
-            strListDate = " and TimeIN>=CONVERT(DATETIME, '" & DateFrom.Year & "-" & DateFrom.Month.ToString.PadLeft(2, "0"c) & "-" & DateFrom.Day.ToString.PadLeft(2, "0"c) & "' , 120) and TimeIN<=CONVERT(DATETIME, '" & DateTo.Year & "-" & DateTo.Month.ToString.PadLeft(2, "0"c) & "-" & DateTo.Day.ToString.PadLeft(2, "0"c) & "' , 120)"
+            ' midnight after DateTo, and every punch started on DateTo is inside it.
+            strListDate = " and TimeIN>=CONVERT(DATETIME, '" & DateFrom.Year & "-" & DateFrom.Month.ToString.PadLeft(2, "0"c) & "-" & DateFrom.Day.ToString.PadLeft(2, "0"c) & "' , 120) and TimeIN<CONVERT(DATETIME, '" & DateTo.AddDays(1).Year & "-" & DateTo.AddDays(1).Month.ToString.PadLeft(2, "0"c) & "-" & DateTo.AddDays(1).Day.ToString.PadLeft(2, "0"c) & "' , 120)"
         End If
 
         For Each Row As cDataRow In DataGridProject.GridOfData

@@ -453,9 +453,9 @@ Public Class cProjectType
             ' is the same row SavePrefix writes to.
             cSQL.ExecuteCommand("UPDATE cProjectType SET JobNumber=" & (JobNumberOb.Value + 1).ToString & " WHERE LevelID=" & LevelID.ToString & " AND Level=0 AND DefaultLevel like ''")
         Else
-            ' Once a number has been issued, the row is also matched on the value just read, so
-            ' this UPDATE changes nothing if JobNumber has moved on since the read.
-            cSQL.ExecuteCommand("UPDATE cProjectType SET JobNumber=" & (JobNumberOb.Value + 1).ToString & " WHERE LevelID=" & LevelID.ToString & " AND Level=0 AND JobNumber=" & JobNumberOb.Value.ToString)
+            ' Once a number has been issued, the row is also matched on the value just read. If
+            ' JobNumber has moved on since the read, nothing matches and the number is read again.
+            If cSQL.ExecuteCommand("UPDATE cProjectType SET JobNumber=" & (JobNumberOb.Value + 1).ToString & " WHERE LevelID=" & LevelID.ToString & " AND Level=0 AND JobNumber=" & JobNumberOb.Value.ToString) = 0 Then Return GetNextJobNumber(LevelID)
         End If
         ' The result is the prefix followed by the next number, padded to at least four digits.
         ' Prefix "J" with a stored 41 gives "J0042". PadLeft never truncates, so a stored 9999

@@ -265,6 +265,7 @@ Public Class cWeekTime
             ' The last day has no later punch to close it, so it is stored here.
             If ListPunch.IndexOf(wp) = ListPunch.Count - 1 Then mListWeekTime.Add(mWT)
         Next
+        If ListPunch.Count = 0 Then mListWeekTime.Add(mWT)
 
         OrganizeElements(mListWeekTime)
 

@@ -107,17 +107,17 @@ Public Class cTools
     End Function
 
     ''' <summary>
-    ''' Exceeding either bound scales the image to 170 pixels wide with the aspect kept. A bound of
+    ''' Exceeding a bound scales the image down to that bound with the aspect kept. A bound of
     ''' zero or less is not checked.
     ''' </summary>
     Public Function FitImage(ByVal OriginalImage As Bitmap, ByVal MaxWidth As Integer, ByVal MaxHeight As Integer) As Bitmap
 
         If OriginalImage.Size.Width > MaxWidth And MaxWidth > 0 Then
-            OriginalImage = ResizeImage(OriginalImage, 170, 0, True)
+            OriginalImage = ResizeImage(OriginalImage, MaxWidth, 0, True)
         End If
 
         If OriginalImage.Size.Height > MaxHeight And MaxHeight > 0 Then
-            OriginalImage = ResizeImage(OriginalImage, 170, 0, True)
+            OriginalImage = ResizeImage(OriginalImage, 0, MaxHeight, True)
         End If
 
         Return OriginalImage

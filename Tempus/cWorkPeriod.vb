@@ -126,9 +126,8 @@ Public Class cWorkPeriod
         ' A zero or negative ID means the record was never stored, so Save inserts it. Delete
         ' always deletes by mID, whatever its value. Otherwise the row with this ID is updated.
         If Me.mID <= 0 And Not Delete Then
-            ' mID is not set from the insert, so saving this same object again inserts another
-            ' row.
             db.Insert("cWorkPeriod", Lstfld)
+            Me.mID = db.GetLastID("cWorkPeriod")
         ElseIf Delete Then
             db.Delete("cWorkPeriod", Me.mID)
         Else

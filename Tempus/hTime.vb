@@ -352,6 +352,8 @@ Public Class hTime
 
         If Not WhereEmployeePart = String.Empty Then
             WhereEmployeePart = "WHERE " & WhereEmployeePart & WherePart
+        ElseIf Not WherePart = String.Empty Then
+            WhereEmployeePart = "WHERE 1=1" & WherePart
         End If
 
         ' Results come oldest first by TimeIN.
@@ -407,7 +409,9 @@ Public Class hTime
                         Dim TimeIN As Date = New Date(Punch.TimeIN.Year, Punch.TimeIN.Month, Punch.TimeIN.Day, ScheduleItem.TimeIN.Hour, ScheduleItem.TimeIN.Minute, ScheduleItem.TimeIN.Second)
                         Dim TimeOUT As Date = New Date(Punch.TimeOUT.Year, Punch.TimeOUT.Month, Punch.TimeOUT.Day, ScheduleItem.TimeOut.Hour, ScheduleItem.TimeOut.Minute, ScheduleItem.TimeOut.Second)
 
-                        If Punch.TimeIN < TimeIN Then
+                        ' The start moves only when the scheduled start falls inside the punch,
+                        ' or the punch is still open.
+                        If Punch.TimeIN < TimeIN And (TimeIN < Punch.TimeOUT Or Punch.IsAlive) Then
                             Punch.TimeIN = TimeIN
                         End If
 

@@ -175,6 +175,7 @@ Partial Public Class usrProject
                 txtProjectTitle.Text = mProject.Title
                 txtDetailsMain.Text = mProject.Details
                 dtpStartMain.Value = mProject.TimeStart
+                dtpEndMain.Value = mProject.DateRequired
                 cboTypeProject.Enabled = False
 
                 chkActive.Checked = mProject.Active
@@ -370,7 +371,7 @@ Partial Public Class usrProject
         If mProject.DateRequired.Ticks > 0 Then
             ' Like the start shift, this is taken before the project is saved and applies only
             ' when a required date is already stored.
-            lTimeEnd = New TimeSpan(dtpElementEnd.Value.Ticks - mProject.DateRequired.Ticks)
+            lTimeEnd = New TimeSpan(dtpEndMain.Value.Ticks - mProject.DateRequired.Ticks)
         End If
         grpElement.Enabled = True
         grpProjectContain.Enabled = True
@@ -382,6 +383,7 @@ Partial Public Class usrProject
         lblProjectNumber.Text = mProject.JobNumber
         mProject.Title = txtProjectTitle.Text
         mProject.TimeStart = dtpStartMain.Value
+        mProject.DateRequired = dtpEndMain.Value
         mProject.Active = chkActive.Checked
         mProject.Completed = chkCompleted.Checked
         mProject.Delivered = chkDelivered.Checked

@@ -161,6 +161,19 @@ Public Class DataTests
     End Sub
 
     <Fact>
+    Public Sub NewFlowElementSavedTwiceIsOneRow()
+        Dim oElement As New Tempus.cFlowElement
+        oElement.PanID = New Random().Next(100000, 999999)
+        oElement.Save()
+        oElement.Save()
+
+        Dim lSQL As New cSQL
+        lSQL.AutoConnect()
+        Assert.Single(lSQL.SelectData("cFlowElement", Nothing, "WHERE PanID=" & oElement.PanID).GridOfData)
+        oElement.Delete(oElement.ID)
+    End Sub
+
+    <Fact>
     Public Sub SecurityAndXmlRoundTrips()
         Dim oSecurity As New cSecurity
         Assert.Equal("Mot de passe é", oSecurity.DecryptString(oSecurity.EncryptString("Mot de passe é")))

@@ -24,6 +24,12 @@ Public Class ReportTests
         For Each uCell As String In {"Liste des transactions", "Débit (-)", "Heures supplémentaires", "Congé <férié>", "- -"}
             Assert.Contains(uCell, uText)
         Next
+
+        ' A deposit of today is in the list of a span that ends today.
+        TestDatabase.Use()
+        Dim uEmployee As Integer = TestDatabase.PutEmployee(Nothing, "Rapport7602")
+        uTimeBank.AddTime(uEmployee, New TimeSpan(2, 0, 0), "Dépôt")
+        Assert.Equal("Dépôt", Assert.Single(uTimeBank.GetTimeBank(uEmployee, Today, Today)).Details)
     End Sub
 
     <Fact>
@@ -52,6 +58,19 @@ Public Class ReportTests
 
         Dim uWeek As List(Of Tempus.cWeekTime) = uReport.ListDept(0).ListSummaryElement(0).ListWeekTime
         Assert.Equal({"12:00", "24:00", "34:30", "34:30", "34:30", "34:30", "34:30"}, uWeek.Select(Function(w) w.TimeCumulToString))
+
+        ' A week with no punch is still the seven days asked.
+        uWeek = New Tempus.cWeekTime().GetList(New List(Of Tempus.cPunch), New Tempus.cEmployee, New Date(2038, 3, 7), New Date(2038, 3, 14))
+        Assert.Equal(Enumerable.Range(7, 7), uWeek.Select(Function(w) w.uDate.Day))
+    End Sub
+
+    <Fact>
+    Public Sub ReportLogoIsShrunkIntoItsBoxWhateverItsShape()
+        For Each uSize As Drawing.Size In {New Drawing.Size(400, 100), New Drawing.Size(100, 400)}
+            Dim uLogo As Drawing.Bitmap = New Tempus.cTools().FitImage(New Drawing.Bitmap(uSize.Width, uSize.Height), 160, 70)
+            Assert.InRange(uLogo.Width, 1, 160)
+            Assert.InRange(uLogo.Height, 1, 70)
+        Next
     End Sub
 
     <Fact>

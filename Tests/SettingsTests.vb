@@ -87,6 +87,14 @@ Public Class SettingsTests
         Click(lScreen, "btnDelete")
         SaveScreen(lScreen)
         Assert.DoesNotContain(New cWorkPeriod().LoadList(), Function(w) w.Name = lName)
+
+        ' A new period saved twice is one row, which its Delete removes.
+        lSaved.ID = 0
+        lSaved.Save()
+        lSaved.Save()
+        Assert.Single(New cWorkPeriod().LoadList(), Function(w) w.Name = lName)
+        lSaved.Delete()
+        Assert.DoesNotContain(New cWorkPeriod().LoadList(), Function(w) w.Name = lName)
     End Sub
 
     <Fact>
@@ -235,15 +243,30 @@ Public Class SettingsTests
         Raise(lTree, "OnAfterSelect", New TreeViewEventArgs(lTree.Nodes(0)))
         Click(lEditor, "btnAddItem")
         Part(Of TextBox)(lEditor, "txtElementTitle").Text = "Armoires"
+        Part(Of DateTimePicker)(lEditor, "dtpElementEnd").Value = New Date(2040, 5, 1)
         Click(lEditor, "btnSaveProject")
 
-        Assert.Equal("Armoires", lTree.Nodes(0).Nodes.Cast(Of TreeNode).Single().Text)
+        Dim lElement As TreeNode = lTree.Nodes(0).Nodes.Cast(Of TreeNode).Single()
+        Assert.Equal("Armoires", lElement.Text)
+        ' The project saved again as it stands leaves its element's end date where it was.
+        Click(lEditor, "btnMainSave")
+        Assert.Equal(New Date(2040, 5, 1), New cProject().GetProject(CInt(lElement.Tag), True).DateRequired)
 
         ' The next new project's number carries the type's prefix once.
         lEditor.SelectProject(-1)
         Click(lEditor, "btnCreateProject")
         Click(lEditor, "btnGetJobNumber")
         Assert.Matches("^CUI-\d{4}$", Part(Of TextBox)(lEditor, "txtJobNumber").Text)
+
+        ' Two users asking numbers of the type at the same time never get the same one.
+        Dim lNumbers As New Concurrent.ConcurrentBag(Of String)
+        Dim lAsk As Action = Sub()
+                                 For i As Integer = 1 To 15
+                                     lNumbers.Add(lType.GetNextJobNumber(lType.LevelID))
+                                 Next
+                             End Sub
+        Task.WaitAll(Task.Run(lAsk), Task.Run(lAsk))
+        Assert.Equal(30, lNumbers.Distinct().Count)
     End Sub
 
     <Fact>

@@ -175,6 +175,16 @@ Public Class TimeTests
         Assert.Equal("39:00", Part(Of Label)(oAnalyse, "lblTimeComp").Text)
         Assert.Equal("4:00", Part(Of Label)(oAnalyse, "lblTimeBank").Text)
         Assert.Equal("35:00", Part(Of Label)(oAnalyse, "lblTimeTotal").Text)
+
+        ' 35:30 is not a whole hour over: nothing is banked or withdrawn.
+        lEmp = TestDatabase.PutEmployee(Nothing, "Temps7105", New FieldValue("BankWeekYN", FieldValue.FieldTYPEOF.Boolean, True), _
+                                        New FieldValue("BankWeekMax", FieldValue.FieldTYPEOF.Integer, 35))
+        PutPunch(lEmp, New Date(2038, 3, 8, 8, 0, 0), New Date(2038, 3, 8, 21, 0, 0))
+        PutPunch(lEmp, New Date(2038, 3, 9, 8, 0, 0), New Date(2038, 3, 9, 21, 0, 0))
+        PutPunch(lEmp, New Date(2038, 3, 10, 8, 0, 0), New Date(2038, 3, 10, 17, 30, 0))
+        oAnalyse = AnalyseWeek(lEmp, New List(Of cHoliday))
+        oAnalyse.LoadData(cPunch.ShowPaidStatus.All, cPunch.ShowBilledStatus.All)
+        Assert.Equal("0:00", Part(Of Label)(oAnalyse, "lblTimeBank").Text)
     End Sub
 
     <Fact>
@@ -384,6 +394,29 @@ Public Class TimeTests
 
         Assert.Single(New cCorrectionLog().GetLogs(Today, Today, lEmp))
         Assert.Empty(New cCorrectionLog().GetLogs(Today.AddDays(-3), Today.AddDays(-1), lEmp))
+        Assert.ThrowsAny(Of Exception)(Sub() Call New cCorrectionLog().GetCorrectionLog(-1))
+    End Sub
+
+    <Fact>
+    Public Sub PunchHistoryKeepsToTheEmployeesAskedAndAWeeklyScheduleKeepsAnEarlyPunchWhole()
+        Dim lEmp As Integer = TestDatabase.PutEmployee(Nothing, "Temps7106")
+        PutPunch(lEmp, New Date(2038, 3, 8, 6, 0, 0), New Date(2038, 3, 8, 7, 30, 0))
+        PutPunch(TestDatabase.PutEmployee(Nothing, "Temps7107"), New Date(2038, 3, 8, 6, 0, 0), New Date(2038, 3, 8, 7, 0, 0))
+
+        ' The employee list alone, with no dates or other filter.
+        Dim lHistory As List(Of cPunch) = New cPunch().GetPunchHistory(-1, Nothing, Nothing, -1, -1, New List(Of Integer)({lEmp}))
+        Assert.Equal(New TimeSpan(1, 30, 0), Assert.Single(lHistory).TimeWorked)
+
+        ' A weekly 08:00-17:00 that day: a punch ending before 08:00 keeps its own start.
+        Dim oItem As New cScheduleItem
+        oItem.IsDefault = True
+        oItem.WeekDay = Weekday(New Date(2038, 3, 8))
+        oItem.TimeIN = New Date(2038, 3, 8, 8, 0, 0)
+        oItem.TimeOut = New Date(2038, 3, 8, 17, 0, 0)
+        Dim oSchedule As New cSchedule
+        oSchedule.Schedule = New List(Of cScheduleItem)({oItem})
+        lHistory = New cPunch().GetPunchHistory(lEmp, New Date(2038, 3, 8), New Date(2038, 3, 8), -1, Nothing, Nothing, Nothing, Nothing, Schedule:=oSchedule)
+        Assert.Equal(New TimeSpan(1, 30, 0), Assert.Single(lHistory).TimeWorked)
     End Sub
 
     <Fact>
