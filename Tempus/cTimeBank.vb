@@ -114,8 +114,8 @@ Public Class cTimeBank
 
         Try
             ' Both bounds are dates with no time part, written as yyyy-MM-dd and read with style
-            ' 120.
-            oDataGrid = oSQL.SelectData("cTransaction", oListFieldSourceName, "Where EmployeeID=" & mEmployeeID.ToString & " and DateWritten>=CONVERT(DATETIME, '" & mSpanFrom.Year & "-" & mSpanFrom.Month.ToString.PadLeft(2, "0") & "-" & mSpanFrom.Day.ToString.PadLeft(2, "0") & "' , 120) and DateWritten<=CONVERT(DATETIME, '" & mSpanTo.Year & "-" & mSpanTo.Month.ToString.PadLeft(2, "0") & "-" & mSpanTo.Day.ToString.PadLeft(2, "0") & "' , 120)", DistinctYN:=False)
+            ' 120. The upper bound is midnight after DateTo, so the whole last day is included.
+            oDataGrid = oSQL.SelectData("cTransaction", oListFieldSourceName, "Where EmployeeID=" & mEmployeeID.ToString & " and DateWritten>=CONVERT(DATETIME, '" & mSpanFrom.Year & "-" & mSpanFrom.Month.ToString.PadLeft(2, "0") & "-" & mSpanFrom.Day.ToString.PadLeft(2, "0") & "' , 120) and DateWritten<CONVERT(DATETIME, '" & mSpanTo.AddDays(1).Year & "-" & mSpanTo.AddDays(1).Month.ToString.PadLeft(2, "0") & "-" & mSpanTo.AddDays(1).Day.ToString.PadLeft(2, "0") & "' , 120)", DistinctYN:=False)
             ' The list is cleared only after the select succeeds, so a failed query leaves the
             ' previous contents.
             mListTransaction.Clear()
@@ -372,10 +372,9 @@ Public Class cTimeBank
 
                 If oSubTime > New TimeSpan(0, 0, 0) Then
                     SubTime(uEmployee.ID, oSubTime, "* Consolidation /Paie#" & PayWeekNumber.ToString)
+                    ' TimeAdded ends as minus the amount withdrawn.
+                    TimeAdded = TimeAdded.Subtract(oSubTime)
                 End If
-
-                ' TimeAdded ends as minus the amount withdrawn.
-                TimeAdded = TimeAdded.Subtract(oSubTime)
 
             End If
 
