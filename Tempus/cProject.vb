@@ -1050,7 +1050,8 @@ Public Class cProject
         If FilterByTime Then
             ' Only the date parts are sent, so the range runs from midnight of DateFrom to
             ' midnight after DateTo, and every punch started on DateTo is inside it.
-            strListDate = " and TimeIN>=CONVERT(DATETIME, '" & DateFrom.Year & "-" & DateFrom.Month.ToString.PadLeft(2, "0"c) & "-" & DateFrom.Day.ToString.PadLeft(2, "0"c) & "' , 120) and TimeIN<CONVERT(DATETIME, '" & DateTo.AddDays(1).Year & "-" & DateTo.AddDays(1).Month.ToString.PadLeft(2, "0"c) & "-" & DateTo.AddDays(1).Day.ToString.PadLeft(2, "0"c) & "' , 120)"
+            Dim DayAfter As Date = DateTo.AddDays(1)
+            strListDate = " and TimeIN>=CONVERT(DATETIME, '" & DateFrom.Year & "-" & DateFrom.Month.ToString.PadLeft(2, "0"c) & "-" & DateFrom.Day.ToString.PadLeft(2, "0"c) & "' , 120) and TimeIN<CONVERT(DATETIME, '" & DayAfter.Year & "-" & DayAfter.Month.ToString.PadLeft(2, "0"c) & "-" & DayAfter.Day.ToString.PadLeft(2, "0"c) & "' , 120)"
         End If
 
         For Each Row As cDataRow In DataGridProject.GridOfData

@@ -115,7 +115,8 @@ Public Class cTimeBank
         Try
             ' Both bounds are dates with no time part, written as yyyy-MM-dd and read with style
             ' 120. The upper bound is midnight after DateTo, so the whole last day is included.
-            oDataGrid = oSQL.SelectData("cTransaction", oListFieldSourceName, "Where EmployeeID=" & mEmployeeID.ToString & " and DateWritten>=CONVERT(DATETIME, '" & mSpanFrom.Year & "-" & mSpanFrom.Month.ToString.PadLeft(2, "0") & "-" & mSpanFrom.Day.ToString.PadLeft(2, "0") & "' , 120) and DateWritten<CONVERT(DATETIME, '" & mSpanTo.AddDays(1).Year & "-" & mSpanTo.AddDays(1).Month.ToString.PadLeft(2, "0") & "-" & mSpanTo.AddDays(1).Day.ToString.PadLeft(2, "0") & "' , 120)", DistinctYN:=False)
+            Dim oDayAfter As Date = mSpanTo.AddDays(1)
+            oDataGrid = oSQL.SelectData("cTransaction", oListFieldSourceName, "Where EmployeeID=" & mEmployeeID.ToString & " and DateWritten>=CONVERT(DATETIME, '" & mSpanFrom.Year & "-" & mSpanFrom.Month.ToString.PadLeft(2, "0") & "-" & mSpanFrom.Day.ToString.PadLeft(2, "0") & "' , 120) and DateWritten<CONVERT(DATETIME, '" & oDayAfter.Year & "-" & oDayAfter.Month.ToString.PadLeft(2, "0") & "-" & oDayAfter.Day.ToString.PadLeft(2, "0") & "' , 120)", DistinctYN:=False)
             ' The list is cleared only after the select succeeds, so a failed query leaves the
             ' previous contents.
             mListTransaction.Clear()
