@@ -71,15 +71,7 @@ Public Class ShellTests
         Invoke(Manager, "AnnéeDernièreToolStripMenuItem_Click", Nothing, EventArgs.Empty)
         Assert.Single(Part(Of Panel)(Manager, "pnlToolBoxProjects").Controls)
         ' Année en cours lists a project punched on its last day, 31 December.
-        Dim Punch As New Tempus.cPunch
-        Punch.ID = -1
-        Punch.EmployeeID = EmployeeID
-        Punch.TimeIN = New Date(Now.Year, 12, 31, 10, 0, 0)
-        Punch.TimeOUT = Punch.TimeIN.AddHours(1)
-        Punch.ProjectID = ProjectID
-        Punch.ProjectMasterID = ProjectID
-        Punch.Details = ""
-        Punch.AlterPunch()
+        TimeTests.PutPunch(EmployeeID, New Date(Now.Year, 12, 31, 10, 0, 0), New Date(Now.Year, 12, 31, 11, 0, 0), ProjectID, ProjectID)
         Invoke(Manager, "AnnéeEnCoursToolStripMenuItem_Click", Nothing, EventArgs.Empty)
         Assert.Contains(Part(Of Panel)(Manager, "pnlToolBoxProjects").Controls.Cast(Of Control), Function(Btn) CStr(Btn.Tag) = ProjectID)
         Manager.Dispose()

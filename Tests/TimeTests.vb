@@ -12,7 +12,7 @@ Public Class TimeTests
     End Sub
 
     ''' <summary>A closed punch entered as a manual entry is (AlterPunch with ID -1).</summary>
-    Private Shared Sub PutPunch(ByVal EmployeeID As Integer, ByVal TimeIN As Date, ByVal TimeOUT As Date, Optional ByVal ProjectID As Integer = 0, Optional ByVal MasterID As Integer = 0)
+    Friend Shared Sub PutPunch(ByVal EmployeeID As Integer, ByVal TimeIN As Date, ByVal TimeOUT As Date, Optional ByVal ProjectID As Integer = 0, Optional ByVal MasterID As Integer = 0)
         Dim oPunch As New cPunch
         oPunch.ID = -1
         oPunch.EmployeeID = EmployeeID
